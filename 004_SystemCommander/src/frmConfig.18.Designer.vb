@@ -1,0 +1,52 @@
+Partial Class frmConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Status_Relay2 As SystemCommander.Status_Relay
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Status_Relay1 As SystemCommander.Status_Relay
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnRefreshRelays As System.Windows.Forms.Button
+    Friend WithEvents btnSaveRelay As System.Windows.Forms.Button
+    Friend WithEvents dgvModuleRelay As System.Windows.Forms.DataGridView
+    Friend WithEvents colRelayPort As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRelayPOS As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colCOMPort As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colCOMMode As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colCOMBaud As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colCOMDataBits As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colCOMParity As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colCOMStopBits As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colCOMFlowControl As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Status_IR8 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR7 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR6 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR5 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR4 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR3 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR2 As SystemCommander.Status_IR
+    Friend WithEvents Status_IR1 As SystemCommander.Status_IR
+    Friend WithEvents Status_COM4 As SystemCommander.Status_COM
+    Friend WithEvents Status_COM3 As SystemCommander.Status_COM
+    Friend WithEvents Status_COM2 As SystemCommander.Status_COM
+    Friend WithEvents Status_COM1 As SystemCommander.Status_COM
+    Friend WithEvents mnuSaveLogAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dlgSaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents tabIRBlaster As System.Windows.Forms.TabPage
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Status_IRB2 As SystemCommander.Status_IR
+    Friend WithEvents Status_IRB1 As SystemCommander.Status_IR
+    Friend WithEvents btnSetIRBID As System.Windows.Forms.Button
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtIRBSerialNo As System.Windows.Forms.TextBox
+    Friend WithEvents tabSW16 As System.Windows.Forms.TabPage
+    Friend WithEvents btnSetSW16ID As System.Windows.Forms.Button
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents txtSW16SerialNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Status_LED1 As SystemCommander.Status_SW
+    Friend WithEvents Status_LED5 As SystemCommander.Status_SW
+    Friend WithEvents Status_LED4 As SystemCommander.Status_SW
+    Friend WithEvents Status_LED3 As SystemCommander.Status_SW
+End Class

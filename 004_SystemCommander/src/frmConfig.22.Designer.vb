@@ -1,0 +1,67 @@
+Partial Class frmConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents colRuleSearchString As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRuleMacroName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnClearRule As System.Windows.Forms.Button
+    Friend WithEvents btnClearMacroAction As System.Windows.Forms.Button
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents LinkTGT As System.Windows.Forms.LinkLabel
+    Friend WithEvents tabSchedule As System.Windows.Forms.TabPage
+    Friend WithEvents gbSchedule As System.Windows.Forms.GroupBox
+    Friend WithEvents btnClearSchedule As System.Windows.Forms.Button
+    Friend WithEvents btnEditSchedule As System.Windows.Forms.Button
+    Friend WithEvents dgvSCH As System.Windows.Forms.DataGridView
+    Friend WithEvents btnRemoveSchedule As System.Windows.Forms.Button
+    Friend WithEvents btnAddSchedule As System.Windows.Forms.Button
+    Friend WithEvents btnClearHolMacroAction As System.Windows.Forms.Button
+    Friend WithEvents btnAddHolAction As System.Windows.Forms.Button
+    Friend WithEvents btnEditHolMacroAction As System.Windows.Forms.Button
+    Friend WithEvents treeHolMacro As System.Windows.Forms.TreeView
+    Friend WithEvents btnRemoveHolMacroAction As System.Windows.Forms.Button
+    Friend WithEvents btnAddHolMacro As System.Windows.Forms.Button
+    Friend WithEvents cmsHolMacro As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEditHolMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveHolMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDuplicateHolMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAddHolAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClearHolAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsHolAction As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEditHolAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveHolAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDuplicateHolAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSCHClear As System.Windows.Forms.Button
+    Friend WithEvents btnSCHSave As System.Windows.Forms.Button
+    Friend WithEvents btnSCHRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnDuplicateHolMacroAction As System.Windows.Forms.Button
+    Friend WithEvents cmsSchAction As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEditSchAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveSchAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDuplicateSchAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSchMoveUpAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSchMoveDownAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsSchMacro As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEditSchMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveSchMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDuplicateSchMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAddSchAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClearSchAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabScheduleMacro As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents pgbSCHStatus As System.Windows.Forms.ProgressBar
+    Friend WithEvents colIOPort As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIOMode As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colIOMinChange As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIOPOS As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents colScheduleName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colScheduleType As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colActionType As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colActionData As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colStartDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colStartTime As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class
