@@ -39,7 +39,7 @@ namespace HelperLibrary
 
             // One reusable line buffer, blank except for the trailing newline, overwritten for
             // every row.
-            char[] line = (new String(' ', lineLength - 2) + Environment.NewLine).ToCharArray();
+            char[] line = (new String(' ', lineLength - Environment.NewLine.Length) + Environment.NewLine).ToCharArray();
             // Rounds up so a partial last row still gets space; 20 bytes at 16 per line gives 2
             // lines.
             int expectedLines = (bytesLength + bytesPerLine - 1) / bytesPerLine;
