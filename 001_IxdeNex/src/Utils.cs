@@ -30,9 +30,8 @@ namespace IxdeNex
                 + bytesPerLine           // - characters to show the ascii value
                 + Environment.NewLine.Length; // Carriage return and line feed (should normally be 2)
 
-            // Spaces fill the row apart from the line break, whose length is taken here as two
-            // characters.
-            char[] line = (new String(' ', lineLength - 2) + Environment.NewLine).ToCharArray();
+            // Spaces fill the row apart from the line break.
+            char[] line = (new String(' ', lineLength - Environment.NewLine.Length) + Environment.NewLine).ToCharArray();
             int expectedLines = (bytesLength + bytesPerLine - 1) / bytesPerLine;
             StringBuilder result = new StringBuilder(expectedLines * lineLength);
 
