@@ -13,7 +13,12 @@ namespace QuameDex.SchProcessor
         WEEKLY = 0x02,
         MONTHLY_BY_DAY = 0x03,
         MONTHLY_BY_DAY_OF_WEEK = 0x04,
-        HOLIDAY = 0x05
+        HOLIDAY = 0x05,
+        // Macro kinds kept in the schedule tables' MacroType column: schedule macros are stored
+        // as 1, holiday macros as HOLIDAY; IR and network macros are only told apart in dialogs.
+        MACRO = 0x01,
+        CFIR = 0x06,
+        MACRO_NETWORK = 0x07
     }
 
     public enum ACTION_TYPE

@@ -479,43 +479,43 @@ Module CommonCode
     Public Function mfGetName(ByVal v_Option As String, ByVal v_Code As String)
 
         ' Returns Nothing for an unknown option or code. Both monthly types map to "Monthly" or
-        ' "M", and "M" maps back only to SCHEDULE_MONTH_TYPE2, so a TYPE1 value does not
+        ' "M", and "M" maps back only to MONTHLY_BY_DAY, so a MONTHLY_BY_DAY_OF_WEEK value does not
         ' round-trip.
         Select Case v_Option
 
             Case "SCHEDULETYPE"
                 Select Case v_Code
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_ONCE
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.ONCE
                         Return "Once Off"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_DAILY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.DAILY
                         Return "Daily"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_WEEKLY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.WEEKLY
                         Return "Weekly"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_MONTH_TYPE2, QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_MONTH_TYPE1
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.MONTHLY_BY_DAY, QuameDex.SchProcessor.SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
                         Return "Monthly"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_HOLIDAY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.HOLIDAY
                         Return "Holiday"
                 End Select
 
             Case "SCHEDULETYPECHAR"
                 Select Case v_Code
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_ONCE
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.ONCE
                         Return "O"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_DAILY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.DAILY
                         Return "D"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_WEEKLY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.WEEKLY
                         Return "W"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_HOLIDAY
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.HOLIDAY
                         Return "H"
 
-                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_MONTH_TYPE2, QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_MONTH_TYPE1
+                    Case QuameDex.SchProcessor.SCHEDULER_TYPE.MONTHLY_BY_DAY, QuameDex.SchProcessor.SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
                         Return "M"
                 End Select
 
@@ -523,19 +523,19 @@ Module CommonCode
             Case "SCHEDULETYPEINT"
                 Select Case v_Code
                     Case "O"
-                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_ONCE
+                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.ONCE
 
                     Case "D"
-                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_DAILY
+                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.DAILY
 
                     Case "W"
-                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_WEEKLY
+                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.WEEKLY
 
                     Case "H"
-                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_HOLIDAY
+                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.HOLIDAY
 
                     Case "M"
-                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.SCHEDULE_MONTH_TYPE2
+                        Return QuameDex.SchProcessor.SCHEDULER_TYPE.MONTHLY_BY_DAY
 
                 End Select
 

@@ -122,7 +122,6 @@ Partial Public Class frmConfig
 
    End Sub
 
-   Delegate Sub msDisplayModuleIOInfoDelegate()
 
    Private Sub msDisplayModuleIO8Info()
       If Me.InvokeRequired Then
@@ -144,7 +143,6 @@ Partial Public Class frmConfig
       End If
    End Sub
 
-   Delegate Sub msDisplayModuleIOPortDelegate()
 
    Private Sub msDisplayModuleIOPort()
       If m_IO8 Is Nothing AndAlso m_CFMini Is Nothing Then Exit Sub
@@ -237,7 +235,6 @@ Partial Public Class frmConfig
 
    End Sub
 
-   Delegate Sub msDisplayModuleIOStatusDelegate()
 
    Private Sub msDisplayModuleIOStatus()
       If Me.InvokeRequired Then
@@ -277,7 +274,6 @@ Partial Public Class frmConfig
 
    End Sub
 
-   Delegate Sub msDisplayModuleIOChangeDelegate()
 
    Private Sub msDisplayModuleIOChange()
       If Me.InvokeRequired Then

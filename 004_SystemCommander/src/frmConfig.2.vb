@@ -136,32 +136,4 @@ Partial Public Class frmConfig
         End Try
     End Sub
 
-#Region "Enumerators"
-    ''' <summary>
-    ''' The members take the values 0 to 3 in order, so reordering them changes any stored or
-    ''' compared step value.
-    ''' </summary>
-    Public Enum EthernetSteps
-        ScanAll 'Sends DVC Query and stores all devices on the network
-        QueryBRDEV 'Sends BR DEV command, resolving any duplicate device private IPs
-        QueryBRCFG 'Sends BR CFG command to read LAN settings
-        QueryStatus
-    End Enum
-
-    ''' <summary>
-    ''' The steps run in a different order from EthernetSteps: QueryStatus comes before QueryBRCFG
-    ''' here.
-    ''' </summary>
-    Public Enum SerialSteps
-        ScanAll
-        QueryBRDEV
-        QueryStatus
-        QueryBRCFG
-        QueryFS
-        QueryAO
-        QueryEnd
-    End Enum
-
-#End Region
-
 End Class

@@ -333,7 +333,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishRLSSave, AddressOf FinishRLSSaveHandler
 
-        m_SaveThread = New Thread(AddressOf mSendRuleSet)
+        m_SaveThread = New Thread(AddressOf SaveRLS)
         ' A background thread does not keep the process alive once the application exits.
         m_SaveThread.IsBackground = True
         ' The device ID is passed as the thread's start argument.
@@ -358,7 +358,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishRLSQuery, AddressOf FinishRLSQueryHandler
 
-        m_QueryThread = New Thread(AddressOf msQueryRuleSet)
+        m_QueryThread = New Thread(AddressOf QueryRLS)
         m_QueryThread.IsBackground = True
         m_QueryThread.Start(m_SelectedNode.Tag.CFLinkID)
     End Sub

@@ -156,13 +156,13 @@ Partial Public Class frmConfig
         Dim v_Tree As TreeNode
 
         Select Case v_SchType
-            Case SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE
+            Case SCHEDULER_TYPE.HOLIDAY
                 v_SchTree = treeHolMacro
-                v_SQL1 = v_SQL1 & " AND MacroType = '" & CStr(SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE) & "'"
+                v_SQL1 = v_SQL1 & " AND MacroType = '" & CStr(SCHEDULER_TYPE.HOLIDAY) & "'"
             Case Else
                 v_SchTree = treeSchMacro
                 ' Every type other than holiday is shown in treeSchMacro.
-                v_SQL1 = v_SQL1 & " AND MacroType <> '" & CStr(SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE) & "'"
+                v_SQL1 = v_SQL1 & " AND MacroType <> '" & CStr(SCHEDULER_TYPE.HOLIDAY) & "'"
         End Select
 
         If m_DSSchedules.Tables("Macro").Select(v_SQL1).Length > 0 Then
@@ -191,7 +191,7 @@ Partial Public Class frmConfig
                     v_Tree1.Name = v_Drs(LoopCounter)("ActionID")
 
                     Select Case v_SchType
-                        Case SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE
+                        Case SCHEDULER_TYPE.HOLIDAY
                             v_Tree1.Text = mfFormatHolActionNode(v_Drs(LoopCounter)("DelayRepeats"), v_Drs(LoopCounter)("Command"))
                         Case Else
                             v_Tree1.Text = mfFormatActionNode(v_Drs(LoopCounter)("DelayRepeats"), v_Drs(LoopCounter)("Command"))
@@ -224,8 +224,8 @@ Partial Public Class frmConfig
         v_SQL1 = SchProps.SchProps.NETWORK_NAME & " = '" & Replace(v_NetworkName, "'", "''") & "' AND " &
                  SchProps.SchProps.CFLink_ID & " = '" & Replace(v_CFLinkID, "'", "''") & "'"
 
-        msSCHDisplayMacro(v_SQL1, SCHEDULER_TYPE.SCH_MACRO_TYPE)                                'Load the normal Macros
-        msSCHDisplayMacro(v_SQL1, SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE)                            'Load the Holiday Macros
+        msSCHDisplayMacro(v_SQL1, SCHEDULER_TYPE.MACRO)                                'Load the normal Macros
+        msSCHDisplayMacro(v_SQL1, SCHEDULER_TYPE.HOLIDAY)                            'Load the Holiday Macros
 
         v_Drs = m_DSSchedules.Tables("Schedule").Select(v_SQL1)
 
@@ -293,7 +293,7 @@ Partial Public Class frmConfig
                     msNonQueryScheduleAction("ADD",
                                              CurrentNetwork.Name,
                                              m_SelectedNode.Tag.CFLinkID,
-                                             SCHEDULER_TYPE.SCH_MACRO_TYPE,
+                                             SCHEDULER_TYPE.MACRO,
                                              v_Schmacro.name,
                                              v_ID,
                                              v_IDX,
@@ -327,7 +327,7 @@ Partial Public Class frmConfig
                     msNonQueryScheduleAction("ADD",
                                              CurrentNetwork.Name,
                                              m_SelectedNode.Tag.CFLinkID,
-                                             SCHEDULER_TYPE.HOLIDAY_MACRO_TYPE,
+                                             SCHEDULER_TYPE.HOLIDAY,
                                              v_SchHolidayMacro.name,
                                              v_ID,
                                              v_IDX,

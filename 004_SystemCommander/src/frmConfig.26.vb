@@ -87,11 +87,11 @@ Partial Public Class frmConfig
         Dim drscheds() As DataRow = m_DSSchedules.Tables("Schedule").Select(ParentNode)
         For i = 0 To drscheds.Length - 1
             Dim sched As Scheduler
-            ' Any action type other than FULL_MACRO is sent as FULL_COMMAND.
-            If drscheds(i)(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.FULL_MACRO Then
-                sched = New Scheduler(drscheds(i)(SchProps.SchProps.NAME), ACTION_TYPE.FULL_MACRO, drscheds(i)(SchProps.SchProps.ACTION_DATA))
+            ' Any action type other than MACRO is sent as DIRECT_CMD.
+            If drscheds(i)(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.MACRO Then
+                sched = New Scheduler(drscheds(i)(SchProps.SchProps.NAME), ACTION_TYPE.MACRO, drscheds(i)(SchProps.SchProps.ACTION_DATA))
             Else
-                sched = New Scheduler(drscheds(i)(SchProps.SchProps.NAME), ACTION_TYPE.FULL_COMMAND, drscheds(i)(SchProps.SchProps.ACTION_DATA))
+                sched = New Scheduler(drscheds(i)(SchProps.SchProps.NAME), ACTION_TYPE.DIRECT_CMD, drscheds(i)(SchProps.SchProps.ACTION_DATA))
             End If
 
             ' The placeholder end date "00/00/0000" is swapped for today's date as dd/MM/yyyy, so
@@ -104,29 +104,29 @@ Partial Public Class frmConfig
             ' A SCH_TYPE outside these cases gets no settings at all, but it is still added to the
             ' collection below.
             Select Case drscheds(i)(SchProps.SchProps.SCH_TYPE)
-                Case SCHEDULER_TYPE.SCH_TYPE_ONCE_ONLY
-                    sched.SetCommonSettings(SCHEDULER_TYPE.SCH_TYPE_ONCE_ONLY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
-                Case SCHEDULER_TYPE.SCH_TYPE_DAILY
-                    sched.SetCommonSettings(SCHEDULER_TYPE.SCH_TYPE_DAILY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
+                Case SCHEDULER_TYPE.ONCE
+                    sched.SetCommonSettings(SCHEDULER_TYPE.ONCE, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
+                Case SCHEDULER_TYPE.DAILY
+                    sched.SetCommonSettings(SCHEDULER_TYPE.DAILY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
                     sched.SetDailySettings(drscheds(i)(SchProps.SchProps.DAILY_INTERVAL))
-                Case SCHEDULER_TYPE.SCH_TYPE_WEEKLY
-                    sched.SetCommonSettings(SCHEDULER_TYPE.SCH_TYPE_WEEKLY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
+                Case SCHEDULER_TYPE.WEEKLY
+                    sched.SetCommonSettings(SCHEDULER_TYPE.WEEKLY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
                     sched.SetWeeklySettings(drscheds(i)(SchProps.SchProps.WEEKLY_INTERVAL), drscheds(i)(SchProps.SchProps.WEEKLY_DAYS))
                 ' Both monthly kinds start out as MONTHLY, and the row's own fields then pick the
                 ' kind. A nonzero by-day value wins. The relative form needs both the days and the
                 ' nth value to be nonzero. If neither holds, the schedule is sent as MONTHLY with
                 ' no monthly settings.
-                Case SCHEDULER_TYPE.SCH_TYPE_MONTHLY, SCHEDULER_TYPE.SCH_TYPE_MONTHLY_RELATIVE
-                    sched.SetCommonSettings(SCHEDULER_TYPE.SCH_TYPE_MONTHLY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
+                Case SCHEDULER_TYPE.MONTHLY_BY_DAY, SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
+                    sched.SetCommonSettings(SCHEDULER_TYPE.MONTHLY_BY_DAY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
                     If CBool(drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_DAYS)) Then
-                        sched.COMMON_SCH_Type = SCHEDULER_TYPE.SCH_TYPE_MONTHLY
+                        sched.COMMON_SCH_Type = SCHEDULER_TYPE.MONTHLY_BY_DAY
                         sched.SetMonthlySettings_ByDay(drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_DAYS), drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_MONTHS))
                     ElseIf CBool(drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_OF_WEEK_DAYS)) And CBool(drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_OF_WEEK_NTH)) Then
-                        sched.COMMON_SCH_Type = SCHEDULER_TYPE.SCH_TYPE_MONTHLY_RELATIVE
+                        sched.COMMON_SCH_Type = SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
                         sched.SetMonthlySettings_ByDayOfWeek(drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_OF_WEEK_DAYS), drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_OF_WEEK_MONTHS), drscheds(i)(SchProps.SchProps.MONTHLY_BY_DAY_OF_WEEK_NTH))
                     End If
-                Case SCHEDULER_TYPE.SCH_TYPE_HOLIDAY
-                    sched.SetCommonSettings(SCHEDULER_TYPE.SCH_TYPE_HOLIDAY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
+                Case SCHEDULER_TYPE.HOLIDAY
+                    sched.SetCommonSettings(SCHEDULER_TYPE.HOLIDAY, drscheds(i)(SchProps.SchProps.ENABLED), drscheds(i)(SchProps.SchProps.START_DATE), drscheds(i)(SchProps.SchProps.START_TIME), drscheds(i)(SchProps.SchProps.RECUR_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_INTERVAL), drscheds(i)(SchProps.SchProps.RECUR_LIMIT_ENABLED), drscheds(i)(SchProps.SchProps.RECUR_LIMIT), drscheds(i)(SchProps.SchProps.END_ENABLED), drscheds(i)(SchProps.SchProps.END_DATE), drscheds(i)(SchProps.SchProps.END_TIME))
                     sched.SetHolidaySettings(drscheds(i)(SchProps.SchProps.HOLIDAY_End))
             End Select
 
@@ -169,7 +169,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishSCHSave, AddressOf FinishSCHSaveHandler
 
-        m_SaveThread = New Thread(AddressOf msSCHSavee)
+        m_SaveThread = New Thread(AddressOf SaveSCH)
         m_SaveThread.IsBackground = True
         ' This is a background thread, so closing the application does not wait for it. The device
         ' ID is passed as the thread's start argument.
@@ -205,7 +205,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishSCHQuery, AddressOf FinishSCHQueryHandler
 
-        m_QueryThread = New Thread(AddressOf msSCHQuery)
+        m_QueryThread = New Thread(AddressOf QuerySCH)
         m_QueryThread.IsBackground = True
         ' The device ID is passed to the query thread, as in a save.
         m_QueryThread.Start(m_SelectedNode.Tag.CFLinkID)
@@ -227,8 +227,8 @@ Partial Public Class frmConfig
                        MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 
             ' Local rows are removed in this order: actions first, then macros, then schedules.
-            msNonQueryScheduleAction("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.SCH_TYPE_ONCE_ONLY, "", 0, 0, 0, "")
-            msNonQueryScheduleMacro("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.SCH_TYPE_ONCE_ONLY, "")
+            msNonQueryScheduleAction("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.ONCE, "", 0, 0, 0, "")
+            msNonQueryScheduleMacro("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.ONCE, "")
             msNonQuerySchedule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", "", Nothing, Nothing)
 
             dgvSCH.Rows.Clear()

@@ -88,7 +88,7 @@ Partial Public Class frmConfig
             If rows(cnt)(SchProps.ACTION_TYPE) = ACTION_TYPE.Macro Then
                 m_Scheduler = New Scheduler(rows(cnt)(SchProps.NAME), ACTION_TYPE.Macro, rows(cnt)(SchProps.ACTION_DATA))
             Else
-                m_Scheduler = New Scheduler(rows(cnt)(SchProps.NAME), ACTION_TYPE.String, rows(cnt)(SchProps.ACTION_DATA))
+                m_Scheduler = New Scheduler(rows(cnt)(SchProps.NAME), ACTION_TYPE.DIRECT_CMD, rows(cnt)(SchProps.ACTION_DATA))
             End If
 
             ' Select returns the table's own rows, so this replacement also changes the stored row
@@ -99,24 +99,24 @@ Partial Public Class frmConfig
             End If
 
             Select Case rows(cnt)(SchProps.SCH_TYPE)
-                Case SCHEDULER_TYPE.OneTime
-                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.OneTime, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
+                Case SCHEDULER_TYPE.ONCE
+                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.ONCE, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
                 Case SCHEDULER_TYPE.Daily
                     m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.Daily, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
                     m_Scheduler.SetDailySettings(rows(cnt)(SchProps.DAILY_INTERVAL))
-                Case SCHEDULER_TYPE.WeeklyByDay
-                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.WeeklyByDay, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
+                Case SCHEDULER_TYPE.WEEKLY
+                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.WEEKLY, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
                     m_Scheduler.SetWeeklySettings(rows(cnt)(SchProps.WEEKLY_INTERVAL), rows(cnt)(SchProps.WEEKLY_DAYS))
                 ' Both monthly kinds start as MonthlyByDay, and the type is then set from
                 ' whichever fields are nonzero. If neither set qualifies, the schedule stays
                 ' MonthlyByDay with no monthly settings applied.
-                Case SCHEDULER_TYPE.MonthlyByDay, SCHEDULER_TYPE.MonthlyByDayofWeek
-                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.MonthlyByDay, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
+                Case SCHEDULER_TYPE.MONTHLY_BY_DAY, SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
+                    m_Scheduler.SetCommonSettings(SCHEDULER_TYPE.MONTHLY_BY_DAY, rows(cnt)(SchProps.ENABLED), rows(cnt)(SchProps.START_DATE), rows(cnt)(SchProps.START_TIME), rows(cnt)(SchProps.RECUR_ENABLED), rows(cnt)(SchProps.RECUR_INTERVAL), rows(cnt)(SchProps.RECUR_LIMIT_ENABLED), rows(cnt)(SchProps.RECUR_LIMIT), rows(cnt)(SchProps.END_ENABLED), rows(cnt)(SchProps.END_DATE), rows(cnt)(SchProps.END_TIME))
                     If CBool(rows(cnt)(SchProps.MONTHLY_BY_DAY_DAYS)) Then
-                        m_Scheduler.COMMON_SCH_Type = SCHEDULER_TYPE.MonthlyByDay
+                        m_Scheduler.COMMON_SCH_Type = SCHEDULER_TYPE.MONTHLY_BY_DAY
                         m_Scheduler.SetMonthlySettings_ByDay(rows(cnt)(SchProps.MONTHLY_BY_DAY_DAYS), rows(cnt)(SchProps.MONTHLY_BY_DAY_MONTHS))
                     ElseIf CBool(rows(cnt)(SchProps.MONTHLY_BY_DAY_OF_WEEK_DAYS)) And CBool(rows(cnt)(SchProps.MONTHLY_BY_DAY_OF_WEEK_NTH)) Then
-                        m_Scheduler.COMMON_SCH_Type = SCHEDULER_TYPE.MonthlyByDayofWeek
+                        m_Scheduler.COMMON_SCH_Type = SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK
                         m_Scheduler.SetMonthlySettings_ByDayOfWeek(rows(cnt)(SchProps.MONTHLY_BY_DAY_OF_WEEK_DAYS), rows(cnt)(SchProps.MONTHLY_BY_DAY_OF_WEEK_MONTHS), rows(cnt)(SchProps.MONTHLY_BY_DAY_OF_WEEK_NTH))
                     End If
                 Case SCHEDULER_TYPE.Holiday

@@ -35,7 +35,7 @@ Partial Public Class frmConfig
             dgvSCH.SelectedRows(0).Cells("colScheduleType").Value = objfrmSchedule.cboScheduleType.Text
             If objfrmSchedule.radActionTypeDirect.Checked Then
                 ' The grid shows the action type by its display name, not the enum value.
-                dgvSCH.SelectedRows(0).Cells("colActionType").Value = CommonCode.mfGetName("ACTIONTYPE", QuameDex.SchProcessor.ACTION_TYPE.DIRECT)
+                dgvSCH.SelectedRows(0).Cells("colActionType").Value = CommonCode.mfGetName("ACTIONTYPE", QuameDex.SchProcessor.ACTION_TYPE.DIRECT_CMD)
             Else
                 dgvSCH.SelectedRows(0).Cells("colActionType").Value = CommonCode.mfGetName("ACTIONTYPE", QuameDex.SchProcessor.ACTION_TYPE.MACRO)
             End If
@@ -205,11 +205,11 @@ Partial Public Class frmConfig
         Select Case sender.name
             Case "treeSchMacro"
                 l_TreeView = treeSchMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.SCHEDULER_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.MACRO
 
             Case "treeHolMacro"
                 l_TreeView = treeHolMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY
         End Select
 
         ' Label is Nothing when the edit is cancelled; nothing is checked or saved then.
@@ -351,11 +351,11 @@ Partial Public Class frmConfig
         Select Case sender.name
             Case "mnuDuplicateSchMacro"
                 l_TreeView = treeSchMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.SCHEDULER_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.MACRO
 
             Case "mnuDuplicateHolMacro"
                 l_TreeView = treeHolMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY
         End Select
 
         Dim objfrmMacroDuplicate As New frmMacroDuplicate
@@ -426,7 +426,7 @@ Partial Public Class frmConfig
                         l_SchActionNode.Name = l_drTarget("ActionID")
                         ' Holiday and regular actions use different text layouts in the tree.
                         Select Case l_ScheduleType
-                            Case SchProcessor.SCHEDULER_TYPE.HOLIDAY_MACRO
+                            Case SchProcessor.SCHEDULER_TYPE.HOLIDAY
                                 l_SchActionNode.Text = mfFormatHolActionNode(l_drTarget("DelayRepeats"), l_drTarget("Command"))
                             Case Else
                                 l_SchActionNode.Text = mfFormatActionNode(l_drTarget("DelayRepeats"), l_drTarget("Command"))
@@ -452,11 +452,11 @@ Partial Public Class frmConfig
         Select Case sender.name
             Case "mnuRemoveSchMacro"
                 l_TreeView = treeSchMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.SCHEDULER_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.MACRO
 
             Case "mnuRemoveHolMacro"
                 l_TreeView = treeHolMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY
         End Select
 
 
@@ -495,11 +495,11 @@ Partial Public Class frmConfig
         Select Case sender.name
             Case "mnuClearSchAction"
                 l_TreeView = treeSchMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.SCHEDULER_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.MACRO
 
             Case "mnuClearHolAction"
                 l_TreeView = treeHolMacro
-                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY_MACRO
+                l_ScheduleType = SchProcessor.SCHEDULER_TYPE.HOLIDAY
         End Select
 
         ' Only the actions are cleared; the macro node and its row stay, now with no actions.

@@ -103,7 +103,7 @@ Partial Public Class frmConfig
                                  ByVal v_NetworkName As String, _
                                  ByVal v_CFLinkID As String, _
                                  Optional ByVal v_RuleName As String = "", _
-                                 Optional ByVal v_PortNum As IxdeNex.IRPORT_NO = IxdeNex.IRPORT_NO.ON_BOARD, _
+                                 Optional ByVal v_PortNum As IxdeNex.IRPORT_NO = IxdeNex.IRPORT_NO.PORT01, _
                                  Optional ByVal v_IRCode As String = "", _
                                  Optional ByVal v_ActionType As IxdeNex.ACTION_TYPE = IxdeNex.ACTION_TYPE.MACRO, _
                                  Optional ByVal v_ActionData As String = "")
@@ -396,9 +396,9 @@ Partial Public Class frmConfig
     Private Function GetIRRuleActionTypeString(ByVal action As IxdeNex.ACTION_TYPE) As String
 
         Select Case action
-            Case IxdeNex.ACTION_TYPE.DIRECT_COMMAND
+            Case IxdeNex.ACTION_TYPE.DIRECT_CMD
                 Return ("Direct Command")
-            ' Any value other than DIRECT_COMMAND is shown as "Macro".
+            ' Any value other than DIRECT_CMD is shown as "Macro".
             Case Else
                 Return ("Macro")
         End Select
@@ -412,7 +412,7 @@ Partial Public Class frmConfig
         ' Matching ignores case. Any other text falls through and returns the enum's zero value.
         Select Case action.ToLower
             Case "direct command"
-                Return IxdeNex.ACTION_TYPE.DIRECT_COMMAND
+                Return IxdeNex.ACTION_TYPE.DIRECT_CMD
             Case "macro"
                 Return IxdeNex.ACTION_TYPE.MACRO
         End Select
@@ -422,12 +422,12 @@ Partial Public Class frmConfig
 
     Private Function getIRPortName(ByVal portNum As IxdeNex.IRPORT_NO) As String
         Select Case portNum
-            Case IxdeNex.IRPORT_NO.ON_BOARD
+            Case IxdeNex.IRPORT_NO.PORT01
                 Return ("On-board Receiver")
-            Case IxdeNex.IRPORT_NO.EXT_BOARD
+            Case IxdeNex.IRPORT_NO.PORT02
                 Return ("External Receiver")
-            ' Only ON_BOARD and EXT_BOARD have their own text. Every other port shows, and reads
-            ' back, as ALL.
+            ' Only PORT01 and PORT02 have their own text. Every other port shows, and reads
+            ' back, as PORTZZ.
             Case Else
                 Return ("Any IR Receiver")
         End Select
@@ -439,16 +439,16 @@ Partial Public Class frmConfig
         Select Case portName.ToLower
             Case "on-board receiver"
 
-                Return IxdeNex.IRPORT_NO.ON_BOARD
+                Return IxdeNex.IRPORT_NO.PORT01
 
 
             Case "external receiver"
 
-                Return IxdeNex.IRPORT_NO.EXT_BOARD
+                Return IxdeNex.IRPORT_NO.PORT02
 
             ' Unrecognised text maps to ALL.
             Case Else
-                Return IxdeNex.IRPORT_NO.ALL
+                Return IxdeNex.IRPORT_NO.PORTZZ
         End Select
 
     End Function

@@ -229,7 +229,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishIRRLSSave, AddressOf FinishIRRLSSaveHandler
 
-        m_SaveThread = New Threading.Thread(AddressOf ptsIRRLSSaveOnThread)
+        m_SaveThread = New Threading.Thread(AddressOf SaveIRRLS)
 
         ' A background thread does not keep the process alive if the form closes during a save.
         m_SaveThread.IsBackground = True
@@ -261,7 +261,7 @@ Partial Public Class frmConfig
 
         AddHandler FinishIRRLSQuery, AddressOf FinishIRRLSQueryHandler
 
-        m_QueryThread = New Threading.Thread(AddressOf ptsIRRLSQueryOnThread)
+        m_QueryThread = New Threading.Thread(AddressOf QueryIRRLS)
 
         m_QueryThread.IsBackground = True
         m_QueryThread.Start(m_SelectedNode.Tag.CFLinkID)

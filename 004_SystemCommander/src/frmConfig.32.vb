@@ -107,7 +107,7 @@ Partial Public Class frmConfig
             dgvIRR.SelectedRows(0).Cells("colIRCode").Value = frmIR.txtIRCode.Text
             dgvIRR.SelectedRows(0).Cells("colIRActionType").Value = GetIRRuleActionTypeString(frmIR.m_ActionType)
 
-            If frmIR.m_ActionType = ACTION_TYPE.DIRECT Then
+            If frmIR.m_ActionType = ACTION_TYPE.DIRECT_CMD Then
                 dgvIRR.SelectedRows(0).Cells("colIRActionData").Value = frmIR.txtDirectCommand.Text
             Else
                 dgvIRR.SelectedRows(0).Cells("colIRActionData").Value = frmIR.cboMacro.Text

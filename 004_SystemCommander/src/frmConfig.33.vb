@@ -72,7 +72,7 @@ Partial Public Class frmConfig
         frm.m_PortNum = dgvIRR.SelectedRows(0).Cells("colIRPortNum").Value
         frm.m_IRCode = dgvIRR.SelectedRows(0).Cells("colIRCode").Value
         frm.m_ActionType = GetIRRuleActionTypeFromString(dgvIRR.SelectedRows(0).Cells("colIRActionType").Value)
-        If frm.m_ActionType = IxdeNex.ACTION_TYPE.Direct Then
+        If frm.m_ActionType = IxdeNex.ACTION_TYPE.DIRECT_CMD Then
             frm.m_DirectCommand = dgvIRR.SelectedRows(0).Cells("colIRActionData").Value
             frm.m_MacroName = ""
         Else

@@ -25,14 +25,6 @@ Partial Public Class frmConfig
 
 #End Region
 
-#Region "IRR LS"
-
-
-    Private m_Querying As Boolean,
-            m_QueryDone As Boolean
-
-#End Region
-
 #Region "Context Menus"
 
 #Region "IR Rules"
@@ -177,7 +169,7 @@ Partial Public Class frmConfig
         Dim _ActionID As Integer
         AddHandler _MacroAction.SendToCFLinkRAW, AddressOf SendToCFLinkRAW
 
-        _MacroAction.m_MacroType = ACTION_TYPE.CFIR
+        _MacroAction.m_MacroType = SCHEDULER_TYPE.CFIR
         _MacroAction.m_Option = "ADD"
         _MacroAction.m_MacroName = treeIRMacros.SelectedNode.Text
         _MacroAction.CurrentNetwork = CurrentNetwork
@@ -206,7 +198,7 @@ Partial Public Class frmConfig
         Dim _MacroAction As New frmMacroAction
         AddHandler _MacroAction.SendToCFLinkRAW, AddressOf SendToCFLinkRAW
 
-        _MacroAction.m_MacroType = ACTION_TYPE.CFIR
+        _MacroAction.m_MacroType = SCHEDULER_TYPE.CFIR
         _MacroAction.m_Option = "UPDATE"
         _MacroAction.m_MacroName = treeIRMacros.SelectedNode.Parent.Text
         _MacroAction.CurrentNetwork = CurrentNetwork

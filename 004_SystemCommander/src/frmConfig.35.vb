@@ -326,17 +326,6 @@ Partial Public Class frmConfig
 
 #Region "Context Help"
 
-    <DllImport("user32.dll")> _
-    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal msg As Int32, ByVal wp As IntPtr, ByVal lp As IntPtr) As IntPtr
-    End Function
-
-    Const WM_SYSCOMMAND As Int32 = &H112
-    ''' <summary>
-    ''' WM_SYSCOMMAND with SC_CONTEXTHELP puts the window into What's This mode. The next click on a
-    ''' control then raises its HelpRequested event instead of its normal action.
-    ''' </summary>
-    Const SC_CONTEXTHELP As Int32 = &HF180
-
 
     Private Sub Help_Click(sender As System.Object, e As System.EventArgs) Handles mnuWhatDoesThisDo.Click
         SendMessage(Me.Handle, WM_SYSCOMMAND, SC_CONTEXTHELP, IntPtr.Zero)

@@ -94,7 +94,6 @@ Partial Public Class frmConfig
 
 #Region "Incoming/Outgoing CFLink handling"
 
-    Delegate Sub IncomingCFLinkDelegate(ByVal Address As String, ByVal CFLinkID As Integer, ByVal Command As String, ByVal Model As String, ByVal CommandName As String, ByVal Data As String)
 
     Public Sub IncomingCFLink(ByVal Address As String, ByVal CFLinkID As Integer, ByVal Command As String, ByVal Model As String, ByVal CommandName As String, ByVal Data As String)
         Dim TextToDisplay As String
@@ -135,7 +134,6 @@ Partial Public Class frmConfig
 
     End Sub
 
-    Delegate Sub OutgoingCFLinkDelegate(ByVal Address As String, ByVal msg As String)
 
     Public Sub OutgoingCFLink(ByVal Address As String, ByVal msg As String)
         Dim TextToDisplay As String
@@ -194,7 +192,6 @@ Partial Public Class frmConfig
 
 #Region "Mesasage Logging"
 
-    Delegate Sub LogDelegate(ByVal text As String, ByVal useCurrentTime As Boolean)
 
     ''' <summary>
     ''' Can be called from any thread; it re-invokes itself on the UI thread.

@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Net.Sockets
 Imports System.Net.NetworkInformation
 

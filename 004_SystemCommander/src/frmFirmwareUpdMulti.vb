@@ -123,7 +123,7 @@ Public Class frmFirmwareUpdMulti
     ''' Returns the first network with that address, or Nothing if none matches.
     ''' </summary>
     Function GetNetwork(ByVal IPAddress As String) As CFLinkNetwork
-        For Each net In Networks
+        For Each net As CFLinkNetwork In Networks
             If net.IPAddress = IPAddress Then
                 Return net
             End If
@@ -132,7 +132,7 @@ Public Class frmFirmwareUpdMulti
     End Function
 
     Function GetNetwork(ByVal CFLinkID As Integer) As CFLinkNetwork
-        For Each net In Networks
+        For Each net As CFLinkNetwork In Networks
             If net.CFLinkID = CFLinkID Then
                 Return net
             End If

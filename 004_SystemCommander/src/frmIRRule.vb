@@ -25,17 +25,17 @@ Public Class frmIRRule
                 txtIRCode.Text = m_IRCode
                 txtDirectCommand.Text = m_DirectCommand
                 cboMacro.Text = m_MacroName
-                ' Any port value other than PORT_01 or PORT_02 is shown as Any Receiver.
+                ' Any port value other than PORT01 or PORT02 is shown as Any Receiver.
                 Select Case m_PortNum
-                    Case IxdeNex.IRPORT_NO.PORT_01
+                    Case IxdeNex.IRPORT_NO.PORT01
                         radPort01.Checked = True
-                    Case IxdeNex.IRPORT_NO.PORT_02
+                    Case IxdeNex.IRPORT_NO.PORT02
                         radPort02.Checked = True
                     Case Else
                         radPort03.Checked = True
                 End Select
-                ' Any action type other than Direct is shown as a macro action.
-                If m_ActionType = IxdeNex.ACTION_TYPE.Direct Then
+                ' Any action type other than DIRECT_CMD is shown as a macro action.
+                If m_ActionType = IxdeNex.ACTION_TYPE.DIRECT_CMD Then
                     radActionDirect.Checked = True
                 Else
                     radActionMacro.Checked = True
@@ -182,13 +182,13 @@ Public Class frmIRRule
     ''' </summary>
     Private Sub radPort01_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radPort01.CheckedChanged, radPort02.CheckedChanged, radPort03.CheckedChanged
         If radPort01.Checked Then
-            m_PortNum = IxdeNex.IRPORT_NO.PORT_01
+            m_PortNum = IxdeNex.IRPORT_NO.PORT01
         Else
             If radPort02.Checked Then
-                m_PortNum = IxdeNex.IRPORT_NO.PORT_02
+                m_PortNum = IxdeNex.IRPORT_NO.PORT02
             Else
                 If radPort03.Checked Then
-                    m_PortNum = IxdeNex.IRPORT_NO.PORT_ANY
+                    m_PortNum = IxdeNex.IRPORT_NO.PORTZZ
                 End If
             End If
         End If
@@ -206,7 +206,7 @@ Public Class frmIRRule
         Else
             cboMacro.Enabled = False
             txtDirectCommand.Enabled = True
-            m_ActionType = IxdeNex.ACTION_TYPE.Direct
+            m_ActionType = IxdeNex.ACTION_TYPE.DIRECT_CMD
         End If
     End Sub
 End Class

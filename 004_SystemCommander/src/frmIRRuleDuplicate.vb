@@ -136,8 +136,8 @@ Public Class frmIRRuleDuplicate
             Else
                 radPort03.Checked = True
             End If
-            ' Any action type other than DIRECT_COMMAND is shown as Trigger Macro.
-            If m_ActionType = ACTION_TYPE.DIRECT_COMMAND Then
+            ' Any action type other than DIRECT_CMD is shown as Trigger Macro.
+            If m_ActionType = ACTION_TYPE.DIRECT_CMD Then
                 radActionDirect.Checked = True
             Else
                 radActionMacro.Checked = True
@@ -223,7 +223,7 @@ Public Class frmIRRuleDuplicate
                     End If
                     'if copy to same CF Network/Device, only ONE UNIQUE combination of "IRCode" & "ActionData" is allowed !
                     strQuery = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND IRCode = '" _
-                             & txtIRCode.Text.Replace("'", "''") & "' AND ActionType = '" & ACTION_TYPE.TRIGGER_MACRO & "' AND ActionData = '" & cboMacro.Text.Replace("'", "''") & "'"
+                             & txtIRCode.Text.Replace("'", "''") & "' AND ActionType = '" & ACTION_TYPE.MACRO & "' AND ActionData = '" & cboMacro.Text.Replace("'", "''") & "'"
                     dra = m_DSRules.Tables("Rule").Select(strQuery)
                     If dra.Length > 0 Then
                         MessageBox.Show("'Each rule must use a unique combination of IR Code and MacroName !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -246,7 +246,7 @@ Public Class frmIRRuleDuplicate
                         End If
                         'only ONE UNIQUE combination of "IRCode" & "ActionData" is allowed in target CF Network/Device !
                         strQuery = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND IRCode = '" _
-                                 & txtIRCode.Text.Replace("'", "''") & "' AND ActionType = '" & ACTION_TYPE.TRIGGER_MACRO & "' AND ActionData = '" & cboMacro.Text.Replace("'", "''") & "'"
+                                 & txtIRCode.Text.Replace("'", "''") & "' AND ActionType = '" & ACTION_TYPE.MACRO & "' AND ActionData = '" & cboMacro.Text.Replace("'", "''") & "'"
                         dra = m_DSRules.Tables("Rule").Select(strQuery)
                         If dra.Length > 0 Then
                             MessageBox.Show("'Rule in target device already has this combination of IR Code and MacroName !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -59,7 +59,7 @@ Public Class frmMacroDuplicate
         For Each device As DeviceBase In CurrentNetwork.DeviceList
             Select Case m_MacroType
                 ' Custom macros can only be copied to LANBridge devices.
-                Case SCHEDULER_TYPE.Custom
+                Case SCHEDULER_TYPE.MACRO_NETWORK
                     If device.Model = "LANBridge" Then
                         cboCFDevice.Items.Add("[" & Integer2HexString(device.CFLinkID) & "] " & device.Model)
                     End If

@@ -67,12 +67,12 @@ Public Class frmSchedule
             Else
                 lblActionData.Text = "Macro Name:"
                 cboActionData.DropDownStyle = ComboBoxStyle.DropDownList
-                ' Holiday schedules list SendRaw-type macros. All other types list every macro
-                ' that is not SendRaw.
+                ' Holiday schedules list holiday macros. All other types list every macro
+                ' that is not a holiday macro.
                 If cboScheduleType.Text = "Holiday" Then
-                    Call msLoadCombo("MACRO", SCHEDULER_TYPE.SendRaw)
+                    Call msLoadCombo("MACRO", SCHEDULER_TYPE.HOLIDAY)
                 Else
-                    Call msLoadCombo("MACRO", SCHEDULER_TYPE.RunMacro)
+                    Call msLoadCombo("MACRO", SCHEDULER_TYPE.MACRO)
                 End If
             End If
         End If
@@ -114,12 +114,12 @@ Public Class frmSchedule
                 ' If no macro matches, the box stays empty and btnOK rejects the blank selection.
                 cboActionData.Items.Clear()
 
-                If v_MacroType = SCHEDULER_TYPE.SendRaw Then
+                If v_MacroType = SCHEDULER_TYPE.HOLIDAY Then
                     ' Single quotes are doubled so that names can sit inside DataTable.Select
                     ' string literals.
-                    l_Where = "NetworkName = '" & Replace(m_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(m_CFLinkID, "'", "''") & "' AND MacroType = '" & SCHEDULER_TYPE.SendRaw & "'"
+                    l_Where = "NetworkName = '" & Replace(m_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(m_CFLinkID, "'", "''") & "' AND MacroType = '" & SCHEDULER_TYPE.HOLIDAY & "'"
                 Else
-                    l_Where = "NetworkName = '" & Replace(m_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(m_CFLinkID, "'", "''") & "' AND MacroType <> '" & SCHEDULER_TYPE.SendRaw & "'"
+                    l_Where = "NetworkName = '" & Replace(m_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(m_CFLinkID, "'", "''") & "' AND MacroType <> '" & SCHEDULER_TYPE.HOLIDAY & "'"
                 End If
 
 
@@ -145,7 +145,7 @@ Public Class frmSchedule
 
             txtScheduleName.Text = l_row(SchProps.SchProps.NAME)
             cboScheduleType.SelectedValue = mfGetName("SCHEDULETYPECHAR", l_row(SCH_TYPE))
-            If l_row(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.SendRaw Then
+            If l_row(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.DIRECT_CMD Then
                 radActionTypeDirect.Checked = True
             Else
                 radActionTypeMacro.Checked = True
@@ -264,9 +264,9 @@ Public Class frmSchedule
         m_ScheduleRow(SchProps.SchProps.NAME) = txtScheduleName.Text
         m_ScheduleRow(SCH_TYPE) = mfGetName("SCHEDULETYPEINT", cboScheduleType.SelectedValue)
         If radActionTypeDirect.Checked Then
-            m_ScheduleRow(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.SendRaw
+            m_ScheduleRow(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.DIRECT_CMD
         Else
-            m_ScheduleRow(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.RunAutomation
+            m_ScheduleRow(SchProps.SchProps.ACTION_TYPE) = ACTION_TYPE.MACRO
         End If
         m_ScheduleRow(ACTION_DATA) = cboActionData.Text
         ' Day and month are zero-padded into dd/MM/yyyy so that msDisplayRecord can take them from
