@@ -56,6 +56,102 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Ethernet")>  _
+        Public Property ConnectionMode() As String
+            Get
+                Return CType(Me("ConnectionMode"),String)
+            End Get
+            Set
+                Me("ConnectionMode") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("UDP")>  _
+        Public Property EthernetMode() As String
+            Get
+                Return CType(Me("EthernetMode"),String)
+            End Get
+            Set
+                Me("EthernetMode") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("10207")>  _
+        Public Property EthernetPort() As String
+            Get
+                Return CType(Me("EthernetPort"),String)
+            End Get
+            Set
+                Me("EthernetPort") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property AdapterName() As String
+            Get
+                Return CType(Me("AdapterName"),String)
+            End Get
+            Set
+                Me("AdapterName") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property COMPort() As String
+            Get
+                Return CType(Me("COMPort"),String)
+            End Get
+            Set
+                Me("COMPort") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public Property TCPIP() As String
+            Get
+                Return CType(Me("TCPIP"),String)
+            End Get
+            Set
+                Me("TCPIP") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("10207")>  _
+        Public Property TCPPort() As Integer
+            Get
+                Return CType(Me("TCPPort"),Integer)
+            End Get
+            Set
+                Me("TCPPort") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property FirmwareFolder() As String
+            Get
+                Return CType(Me("FirmwareFolder"),String)
+            End Get
+            Set
+                Me("FirmwareFolder") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8417/")>  _
         Public Property FirmwareServer() As String
             Get
@@ -63,6 +159,138 @@ Namespace My
             End Get
             Set
                 Me("FirmwareServer") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property ShowAllLogs() As Boolean
+            Get
+                Return CType(Me("ShowAllLogs"),Boolean)
+            End Get
+            Set
+                Me("ShowAllLogs") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property ProjectName() As String
+            Get
+                Return CType(Me("ProjectName"),String)
+            End Get
+            Set
+                Me("ProjectName") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0, 0")>  _
+        Public Property StartupFormLocation() As Global.System.Drawing.Point
+            Get
+                Return CType(Me("StartupFormLocation"),Global.System.Drawing.Point)
+            End Get
+            Set
+                Me("StartupFormLocation") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1318, 780")>  _
+        Public Property StartupFormSize() As Global.System.Drawing.Size
+            Get
+                Return CType(Me("StartupFormSize"),Global.System.Drawing.Size)
+            End Get
+            Set
+                Me("StartupFormSize") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Normal")>  _
+        Public Property StartupFormState() As Global.System.Windows.Forms.FormWindowState
+            Get
+                Return CType(Me("StartupFormState"),Global.System.Windows.Forms.FormWindowState)
+            End Get
+            Set
+                Me("StartupFormState") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("255.255.255.255")>  _
+        Public Property TestSendIPAddress() As String
+            Get
+                Return CType(Me("TestSendIPAddress"),String)
+            End Get
+            Set
+                Me("TestSendIPAddress") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("FF")>  _
+        Public Property TestSendID() As String
+            Get
+                Return CType(Me("TestSendID"),String)
+            End Get
+            Set
+                Me("TestSendID") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("QCFXWHO")>  _
+        Public Property TestSendCommand() As String
+            Get
+                Return CType(Me("TestSendCommand"),String)
+            End Get
+            Set
+                Me("TestSendCommand") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property TestSendData() As String
+            Get
+                Return CType(Me("TestSendData"),String)
+            End Get
+            Set
+                Me("TestSendData") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("255.255.255.255")>  _
+        Public Property TestCFLinkIPAddress() As String
+            Get
+                Return CType(Me("TestCFLinkIPAddress"),String)
+            End Get
+            Set
+                Me("TestCFLinkIPAddress") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property TestCFLinkCommand() As String
+            Get
+                Return CType(Me("TestCFLinkCommand"),String)
+            End Get
+            Set
+                Me("TestCFLinkCommand") = value
             End Set
         End Property
     End Class
