@@ -102,37 +102,9 @@ Public Class UDPComms
                     Dim m As String = m_SendQueue(0)
                     m_SendQueue.RemoveAt(0)
 
-                    Dim d As New ArrayList
-                    For i As Integer = 0 To m.Length - 1
-                        ' A "\xHH" escape becomes one byte. After "\xF4", escapes are no longer
-                        ' decoded and go out as literal characters until an "Å" character. That
-                        ' character resets the flag and is not sent.
-                        If m.Length > i + 2 AndAlso (m.Chars(i) = "\" And m.Chars(i + 1) = "x") AndAlso GreaterThan255 = False Then
-                            Dim hexval As String = m.Chars(i + 2) & m.Chars(i + 3)
-                            If hexval = "F4" Then
-                                GreaterThan255 = True
-                                d.Add(Byte.Parse(hexval, System.Globalization.NumberStyles.HexNumber))
-                                ' With the loop step this consumes the four escape characters plus
-                                ' the character after them.
-                                i = i + 4
-                            Else
-                                d.Add(Byte.Parse(hexval, System.Globalization.NumberStyles.HexNumber))
-                                ' With the loop step this skips exactly the four characters of
-                                ' "\xHH".
-                                i = i + 3
-                            End If
-                        ElseIf m.Chars(i) = "Å" Then
-                            GreaterThan255 = False
-                        Else
-                            ' Only the first byte from the system default code page is kept.
-                            d.Add(System.Text.Encoding.Default.GetBytes(m.Chars(i))(0))
-                        End If
-                    Next
-
                     ' An empty message gives a zero-length array; Send then returns 0 and Error is
                     ' raised.
-                    Dim f(0 To d.Count - 1) As Byte
-                    d.CopyTo(f)
+                    Dim f() As Byte = CFLinkFrame.EncodeMsg(m, GreaterThan255)
                     Dim ipEndPoint As Net.IPEndPoint
 
                     If IsBroadcast Then
@@ -158,10 +130,7 @@ Public Class UDPComms
 
 
     Private Sub ParseReply()
-        ' The frame is F2, one id byte, F3, command, F4, data, then F5 twice. Lazy groups keep
-        ' several frames in one datagram apart.
-        Dim pattern As String = "\xF2(.)\xF3(.*?)\xF4(.*?)\xF5\xF5"
-        Dim myRegex As New Regex(pattern, RegexOptions.Singleline)
+        Dim myRegex As Regex = CFLinkFrame.FrameRegex
         Do
             Try
                 ' Both halves of a pair must be present before either is taken.
