@@ -424,6 +424,9 @@ Partial Public Class frmConfig
 
     Private Sub frmConfig_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
+        ' Application.Exit below raises FormClosing again (Mono has no guard against that), and a
+        ' close already under way has nothing more to do.
+        If isClosing Then Exit Sub
         ' Cleared again below whenever the close is cancelled.
         isClosing = True
 
@@ -465,7 +468,7 @@ Partial Public Class frmConfig
             My.Settings.StartupFormSize = Me.RestoreBounds.Size
         End If
 
-        Application.Exit()
+        If Not e.Cancel Then Application.Exit()
     End Sub
 
 #End Region
