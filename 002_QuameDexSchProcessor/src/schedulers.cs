@@ -237,11 +237,9 @@ namespace QuameDex.SchProcessor
             {
                 throw new ArgumentException("<COMMON_SCH_Type> must set to MONTHLY_BY_DAY_OF_WEEK to call this function");
             }
-            // This requires 6 characters, while the default string has 5. It is encoded into a
-            // single byte.
-            if (nth.Length != 6)
+            if (nth.Length != 5)
             {
-                throw new ArgumentException("<nth> must be 6 bytes");
+                throw new ArgumentException("<nth> must be 5 bytes");
             }
             if (days.Length != 7)
             {
@@ -570,7 +568,7 @@ namespace QuameDex.SchProcessor
                         Array.Reverse(reversed);
                         this.MONTHLY_BY_DAY_OF_WEEK_Months = new string(reversed);
 
-                        this.MONTHLY_BY_DAY_OF_WEEK_Nth = Convert.ToString(bytes[32], 2).PadLeft(6, '0');
+                        this.MONTHLY_BY_DAY_OF_WEEK_Nth = Convert.ToString(bytes[32], 2).PadLeft(5, '0');
                         reversed = this.MONTHLY_BY_DAY_OF_WEEK_Nth.ToCharArray();
                         Array.Reverse(reversed);
                         this.MONTHLY_BY_DAY_OF_WEEK_Nth = new string(reversed);

@@ -158,8 +158,8 @@ Partial Public Class frmConfig
                         fileText = String.Join(vbCrLf, linesArray, 0, linesArray.Length - 2)
                     End If
 
-                    'Remove any newline characters
-                    fileText = fileText.Replace(vbCrLf, "")
+                    'Remove any newline characters (WriteAllLines ends lines with LF alone under Mono)
+                    fileText = fileText.Replace(vbCrLf, "").Replace(vbLf, "")
                     ' m_Rules is replaced before the display call, which fills the grid and tree
                     ' from it.
                     m_Rules = m_RuleProcessor.fromBytes(fileText)

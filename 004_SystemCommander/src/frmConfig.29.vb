@@ -178,7 +178,7 @@ Partial Public Class frmConfig
             Else
                 delay = My_Array(0).Replace("Delay:", "").Trim
             End If
-            actionData = My_Array(1).Trim
+            actionData = My_Array(1).Replace("Command:", "").Trim
 
             msNonQueryScheduleAction("ADD", CFNetworkDup, CFDeviceIDDup, MacroType, MacroNameDup,
                                     ID, nodeCount, delay, actionData)

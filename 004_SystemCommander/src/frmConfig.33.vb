@@ -69,7 +69,7 @@ Partial Public Class frmConfig
         frm.m_CFLinkID = m_SelectedNode.Tag.CFLinkID
         frm.m_CFDevice = "[" & CommonCode.Integer2HexString(m_SelectedNode.Tag.CFLinkID) & "] " & m_SelectedNode.Tag.Model
         frm.m_RuleName = dgvIRR.SelectedRows(0).Cells("colIRRuleName").Value
-        frm.m_PortNum = dgvIRR.SelectedRows(0).Cells("colIRPortNum").Value
+        frm.m_PortNum = CInt(getIRPortNum(dgvIRR.SelectedRows(0).Cells("colIRPortNum").Value)).ToString("00")
         frm.m_IRCode = dgvIRR.SelectedRows(0).Cells("colIRCode").Value
         frm.m_ActionType = GetIRRuleActionTypeFromString(dgvIRR.SelectedRows(0).Cells("colIRActionType").Value)
         If frm.m_ActionType = IxdeNex.ACTION_TYPE.DIRECT_CMD Then

@@ -264,7 +264,7 @@ Partial Public Class frmConfig
             ' The string is converted implicitly to Integer: "Delay: 500" gives 500. Text that is
             ' not numeric throws InvalidCastException.
             _DuplicateDelay = _Duplicateaction(0).Replace("Delay:", "").Trim
-            _DuplicateCommand = _Duplicateaction(1).Trim
+            _DuplicateCommand = _Duplicateaction(1).Replace("Command:", "").Trim
 
             'Cfx
             msNonQueryIRAction("ADD", _DuplicateNetworkName, _DuplicateDeviceID, _DuplicateMacroName, _DuplicateActionID,

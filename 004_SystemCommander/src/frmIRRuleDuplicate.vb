@@ -290,9 +290,11 @@ Public Class frmIRRuleDuplicate
         If radActionMacro.Checked Then
             cboMacro.Enabled = True
             txtDirectCommand.Enabled = False
+            m_ActionType = ACTION_TYPE.MACRO
         Else
             cboMacro.Enabled = False
             txtDirectCommand.Enabled = True
+            m_ActionType = ACTION_TYPE.DIRECT_CMD
         End If
     End Sub
 

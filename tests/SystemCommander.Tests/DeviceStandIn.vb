@@ -34,6 +34,7 @@ Public Class DeviceStandIn
         SystemCommander.My.Settings.ConnectionMode = "Ethernet"
         SystemCommander.My.Settings.EthernetMode = "UDP"
         SystemCommander.My.Settings.AdapterName = Link
+        SystemCommander.My.Settings.EthernetPort = "10207"
         SystemCommander.My.Settings.TCPIP = Bridge
         SystemCommander.My.Settings.TCPPort = 10207
     End Sub

@@ -28,6 +28,7 @@ Public Class StartupTests
         Assert.Contains(CommonCode.DeviceLibrary.Products, Function(p) p.Model = "LANBridge")
         Assert.NotEmpty(CommonCode.ErrorDS.Tables(0).Select("ErrorCode = '001'"))
 
+        ProgramWindow.FirmwareChecked(main)
         main.Invoke(Sub() main.Close())
         Assert.True(app.Join(10000), "the program did not end when its main window closed")
     End Sub
