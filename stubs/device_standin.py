@@ -8,7 +8,8 @@ Each takes UDP on --port at its address (a broadcast reaches both) and TCP on th
 also on a pseudo-terminal linked as --serial-link. Replies are "R" + module + command, errors "R...ERR" with
 "code:detail" (001 unknown command, 002 bad data, 004 no such module or port). What the program writes (IDs,
 settings, slots, ports, targets, rule/IR/schedule images) is kept in memory and read back from there.
---share-id gives the SW16 the IR Blaster's ID, for the device conflict dialog.
+--share-id gives the SW16 the IR Blaster's ID, for the device conflict dialog; --no-app ID leaves that device without
+its application firmware (it answers "model:App_Err" until a firmware upload), for the fixed-mode update.
 Start it with stubs/device_standin.sh, which gives it a network namespace of its own (see README).
 """
 import argparse, datetime, os, re, selectors, signal, socket, sys, threading, tty
@@ -78,13 +79,15 @@ class Device:
         self.bkl = {"P%02d" % i: "X:0" for i in range(1, 5)}
         self.switches = {"P%02d" % i: "0" for i in range(1, 17)}
         self.mem = {"RL": [], "RR": [], "SC": [], "IR": []}
-        self.cursor, self.done, self.send = {}, None, None
+        self.cursor, self.done, self.send, self.image, self.no_app = {}, None, None, [], False
 
     def handle(self, cmd, data, addressed, send):
         prefix, mod, name = cmd[:1], cmd[1:4], cmd[4:]
         if prefix not in ("Q", "C", "T") or (mod not in self.accepts and not addressed):
             return
         self.send = send
+        if self.no_app and name != "LDR":
+            return self.reply(mod, "LDR", ":".join([self.model, "App_Err"] + ([self.app, self.ip, self.mac] if self.ip else [])))
         if name in MEMORY and not (name == "IRD" and prefix == "Q"):
             fn = self._mem
         else:
@@ -293,12 +296,23 @@ class Device:
     # firmware loader -------------------------------------------------------------------------------------------
     def _LDR(self, prefix, mod, name, data):
         if data in ("GOBOOT", "PREP"):
+            self.image = []
             return {"GOBOOT": "BOOT_READY", "PREP": "PREP_READY"}[data]
         if self.done:
             self.done.cancel()
+        self.image.append(data)
         # With no record for a second the image is complete: the device restarts and says DONE.
-        self.done = self.later(1.0, lambda: self.reply(mod, "LDR", "DONE"))
+        self.done = self.later(1.0, lambda: self.start_app(mod))
         return "RECORD_READY"
+
+    def start_app(self, mod):
+        """The new application's version is the first x.y.z in its image: in the records as sent, or in the bytes
+        of Intel HEX records (":" count, address, type, data, checksum)."""
+        text = "".join(bytes.fromhex(r[9:-2]).decode("latin-1") if re.fullmatch(r":(?:[0-9A-Fa-f]{2})+", r) else r
+                       for r in self.image)
+        version = re.search(r"\d+\.\d+\.\d+", text)
+        self.app, self.no_app = version.group() if version else self.app, False
+        self.reply(mod, "LDR", "DONE")
 
 
 def frame(cfid, cmd, data):
@@ -329,6 +343,7 @@ def main():
     ap.add_argument("--port", type=int, default=10207, help="UDP and TCP port (default 10207)")
     ap.add_argument("--serial-link", default="COM1", help="symlink made to the bus's pty ('' for none)")
     ap.add_argument("--share-id", action="store_true", help="the SW16 takes the IR Blaster's ID")
+    ap.add_argument("--no-app", type=lambda x: int(x, 16), help="ID (hex) of a device without application firmware")
     args = ap.parse_args()
 
     bus = [Device("LANBridge", "LAN", 0x02, ip=args.bridge),
@@ -343,6 +358,8 @@ def main():
             args.solo: [Device("CFSOLO", "SOL IOX IRX COM", 0x08, ip=args.solo, cards=["S1:CARD-EMPTY", "S2:CARD-EMPTY"],
                                units=[("", "IO", 4), ("", "IR", 6), ("", "COM", 2)])]}
 
+    for d in (d for n in nets.values() for d in n if d.id == args.no_app):
+        d.no_app = True
     signal.signal(signal.SIGINT, signal.default_int_handler)  # also when started in the background
     signal.signal(signal.SIGTERM, lambda *_: sys.exit(0))
     sel = selectors.DefaultSelector()

@@ -69,10 +69,9 @@ Public Class UDPComms
             udpReceive.Abort()
         Catch ex As Exception
         End Try
-        Try
-            udpReceiveParse.Abort()
-        Catch ex As Exception
-        End Try
+        ' The reply parser keeps running: Close also comes from a window that re-targets the link
+        ' while a reply is being handed to the DataReceived handlers, and aborting the parser then
+        ' would drop that reply for the handlers still to come. Init starts it only once.
         Try
             udpSend.Abort()
         Catch ex As Exception
@@ -226,10 +225,12 @@ Public Class UDPComms
             End If
             udp.Client.SetSocketOption(Net.Sockets.SocketOptionLevel.Socket, Net.Sockets.SocketOptionName.ReuseAddress, True)
 
-            udpReceiveParse = New System.Threading.Thread(AddressOf ParseReply)
-            ' Background threads do not keep the process alive after the forms close.
-            udpReceiveParse.IsBackground = True
-            udpReceiveParse.Start()
+            If udpReceiveParse Is Nothing OrElse Not udpReceiveParse.IsAlive Then
+                udpReceiveParse = New System.Threading.Thread(AddressOf ParseReply)
+                ' Background threads do not keep the process alive after the forms close.
+                udpReceiveParse.IsBackground = True
+                udpReceiveParse.Start()
+            End If
 
             udpReceive = New System.Threading.Thread(AddressOf Receive)
             udpReceive.IsBackground = True

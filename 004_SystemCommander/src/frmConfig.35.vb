@@ -474,7 +474,8 @@ Partial Public Class frmConfig
             If frmExport.ShowDialog() = DialogResult.OK Then
                 'Save discovery data
 
-                Dim invalid As String = New String(Path.GetInvalidFileNameChars()) & New String(Path.GetInvalidPathChars())
+                ' A backslash too: under Mono (MONO_IOMAP) it separates folders as on Windows.
+                Dim invalid As String = New String(Path.GetInvalidFileNameChars()) & New String(Path.GetInvalidPathChars()) & "\"
                 ' Strips characters that are invalid in file names or paths; for example,
                 ' "My:Home?" becomes "MyHome". The cleaned name is also saved as the project name.
                 Dim rgx = New Regex(String.Format("[{0}]", Regex.Escape(invalid)))

@@ -54,7 +54,9 @@ Public Class frmFirmware
 
         Dim tree = GitHubAPI.Methods.Tree("master", True)
 
-        If tree Is Nothing OrElse tree.ResponseStatus <> RestSharp.ResponseStatus.Completed Then
+        ' RestSharp counts any HTTP reply as Completed; only an OK one holds the listing (a refused
+        ' query, 403, holds none).
+        If tree Is Nothing OrElse tree.ResponseStatus <> RestSharp.ResponseStatus.Completed OrElse tree.StatusCode <> Net.HttpStatusCode.OK Then
 
             MsgBox("There was an error connecting to the firmware servers." & Environment.NewLine & "Please check your internet connection and try again later.")
 
@@ -158,8 +160,9 @@ Public Class frmFirmware
     Public Sub RefreshTree()
 
         ' The check runs on a worker thread. Invoke runs this on the UI thread and waits until it
-        ' finishes.
-        If Me.InvokeRequired Then
+        ' finishes. A closed dialog has no window handle (Mono's InvokeRequired still says True
+        ' then, where .NET says False), and the tree is filled on this thread.
+        If Me.InvokeRequired AndAlso Me.IsHandleCreated Then
             Dim d As New dlgRefreshTree(AddressOf RefreshTree)
             Me.Invoke(d)
         Else

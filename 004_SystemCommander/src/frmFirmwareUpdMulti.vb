@@ -76,11 +76,10 @@ Public Class frmFirmwareUpdMulti
             RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
         ElseIf My.Settings.EthernetMode = "UDP" Then
             RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
-            ' UDP and TCP are closed here; the serial port is only unsubscribed.
-            CFLinkUDP.Close()
+            ' The link stays open: it is the main window's, which opens this form only while
+            ' online.
         Else
             RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
-            CFLinkTCP.Close()
         End If
         Return True
     End Function
@@ -308,7 +307,9 @@ Public Class frmFirmwareUpdMulti
                             Catch ex As Exception
                             End Try
                             CFLinkUDP.IsBroadcast = True
-                            CFLinkUDP.IPAddress = System.Net.IPAddress.Broadcast.ToString
+                            ' As in frmConfig: the adapter's address, which UDPComms turns into
+                            ' its network's broadcast address.
+                            CFLinkUDP.IPAddress = GetAdapterIPAddress(GetAdapterByName(My.Settings.AdapterName)).ToString
                             CFLinkUDP.Init()
                             CFLinkUDP.SendMsg(msg)
                             RaiseEvent OutgoingCFLink(CFLinkUDP.IPAddress, msg)
@@ -329,7 +330,9 @@ Public Class frmFirmwareUpdMulti
                         End If
 
                     Case "TCP"
-                        'already done when connecting
+                        ' The connection is made when going online.
+                        CFLinkTCP.SendMsg(msg)
+                        RaiseEvent OutgoingCFLink(CFLinkTCP.IPAddress, msg)
                 End Select
         End Select
     End Sub
@@ -603,9 +606,9 @@ Public Class frmFirmwareUpdMulti
                 firmware = GetLatestFirmwareFile(rrow("Model"))
                 If firmware <> "" Then
                     Dim temp() As DataRow = m_FirmwareList.Select("Model = '" & rrow("Model") & "'")
-                    ' The path is the folder root plus the rebuilt name, so the file is opened
-                    ' from the top folder even when it was found in a subfolder.
-                    temp(0)("FirmwareFile") = txtFolder.Text & "\" & firmware
+                    ' The rebuilt name is looked up again in the folder and its subfolders
+                    ' (each model's files lie in a folder of their own), where it was found.
+                    temp(0)("FirmwareFile") = Directory.GetFiles(txtFolder.Text, firmware, SearchOption.AllDirectories)(0)
                     temp(0)("Version") = GetFirmwareVersion(firmware)
                 End If
             Next

@@ -48,7 +48,7 @@ Public Class frmFirmwareUpdSingle
     End Function
 
     ''' <summary>
-    ''' Closes the UDP or TCP link but leaves the serial port open.
+    ''' Leaves the link open: it is the main window's, which opens this form only while online.
     ''' </summary>
     Public Function GoOffline() As Boolean
         If My.Settings.ConnectionMode = "Serial" Then
@@ -56,10 +56,8 @@ Public Class frmFirmwareUpdSingle
         Else
             If My.Settings.EthernetMode = "UDP" Then
                 RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
-                CFLinkUDP.Close()
             Else
                 RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
-                CFLinkTCP.Close()
             End If
         End If
 
@@ -297,7 +295,9 @@ Public Class frmFirmwareUpdSingle
 
                         End Try
                         CFLinkUDP.IsBroadcast = True
-                        CFLinkUDP.IPAddress = IPAddress.Broadcast.ToString
+                        ' As in frmConfig: the adapter's address, which UDPComms turns into its
+                        ' network's broadcast address (255.255.255.255 has no adapter mask).
+                        CFLinkUDP.IPAddress = GetAdapterIPAddress(GetAdapterByName(My.Settings.AdapterName)).ToString
                         CFLinkUDP.Init()
                         CFLinkUDP.SendMsg(msg)
                         RaiseEvent OutgoingCFLink(CFLinkUDP.IPAddress, msg)
@@ -315,6 +315,8 @@ Public Class frmFirmwareUpdSingle
                         RaiseEvent OutgoingCFLink(CFLinkUDP.IPAddress, msg)
                     End If
                 ElseIf My.Settings.EthernetMode = "TCP" Then
+                    CFLinkTCP.SendMsg(msg)
+                    RaiseEvent OutgoingCFLink(CFLinkTCP.IPAddress, msg)
                 End If
 
         End Select
