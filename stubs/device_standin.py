@@ -306,10 +306,10 @@ class Device:
         return "RECORD_READY"
 
     def start_app(self, mod):
-        """The new application's version is the first x.y.z in its image: in the records as sent, or in the bytes
-        of Intel HEX records (":" count, address, type, data, checksum)."""
-        text = "".join(bytes.fromhex(r[9:-2]).decode("latin-1") if re.fullmatch(r":(?:[0-9A-Fa-f]{2})+", r) else r
-                       for r in self.image)
+        """The new application's version is the first x.y.z in its image: in the records as sent (a line each), or
+        in the bytes of Intel HEX records (":" count, address, type, data, checksum), which run on."""
+        text = "".join(bytes.fromhex(r[9:-2]).decode("latin-1") if re.fullmatch(r":(?:[0-9A-Fa-f]{2})+", r)
+                       else r + "\n" for r in self.image)
         version = re.search(r"\d+\.\d+\.\d+", text)
         self.app, self.no_app = version.group() if version else self.app, False
         self.reply(mod, "LDR", "DONE")

@@ -65,17 +65,9 @@ Public Class UDPComms
             udp.Close()
         Catch ex As Exception
         End Try
-        Try
-            udpReceive.Abort()
-        Catch ex As Exception
-        End Try
         ' The reply parser keeps running: Close also comes from a window that re-targets the link
         ' while a reply is being handed to the DataReceived handlers, and aborting the parser then
         ' would drop that reply for the handlers still to come. Init starts it only once.
-        Try
-            udpSend.Abort()
-        Catch ex As Exception
-        End Try
         RaiseEvent Listening(False, Me.Port)
     End Sub
 
@@ -91,11 +83,12 @@ Public Class UDPComms
     Private Sub Send()
         ' Declared outside the loop, so the flag carries over to the next queued message.
         Dim GreaterThan255 As Boolean = False
+        Dim client = udp
         Do
             ' A ThreadAbortException from Close is caught without logging. The runtime rethrows it
             ' at the end of the Catch, which ends the thread.
             Try
-                If udp Is Nothing Then Exit Do
+                If client Is Nothing OrElse client.Client Is Nothing Then Exit Do
 
                 If m_SendQueue.Count > 0 Then
                     Dim m As String = m_SendQueue(0)
@@ -111,7 +104,7 @@ Public Class UDPComms
                     Else
                         ipEndPoint = New Net.IPEndPoint(System.Net.IPAddress.Parse(Me.IPAddress), Me.Port)
                     End If
-                    Dim bytesSent As Integer = udp.Send(f, f.Length, ipEndPoint)
+                    Dim bytesSent As Integer = client.Send(f, f.Length, ipEndPoint)
                     If bytesSent > 0 Then
                         RaiseEvent DataSent(Me.IPAddress, Me.Port, m)
                     Else
@@ -178,13 +171,14 @@ Public Class UDPComms
 
     Private Sub Receive()
         Dim ipEndPoint As Net.IPEndPoint = New Net.IPEndPoint(Net.IPAddress.Any, 0)
+        Dim client = udp
         Do
-            If udp Is Nothing Then Exit Do
-            If udp.Client Is Nothing Then Exit Do
+            If client Is Nothing Then Exit Do
+            If client.Client Is Nothing Then Exit Do
             Try
                 ' This blocks until a datagram arrives. Socket and disposal errors are ignored,
                 ' and the loop re-checks udp.
-                Dim b() As Byte = udp.Receive(ipEndPoint)
+                Dim b() As Byte = client.Receive(ipEndPoint)
                 m_ReceiveQueue.Add(b)
                 m_ReceiveQueue.Add(ipEndPoint)
             Catch ex As Threading.ThreadAbortException

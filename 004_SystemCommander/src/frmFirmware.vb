@@ -166,6 +166,9 @@ Public Class frmFirmware
             Dim d As New dlgRefreshTree(AddressOf RefreshTree)
             Me.Invoke(d)
         Else
+            ' Under Mono, expanding a node of a tree that is not updating scrolls its window, which
+            ' makes the window on this thread and waits there for X events that never come.
+            treeFirmware.BeginUpdate()
             treeFirmware.Nodes.Clear()
             treeFirmware.Enabled = True
             btnCheck.Enabled = True
@@ -283,6 +286,7 @@ Public Class frmFirmware
                     End If
                 Next
             End If
+            treeFirmware.EndUpdate()
         End If
     End Sub
 
