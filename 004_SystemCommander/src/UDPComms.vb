@@ -59,8 +59,9 @@ Public Class UDPComms
     End Sub
 
     Public Sub Close()
-        ' Each step has its own Try, so a missing socket or thread (for example when Init never
-        ' ran) does not stop the rest. The socket closes first so a blocked Receive returns.
+        ' A missing socket (for example when Init never ran) is ignored. The send and receive
+        ' threads end by themselves once their socket is closed (a blocked Receive returns); they
+        ' are not aborted, as Mono can crash aborting a thread blocked in Receive.
         Try
             udp.Close()
         Catch ex As Exception
@@ -85,8 +86,7 @@ Public Class UDPComms
         Dim GreaterThan255 As Boolean = False
         Dim client = udp
         Do
-            ' A ThreadAbortException from Close is caught without logging. The runtime rethrows it
-            ' at the end of the Catch, which ends the thread.
+            ' The loop ends once Close has closed the socket it was started with.
             Try
                 If client Is Nothing OrElse client.Client Is Nothing Then Exit Do
 
@@ -177,7 +177,7 @@ Public Class UDPComms
             If client.Client Is Nothing Then Exit Do
             Try
                 ' This blocks until a datagram arrives. Socket and disposal errors are ignored,
-                ' and the loop re-checks udp.
+                ' and the loop re-checks its socket.
                 Dim b() As Byte = client.Receive(ipEndPoint)
                 m_ReceiveQueue.Add(b)
                 m_ReceiveQueue.Add(ipEndPoint)
