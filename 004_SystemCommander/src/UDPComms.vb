@@ -59,24 +59,16 @@ Public Class UDPComms
     End Sub
 
     Public Sub Close()
-        ' Each step has its own Try, so a missing socket or thread (for example when Init never
-        ' ran) does not stop the rest. The socket closes first so a blocked Receive returns.
+        ' A missing socket (for example when Init never ran) is ignored. The send and receive
+        ' threads end by themselves once their socket is closed (a blocked Receive returns); they
+        ' are not aborted, as Mono can crash aborting a thread blocked in Receive.
         Try
             udp.Close()
         Catch ex As Exception
         End Try
-        Try
-            udpReceive.Abort()
-        Catch ex As Exception
-        End Try
-        Try
-            udpReceiveParse.Abort()
-        Catch ex As Exception
-        End Try
-        Try
-            udpSend.Abort()
-        Catch ex As Exception
-        End Try
+        ' The reply parser keeps running: Close also comes from a window that re-targets the link
+        ' while a reply is being handed to the DataReceived handlers, and aborting the parser then
+        ' would drop that reply for the handlers still to come. Init starts it only once.
         RaiseEvent Listening(False, Me.Port)
     End Sub
 
@@ -92,11 +84,11 @@ Public Class UDPComms
     Private Sub Send()
         ' Declared outside the loop, so the flag carries over to the next queued message.
         Dim GreaterThan255 As Boolean = False
+        Dim client = udp
         Do
-            ' A ThreadAbortException from Close is caught without logging. The runtime rethrows it
-            ' at the end of the Catch, which ends the thread.
+            ' The loop ends once Close has closed the socket it was started with.
             Try
-                If udp Is Nothing Then Exit Do
+                If client Is Nothing OrElse client.Client Is Nothing Then Exit Do
 
                 If m_SendQueue.Count > 0 Then
                     Dim m As String = m_SendQueue(0)
@@ -112,7 +104,7 @@ Public Class UDPComms
                     Else
                         ipEndPoint = New Net.IPEndPoint(System.Net.IPAddress.Parse(Me.IPAddress), Me.Port)
                     End If
-                    Dim bytesSent As Integer = udp.Send(f, f.Length, ipEndPoint)
+                    Dim bytesSent As Integer = client.Send(f, f.Length, ipEndPoint)
                     If bytesSent > 0 Then
                         RaiseEvent DataSent(Me.IPAddress, Me.Port, m)
                     Else
@@ -179,13 +171,14 @@ Public Class UDPComms
 
     Private Sub Receive()
         Dim ipEndPoint As Net.IPEndPoint = New Net.IPEndPoint(Net.IPAddress.Any, 0)
+        Dim client = udp
         Do
-            If udp Is Nothing Then Exit Do
-            If udp.Client Is Nothing Then Exit Do
+            If client Is Nothing Then Exit Do
+            If client.Client Is Nothing Then Exit Do
             Try
                 ' This blocks until a datagram arrives. Socket and disposal errors are ignored,
-                ' and the loop re-checks udp.
-                Dim b() As Byte = udp.Receive(ipEndPoint)
+                ' and the loop re-checks its socket.
+                Dim b() As Byte = client.Receive(ipEndPoint)
                 m_ReceiveQueue.Add(b)
                 m_ReceiveQueue.Add(ipEndPoint)
             Catch ex As Threading.ThreadAbortException
@@ -226,10 +219,12 @@ Public Class UDPComms
             End If
             udp.Client.SetSocketOption(Net.Sockets.SocketOptionLevel.Socket, Net.Sockets.SocketOptionName.ReuseAddress, True)
 
-            udpReceiveParse = New System.Threading.Thread(AddressOf ParseReply)
-            ' Background threads do not keep the process alive after the forms close.
-            udpReceiveParse.IsBackground = True
-            udpReceiveParse.Start()
+            If udpReceiveParse Is Nothing OrElse Not udpReceiveParse.IsAlive Then
+                udpReceiveParse = New System.Threading.Thread(AddressOf ParseReply)
+                ' Background threads do not keep the process alive after the forms close.
+                udpReceiveParse.IsBackground = True
+                udpReceiveParse.Start()
+            End If
 
             udpReceive = New System.Threading.Thread(AddressOf Receive)
             udpReceive.IsBackground = True

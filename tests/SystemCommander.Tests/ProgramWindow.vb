@@ -3,59 +3,40 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports SystemCommander
 
-' The program's main window, its UDP port and the device stand-in exist once per test process.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
-''' The program's main window (frmConfig) on a thread of its own, online through the device stand-in
-''' with its devices scanned, and what a user does with it: clicking, filling in the dialogs it
-''' opens (under Mono message boxes and file dialogs are forms too) and waiting for its work.
+''' The program (TheProgram) online through the device stand-in with its devices scanned, and what a user does
+''' with it: clicking, filling in the dialogs it opens (under Mono message boxes and file dialogs are forms too) and
+''' waiting for its work.
 ''' </summary>
 Public Class ProgramWindow
     Implements IDisposable
 
     Public ReadOnly StandIn As New DeviceStandIn()
-    Public Main As frmConfig
-    Private app As Thread
-    ' Windows left open by earlier tests in this process, e.g. their firmware check's message.
+    Public ReadOnly Program As TheProgram
+    Public ReadOnly Main As frmConfig
+    ' Windows left open by earlier tests in this process.
     Private ReadOnly earlier As Form() = Open()
 
     Public Sub New()
-        For Each name In {"library.xml", "ErrorList.XML"}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), IO.Path.Combine(Application.StartupPath, name), True)
-        Next
-        IO.Directory.CreateDirectory(CommonCode.firmwareDataPath)
         Try
-            Start()
+            Program = New TheProgram()
+            Main = Program.Main
+            Later(Sub() Main.btnOnlineState.PerformClick())
+            ' Going online scans: the bridge's network with six devices, the CF Solo's with one.
+            WaitUntil(Function() UI(Function() Main.btnScan.Enabled AndAlso Main.treeDevices.Nodes.Count = 2 AndAlso
+                                               Main.treeDevices.Nodes(0).Nodes.Count = 6), 60)
         Catch
+            If Program IsNot Nothing Then Program.Dispose()
             StandIn.Dispose()
             Throw
         End Try
     End Sub
 
-    Private Sub Start()
-        ' A message box of an earlier window (its firmware check's) would keep this one disabled too.
-        Answered()
-        app = New Thread(Sub() SystemCommander.My.MyApplication.Main(New String() {}))
-        app.SetApartmentState(ApartmentState.STA)
-        app.IsBackground = True
-        app.Start()
-        WaitUntil(Function()
-                      Main = Open().OfType(Of frmConfig)().FirstOrDefault(Function(f) f.Visible)
-                      Return Main IsNot Nothing
-                  End Function)
-        FirmwareChecked(Main)
-        Later(Sub() Main.btnOnlineState.PerformClick())
-        ' Going online scans: the bridge's network with six devices, the CF Solo's with one.
-        WaitUntil(Function() UI(Function() Main.btnScan.Enabled AndAlso Main.treeDevices.Nodes.Count = 2 AndAlso
-                                           Main.treeDevices.Nodes(0).Nodes.Count = 6), 60)
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         UI(AddressOf Main.btnOnlineState.PerformClick)
-        Later(Sub() Main.Close())
-        Press(Message("has not been saved", 5, False), "Yes")
-        app.Join(10000)
+        Dim asked = Task.Run(Sub() Press(Message("has not been saved", 5, False), "Yes"))
+        Program.Dispose()
+        asked.Wait()
         StandIn.Dispose()
     End Sub
 
@@ -106,25 +87,6 @@ Public Class ProgramWindow
                   End Function)
         Return f
     End Function
-
-    ''' <summary>Answers the message boxes open now with OK. While one is open, Mono keeps the program's
-    ''' other windows disabled, and a main window that closes does not end its program.</summary>
-    Public Shared Sub Answered()
-        For Each f In Open().Where(Function(w) w.Visible AndAlso w.GetType().Name = "MessageBoxForm")
-            f.BeginInvoke(Sub() f.DialogResult = DialogResult.OK)
-        Next
-        WaitUntil(Function() Not Open().Any(Function(w) w.Visible AndAlso w.GetType().Name = "MessageBoxForm"), 5)
-    End Sub
-
-    ''' <summary>Waits for the firmware check that main starts at the end of its loading to end. With
-    ''' no firmware server here it says so in a message box, which is answered.</summary>
-    Public Shared Sub FirmwareChecked(ByVal main As frmConfig)
-        Dim firmware = CType(GetType(frmConfig).GetField("FormFirmwareDownloader", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), frmFirmware)
-        WaitUntil(Function()
-                      Answered()
-                      Return firmware.threadChecking IsNot Nothing AndAlso Not firmware.threadChecking.IsAlive
-                  End Function, 60)
-    End Sub
 
     ''' <summary>The open windows; other threads open and close theirs meanwhile.</summary>
     Private Shared Function Open() As Form()
