@@ -23,7 +23,7 @@ Public Class ProgramWindow
             Main = Program.Main
             Later(Sub() Main.btnOnlineState.PerformClick())
             ' Going online scans: the bridge's network with six devices, the CF Solo's with one.
-            WaitUntil(Function() UI(Function() Main.btnScan.Enabled AndAlso Main.treeDevices.Nodes.Count = 2 AndAlso
+            WaitUntil(Function() Program.OnUi(Function() Main.btnScan.Enabled AndAlso Main.treeDevices.Nodes.Count = 2 AndAlso
                                                Main.treeDevices.Nodes(0).Nodes.Count = 6), 60)
         Catch
             If Program IsNot Nothing Then Program.Dispose()
@@ -33,19 +33,11 @@ Public Class ProgramWindow
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        UI(AddressOf Main.btnOnlineState.PerformClick)
+        Program.OnUi(AddressOf Main.btnOnlineState.PerformClick)
         Dim asked = Task.Run(Sub() Press(Message("has not been saved", 5, False), "Yes"))
         Program.Dispose()
         asked.Wait()
         StandIn.Dispose()
-    End Sub
-
-    Public Function UI(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
-    End Function
-
-    Public Sub UI(ByVal a As Action)
-        Main.Invoke(a)
     End Sub
 
     ''' <summary>Runs a on the window's thread without waiting, for what opens a modal dialog.</summary>
@@ -65,17 +57,17 @@ Public Class ProgramWindow
     ''' loads the tab from the device when it shows nothing; waits while idle() is false. The
     ''' tab that the device's tabs open on may load itself first: one load at a time.</summary>
     Public Sub Show(ByVal device As String, ByVal tab As TabPage, ByVal idle As Func(Of Boolean))
-        UI(Sub() Main.treeDevices.SelectedNode = (From n In Main.treeDevices.Nodes(0).Nodes.Cast(Of TreeNode)() Where n.Text = device).Single())
+        Program.OnUi(Sub() Main.treeDevices.SelectedNode = (From n In Main.treeDevices.Nodes(0).Nodes.Cast(Of TreeNode)() Where n.Text = device).Single())
         Thread.Sleep(500)
-        WaitUntil(Function() UI(Function() Field(Of Thread)("m_QueryThread") Is Nothing OrElse Not Field(Of Thread)("m_QueryThread").IsAlive))
-        UI(Sub() Main.tabMain.SelectedTab = tab)
-        WaitUntil(Function() UI(idle))
+        WaitUntil(Function() Program.OnUi(Function() Field(Of Thread)("m_QueryThread") Is Nothing OrElse Not Field(Of Thread)("m_QueryThread").IsAlive))
+        Program.OnUi(Sub() Main.tabMain.SelectedTab = tab)
+        WaitUntil(Function() Program.OnUi(idle))
     End Sub
 
     ''' <summary>Clicks button and waits for the background work it starts to end (idle() true).</summary>
     Public Sub Run(ByVal button As Button, ByVal idle As Func(Of Boolean))
-        UI(Sub() button.PerformClick())
-        WaitUntil(Function() UI(idle), 30)
+        Program.OnUi(Sub() button.PerformClick())
+        WaitUntil(Function() Program.OnUi(idle), 30)
     End Sub
 
     ''' <summary>The open dialog of type T (that match accepts), once it shows.</summary>
@@ -161,13 +153,13 @@ Public Class ProgramWindow
 
     ''' <summary>What a grid shows, a row a line, sorted.</summary>
     Public Function Rows(ByVal grid As DataGridView) As String()
-        Return UI(Function() (From r In grid.Rows.Cast(Of DataGridViewRow)()
+        Return Program.OnUi(Function() (From r In grid.Rows.Cast(Of DataGridViewRow)()
                               Select String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue))).OrderBy(Function(s) s).ToArray())
     End Function
 
     ''' <summary>What a macro tree shows, a macro and its actions in order a line, sorted.</summary>
     Public Function Nodes(ByVal tree As TreeView) As String()
-        Return UI(Function() (From n In tree.Nodes.Cast(Of TreeNode)()
+        Return Program.OnUi(Function() (From n In tree.Nodes.Cast(Of TreeNode)()
                               Select n.Text & ": " & String.Join(" / ", n.Nodes.Cast(Of TreeNode)().Select(Function(a) a.Text))).OrderBy(Function(s) s).ToArray())
     End Function
 

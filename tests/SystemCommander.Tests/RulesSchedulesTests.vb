@@ -21,7 +21,7 @@ Public Class RulesSchedulesTests
         m = window.Main
         IO.Directory.CreateDirectory(files)
         ' Mono's file dialogs open where the last one was left, which may be gone.
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  m.dlgOpenFile.InitialDirectory = files
                  m.dlgSaveDialog.InitialDirectory = files
              End Sub)
@@ -34,7 +34,7 @@ Public Class RulesSchedulesTests
     ''' <summary>Shows device's tab (Show) and clears what it shows with the clear buttons.</summary>
     Private Sub Cleared(ByVal device As String, ByVal tab As TabPage, ByVal refresh As Button, ParamArray ByVal clear() As Button)
         p.Show(device, tab, Function() refresh.Enabled)
-        p.UI(Sub() Array.ForEach(clear, Sub(b) b.PerformClick()))
+        p.Program.OnUi(Sub() Array.ForEach(clear, Sub(b) b.PerformClick()))
     End Sub
 
     ''' <summary>Clicks button (Add Macro) and names the macro in the input box.</summary>
@@ -47,7 +47,7 @@ Public Class RulesSchedulesTests
     Private Sub NewAction(ByVal button As Button, ByVal delay As Integer, ByVal command As String)
         If button IsNot Nothing Then p.Later(AddressOf button.PerformClick)
         Dim f = p.Window(Of frmMacroAction)()
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  f.txtDelayRepeat.Value = delay
                  f.txtCommand.Text = command
              End Sub)
@@ -57,7 +57,7 @@ Public Class RulesSchedulesTests
     Private Sub NewSchedule(ByVal name As String, ByVal kind As Integer, ByVal action As String, Optional ByVal settings As Action(Of frmSchedule) = Nothing)
         p.Later(AddressOf m.btnAddSchedule.PerformClick)
         Dim f = p.Window(Of frmSchedule)()
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  f.txtScheduleName.Text = name
                  f.cboScheduleType.SelectedIndex = kind
                  f.radActionTypeMacro.Checked = Not action.StartsWith("\x")
@@ -102,7 +102,7 @@ Public Class RulesSchedulesTests
         Dim kinds As New Dictionary(Of String, String()) From {
             {"Once Off", {}}, {"Daily", {"D_Interval"}}, {"Weekly", {"W_Interval", "W_Days"}}, {"Holiday", {"H_End"}},
             {"Monthly", {"M_ByDay_Days", "M_ByDay_Months", "M_ByDayofWeek_Nth", "M_ByDayofWeek_Days", "M_ByDayofWeek_Months"}}}
-        Return p.UI(Function() (From r In p.Field(Of DataSet)("m_DSSchedules").Tables("Schedule").Select()
+        Return p.Program.OnUi(Function() (From r In p.Field(Of DataSet)("m_DSSchedules").Tables("Schedule").Select()
                                 Let kind = CStr(CommonCode.mfGetName("SCHEDULETYPE", CStr(r("ScheduleType"))))
                                 Select CStr(r("ScheduleName")) & ": " & String.Join(" ", kinds(kind).Select(Function(c) r(c)))).OrderBy(Function(s) s).ToArray())
     End Function
@@ -117,21 +117,21 @@ Public Class RulesSchedulesTests
         Dim action = p.Window(Of frmMacroAction)()
         p.Later(AddressOf action.btnActionBuilder.PerformClick)
         Dim builder = p.Window(Of frmMacroActionBuilder)()
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  builder.cboDevice.SelectedItem = "[04] MOD4"
                  builder.txtCommand.Text = "TRLYSET"
                  builder.txtData.Text = "M2|P01:1"
              End Sub)
         Close(builder, builder.btnOK)
-        p.UI(Sub() action.txtDelayRepeat.Value = 1000)
+        p.Program.OnUi(Sub() action.txtDelayRepeat.Value = 1000)
         Close(action, action.btnOK)
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  m.treeMacro.SelectedNode = m.treeMacro.Nodes(0).Nodes(1)
                  m.btnActionMoveUp.PerformClick()
              End Sub)
         p.Later(AddressOf m.btnAddRule.PerformClick)
         Dim rule = p.Window(Of frmRule)()
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  rule.txtRuleName.Text = "Button 1"
                  rule.txtSearchString.Text = "RSWXSTA\xF4P01:1"
              End Sub)
@@ -140,13 +140,13 @@ Public Class RulesSchedulesTests
         SavedAndRestored(m.btnRLSSave, m.btnRLSRefresh, m.btnRLSBackup, m.btnRLSRestore, "rules.cfrls", "will clear any rules", Function() Shown(m.dgvRLS, m.treeMacro))
 
         ' The macro test sends the actions in turn, as the device would run them.
-        p.UI(Sub() m.treeMacro.SelectedNode = m.treeMacro.Nodes(0))
+        p.Program.OnUi(Sub() m.treeMacro.SelectedNode = m.treeMacro.Nodes(0))
         p.Later(AddressOf m.mnuTestMacro.PerformClick)
         Dim test = p.Window(Of frmMacroTest)()
-        p.UI(AddressOf test.btnStart.PerformClick)
+        p.Program.OnUi(AddressOf test.btnStart.PerformClick)
         p.Heard("<- 04 TRLYSET M2|P01:1")
         p.Heard("<- 04 TRLYSET M2|P01:0")
-        p.UI(AddressOf test.Close)
+        p.Program.OnUi(AddressOf test.Close)
     End Sub
 
     <Fact>
@@ -155,23 +155,23 @@ Public Class RulesSchedulesTests
         NewMacro(m.btnAddIRMacro, "TV On")
         NewAction(Nothing, 1000, "\xF2\x06\xF3TIRBSND\xF4P01:MEM:TV1:POWER\xF5\xF5")
         ' The action is duplicated into its own macro.
-        p.UI(Sub() m.treeIRMacros.SelectedNode = m.treeIRMacros.Nodes(0).Nodes(0))
+        p.Program.OnUi(Sub() m.treeIRMacros.SelectedNode = m.treeIRMacros.Nodes(0).Nodes(0))
         p.Later(AddressOf m.btnDuplicateIRMacro.PerformClick)
         Dim copy = p.Window(Of frmMacroActionDuplicate)()
         Close(copy, copy.btnOK)
         p.Later(AddressOf m.btnAddIRRule.PerformClick)
         Dim rule = p.Window(Of frmIRRule)()
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  rule.txtRuleName.Text = "Power"
                  rule.txtIRCode.Text = IRCode
              End Sub)
         Close(rule, rule.btnOK)
         ' The duplicate starts from the rule's receiver and action, and takes others.
-        p.UI(Sub() m.dgvIRR.Rows(0).Selected = True)
+        p.Program.OnUi(Sub() m.dgvIRR.Rows(0).Selected = True)
         p.Later(AddressOf m.btnDuplicateIRRule.PerformClick)
         Dim dup = p.Window(Of frmIRRuleDuplicate)()
-        Assert.True(p.UI(Function() dup.radPort01.Checked AndAlso dup.radActionMacro.Checked))
-        p.UI(Sub()
+        Assert.True(p.Program.OnUi(Function() dup.radPort01.Checked AndAlso dup.radActionMacro.Checked))
+        p.Program.OnUi(Sub()
                  dup.txtRuleName.Text = "Power ext"
                  dup.txtIRCode.Text = IRCode.Replace("0108", "0109")
                  dup.radPort02.Checked = True
@@ -187,7 +187,7 @@ Public Class RulesSchedulesTests
     <Fact>
     Public Sub SchedulesOfEachKindGoToTheDeviceComeBackAndRestoreFromABackup()
         p.Show("[02] LANBridge", m.tabSchedule, Function() m.btnSCHRefresh.Enabled)
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  m.btnClearSchedule.PerformClick()
                  m.tabScheduleMacro.SelectedTab = m.TabPage2
                  m.btnClearHolMacroAction.PerformClick()
@@ -196,11 +196,11 @@ Public Class RulesSchedulesTests
              End Sub)
         NewMacro(m.btnAddSchMacro, "Morning")
         NewAction(m.btnAddSchAction, 1000, RelayOn)
-        p.UI(Sub() m.treeSchMacro.SelectedNode = m.treeSchMacro.Nodes(0).Nodes(0))
+        p.Program.OnUi(Sub() m.treeSchMacro.SelectedNode = m.treeSchMacro.Nodes(0).Nodes(0))
         p.Later(AddressOf m.btnDuplicateSchMacroAction.PerformClick)
         Dim copy = p.Window(Of frmMacroActionDuplicate)()
         Close(copy, copy.btnOK)
-        p.UI(Sub() m.tabScheduleMacro.SelectedTab = m.TabPage2)
+        p.Program.OnUi(Sub() m.tabScheduleMacro.SelectedTab = m.TabPage2)
         NewMacro(m.btnAddHolMacro, "Xmas")
         NewAction(m.btnAddHolAction, 3, RelayOff)
         NewSchedule("Once", 0, RelayOn)
@@ -237,8 +237,8 @@ Public Class RulesSchedulesTests
                                    m.treeIRM.SelectedNode = m.treeIRM.Nodes(0)
                                    m.btnIRMRemove.PerformClick()
                                End Sub
-        Do While p.UI(Function() m.treeIRM.Nodes.Count) > 0
-            p.UI(remove)
+        Do While p.Program.OnUi(Function() m.treeIRM.Nodes.Count) > 0
+            p.Program.OnUi(remove)
         Loop
         Dim added = IO.Path.Combine(files, "tv.cfir")
         IO.File.WriteAllText(added, "{""RemoteInfo"": {""DeviceFamily"": ""TV"", ""Manufacturer"": ""Acme"", ""DeviceModel"": ""X100"", ""RemoteModel"": ""RC1"", ""RemoteID"": ""TV1""}," &
@@ -246,7 +246,7 @@ Public Class RulesSchedulesTests
                              "{""ID"": ""VOLUP"", ""HeaderData"": ""0120001000FF00FF"", ""RepeaterData"": ""01090004010900FF00FF"", ""MinRepeats"": 2, ""FreqDivider"": 109}]}")
         p.File(AddressOf m.btnIRMAddFile.PerformClick, added)
         Assert.Equal({"Acme, X100, TV1: POWER / VOLUP"}, p.Nodes(m.treeIRM))
-        p.UI(Sub()
+        p.Program.OnUi(Sub()
                  m.treeIRM.SelectedNode = m.treeIRM.Nodes(0).Nodes(0)
                  m.cboIRMPort.SelectedIndex = 1
                  m.btnIRMSendCmd.PerformClick()
@@ -254,15 +254,15 @@ Public Class RulesSchedulesTests
         p.Heard("<- 06 TIRBSND P02:MEM:TV1:POWER")
 
         p.Run(m.btnIRMSave, idle)
-        p.UI(remove)
+        p.Program.OnUi(remove)
         p.Run(m.btnIRMRefresh, idle)
         Assert.Equal({"Acme, X100, TV1: POWER / VOLUP"}, p.Nodes(m.treeIRM))
 
         ' The file as the device gave it back, saved as a .cfir file, adds the same again.
         Dim saved = IO.Path.Combine(files, "saved.cfir")
-        p.UI(Sub() m.treeIRM.SelectedNode = m.treeIRM.Nodes(0))
+        p.Program.OnUi(Sub() m.treeIRM.SelectedNode = m.treeIRM.Nodes(0))
         p.File(AddressOf m.mnuIRMSaveCFIR.PerformClick, saved)
-        p.UI(remove)
+        p.Program.OnUi(remove)
         p.File(AddressOf m.btnIRMAddFile.PerformClick, saved)
         Assert.Equal({"Acme, X100, TV1: POWER / VOLUP"}, p.Nodes(m.treeIRM))
     End Sub
@@ -279,21 +279,21 @@ Public Class RulesSchedulesTests
         ' An action must be a CFLink frame; the builder wants a command of seven letters.
         p.Later(AddressOf m.btnAddAction.PerformClick)
         Dim action = p.Window(Of frmMacroAction)()
-        p.UI(Sub() action.txtCommand.Text = "TRLYSET M2|P01:1")
+        p.Program.OnUi(Sub() action.txtCommand.Text = "TRLYSET M2|P01:1")
         Refused(action.btnOK, "is not a valid CFLink protocol message")
         p.Later(AddressOf action.btnActionBuilder.PerformClick)
         Dim builder = p.Window(Of frmMacroActionBuilder)()
-        p.UI(Sub() builder.txtCommand.Text = "relay")
+        p.Program.OnUi(Sub() builder.txtCommand.Text = "relay")
         Refused(builder.btnOK, "must be Q, T, R or C")
         Close(builder, builder.btnCancel)
-        p.UI(Sub() action.txtCommand.Text = RelayOn)
+        p.Program.OnUi(Sub() action.txtCommand.Text = RelayOn)
         Close(action, action.btnOK)
 
         ' A rule needs a name of its own.
         For Each name In {"R", "", "R"}
             p.Later(AddressOf m.btnAddRule.PerformClick)
             Dim rule = p.Window(Of frmRule)()
-            p.UI(Sub()
+            p.Program.OnUi(Sub()
                      rule.txtRuleName.Text = name
                      rule.txtSearchString.Text = "RSWXSTA\xF4P0" & name.Length & ":1"
                  End Sub)
@@ -313,7 +313,7 @@ Public Class RulesSchedulesTests
         For Each name In {"", "S"}
             p.Later(AddressOf m.btnAddSchedule.PerformClick)
             Dim f = p.Window(Of frmSchedule)()
-            p.UI(Sub()
+            p.Program.OnUi(Sub()
                      f.txtScheduleName.Text = name
                      f.cboActionData.Text = RelayOn
                  End Sub)
