@@ -34,6 +34,8 @@ Public Class TCPCComms
         tcpReceive = New Thread(AddressOf Receive)
         tcpReceive.IsBackground = True
         tcpReceive.Start()
+        ' Going online starts a scan that sends at once, so the first connect is waited for (2 s at most).
+        SpinWait.SpinUntil(Function() IsConnected, 2000)
     End Sub
 
     Public Sub Close()

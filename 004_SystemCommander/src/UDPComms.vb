@@ -70,7 +70,9 @@ Public Class UDPComms
         Catch ex As Exception
         End Try
         Try
-            udpReceiveParse.Abort()
+            ' Mono can fail (and end the process) aborting this thread while it waits in a window's Invoke;
+            ' there it is let go instead and ends at its next turn, as ParseReply checks.
+            If Type.GetType("Mono.Runtime") Is Nothing Then udpReceiveParse.Abort() Else udpReceiveParse = Nothing
         Catch ex As Exception
         End Try
         Try
@@ -132,6 +134,7 @@ Public Class UDPComms
     Private Sub ParseReply()
         Dim myRegex As Regex = CFLinkFrame.FrameRegex
         Do
+            If udpReceiveParse IsNot Threading.Thread.CurrentThread AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Do
             Try
                 ' Both halves of a pair must be present before either is taken.
                 If m_ReceiveQueue.Count < 2 Then

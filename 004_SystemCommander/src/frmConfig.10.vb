@@ -8,12 +8,12 @@ Partial Public Class frmConfig
 
 #Region "CFSolo"
     Private Sub chkSyncNTPSolo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCFSoloSyncNTP.CheckedChanged
-        If chkSyncNTP.Checked Then
+        If chkCFSoloSyncNTP.Checked Then
             dtCFSoloTMETime.Enabled = False
-            chkCFSoloSyncNTP.Checked = False
+            chkCFSoloSyncPCTime.Checked = False
         Else
             dtCFSoloTMETime.Enabled = True
-            chkCFSoloSyncNTP.Checked = True
+            chkCFSoloSyncPCTime.Checked = True
         End If
     End Sub
     Private Sub chkDHCPSolo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCFSoloDHCP.CheckedChanged
@@ -52,6 +52,12 @@ Partial Public Class frmConfig
             txtCFSoloSubnetMask.Text = m_CFSolo.Subnet
             txtCFSoloGateway.Text = m_CFSolo.Gateway
             txtCFSoloDNS.Text = m_CFSolo.DNS
+            cboCFSoloCOM.Text = m_CFSolo.COMMode
+            cboCFSoloBaudRate.Text = m_CFSolo.COMBaud
+            txtCFSoloDataBits.Text = m_CFSolo.COMDataBits
+            cboCFSoloParity.Text = m_CFSolo.COMParity
+            cboCFSoloStopBits.Text = m_CFSolo.COMStopBits
+            cboCFSoloFlowControl.Text = m_CFSolo.COMFlowControl
         End If
     End Sub
 
@@ -268,6 +274,43 @@ Partial Public Class frmConfig
     Private Sub dgvSubs_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSubs.DataError
         e.ThrowException = False
     End Sub
+
+    ''' <summary>
+    ''' Mono's combo cells don't use the column's DataSource as Windows Forms does: they show the stored Code, the
+    ''' cells added before the column got it offer nothing to pick, and an edit stores the text picked. Under Mono
+    ''' these show the Desc, offer the Descs and store the Code of the one picked.
+    ''' </summary>
+    Private Sub dgvCombo_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgvSlots.CellFormatting, dgvSubs.CellFormatting, dgvModuleRelay.CellFormatting, dgvModuleIO.CellFormatting, dgvModuleCOM.CellFormatting
+        Dim row As DataRow = msComboRow(sender, e.ColumnIndex, "Code", e.Value)
+        If row IsNot Nothing Then e.Value = row("Desc")
+    End Sub
+
+    Private Sub dgvCombo_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgvSlots.CellBeginEdit, dgvSubs.CellBeginEdit, dgvModuleRelay.CellBeginEdit, dgvModuleIO.CellBeginEdit, dgvModuleCOM.CellBeginEdit
+        Dim list As DataTable = msMonoComboList(sender, e.ColumnIndex)
+        If list Is Nothing Then Exit Sub
+        Dim cell As DataGridViewComboBoxCell = sender(e.ColumnIndex, e.RowIndex)
+        cell.DataSource = Nothing
+        cell.Items.Clear()
+        cell.Items.AddRange(list.AsEnumerable().Select(Function(r) r("Desc")).ToArray())
+    End Sub
+
+    Private Sub dgvCombo_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvSlots.CellValueChanged, dgvSubs.CellValueChanged, dgvModuleRelay.CellValueChanged, dgvModuleIO.CellValueChanged, dgvModuleCOM.CellValueChanged
+        If e.RowIndex < 0 Then Exit Sub
+        Dim row As DataRow = msComboRow(sender, e.ColumnIndex, "Desc", sender(e.ColumnIndex, e.RowIndex).Value)
+        If row IsNot Nothing AndAlso row("Code") <> row("Desc") Then sender(e.ColumnIndex, e.RowIndex).Value = row("Code")
+    End Sub
+
+    Private Function msMonoComboList(ByVal grid As DataGridView, ByVal column As Integer) As DataTable
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse column < 0 Then Return Nothing
+        Dim combo As DataGridViewComboBoxColumn = TryCast(grid.Columns(column), DataGridViewComboBoxColumn)
+        Return If(combo Is Nothing, Nothing, TryCast(combo.DataSource, DataTable))
+    End Function
+
+    Private Function msComboRow(ByVal grid As DataGridView, ByVal column As Integer, ByVal field As String, ByVal value As Object) As DataRow
+        Dim list As DataTable = msMonoComboList(grid, column)
+        If list Is Nothing OrElse value Is Nothing Then Return Nothing
+        Return list.AsEnumerable().FirstOrDefault(Function(r) r(field).ToString() = value.ToString())
+    End Function
 
     Private Sub cboMode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim PComboBox = TryCast(sender, ComboBox)

@@ -116,7 +116,7 @@ Partial Public Class frmConfig
             lblDeviceModel.Text = m_SelectedNode.Tag.Model & " :"
             lblDeviceDesc.Text = DeviceLibrary.GetProduct(m_SelectedNode.Tag.Model).Desc
 
-            If (m_SelectedNode.Tag.Model = "DIN-MOD4" Or m_SelectedNode.Tag.Model = "MOD4") Then
+            If m_SelectedNode.Tag.Model <> "CFMini" Then
                 ' Element 0 of the reply names the module it belongs to, such as "M2". A reply for
                 ' any other module is ignored so it can't overwrite this grid.
                 If m_RelayPOS(0) <> "M" & m_SelectedNode.Tag.ModuleNumber Then Exit Sub

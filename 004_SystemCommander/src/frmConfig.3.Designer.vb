@@ -115,6 +115,7 @@ Partial Class frmConfig
         '
         'GroupBox1
         '
+        ' The clock controls are anchored Top Left, not None: Mono moves None-anchored controls off their places.
         GroupBox1.Controls.Add(Me.dtTMETime)
         GroupBox1.Controls.Add(Me.Label17)
         GroupBox1.Controls.Add(Me.Label16)
@@ -134,7 +135,7 @@ Partial Class frmConfig
         '
         'dtTMETime
         '
-        Me.dtTMETime.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.dtTMETime.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.dtTMETime.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.dtTMETime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtTMETime.Location = New System.Drawing.Point(101, 33)
@@ -180,7 +181,7 @@ Partial Class frmConfig
         '
         'chkSyncNTP
         '
-        Me.chkSyncNTP.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.chkSyncNTP.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.chkSyncNTP.AutoSize = True
         Me.chkSyncNTP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkSyncNTP.ForeColor = System.Drawing.SystemColors.ControlText
@@ -192,7 +193,7 @@ Partial Class frmConfig
         '
         'chkSyncSYS
         '
-        Me.chkSyncSYS.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.chkSyncSYS.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.chkSyncSYS.AutoSize = True
         Me.chkSyncSYS.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkSyncSYS.ForeColor = System.Drawing.SystemColors.ControlText
@@ -204,7 +205,7 @@ Partial Class frmConfig
         '
         'cboNTPServer
         '
-        Me.cboNTPServer.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.cboNTPServer.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.cboNTPServer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboNTPServer.FormattingEnabled = True
         Me.cboNTPServer.Items.AddRange(New Object() {"pool.ntp.org", "europe.pool.ntp.org", "asia.pool.ntp.org", "oceania.pool.ntp.org", "north-america.pool.ntp.org", "south-america.pool.ntp.org", "africa.pool.ntp.org"})
@@ -215,7 +216,7 @@ Partial Class frmConfig
         '
         'cboTimeZone
         '
-        Me.cboTimeZone.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.cboTimeZone.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.cboTimeZone.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboTimeZone.FormattingEnabled = True
         Me.cboTimeZone.Items.AddRange(New Object() {"PGM", "232"})
@@ -690,7 +691,8 @@ Partial Class frmConfig
         Me.Label32.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label32.Location = New System.Drawing.Point(4, 38)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(65535, 20)
+        ' Mono can't draw a label 65535 wide (the X server refuses its buffer); the rows below are 886.
+        Me.Label32.Size = New System.Drawing.Size(886, 20)
         Me.Label32.TabIndex = 121
         Me.Label32.Text = "IR Port Testing"
         Me.Label32.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

@@ -575,7 +575,7 @@ Partial Public Class frmConfig
         Me.AcceptButton = Nothing
     End Sub
 
-    Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
+    Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click, btnTestCFLink.Click
 
         If Online Then
             ' With no network selected, one is built from the test fields, so a command can be
@@ -605,7 +605,7 @@ Partial Public Class frmConfig
                     MsgBox("The CFLink command is not a valid CFLink packet. See the CFLink protocol documentation in the QuameDex wiki for more details.")
                     Exit Sub
                 End If
-                If txtTestIPAddress.Text = System.Net.IPAddress.Broadcast.ToString Then
+                If txtTestCommandIP.Text = System.Net.IPAddress.Broadcast.ToString Then
                     SendToCFLinkRAW(txtTestCFLink.Text, True)
                 Else
                     SendToCFLinkRAW(txtTestCFLink.Text, False)

@@ -330,6 +330,7 @@ Partial Class frmConfig
         '
         'GroupBox28
         '
+        ' The clock controls are anchored Top Left, not None: Mono moves None-anchored controls off their places.
         Me.GroupBox28.Controls.Add(Me.dtCFSoloTMETime)
         Me.GroupBox28.Controls.Add(Me.Label285)
         Me.GroupBox28.Controls.Add(Me.Label286)
@@ -349,7 +350,7 @@ Partial Class frmConfig
         '
         'dtCFSoloTMETime
         '
-        Me.dtCFSoloTMETime.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.dtCFSoloTMETime.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.dtCFSoloTMETime.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.dtCFSoloTMETime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtCFSoloTMETime.Location = New System.Drawing.Point(101, 33)
@@ -395,7 +396,7 @@ Partial Class frmConfig
         '
         'chkCFSoloSyncNTP
         '
-        Me.chkCFSoloSyncNTP.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.chkCFSoloSyncNTP.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.chkCFSoloSyncNTP.AutoSize = True
         Me.chkCFSoloSyncNTP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkCFSoloSyncNTP.ForeColor = System.Drawing.SystemColors.ControlText
@@ -407,7 +408,7 @@ Partial Class frmConfig
         '
         'chkCFSoloSyncPCTime
         '
-        Me.chkCFSoloSyncPCTime.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.chkCFSoloSyncPCTime.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.chkCFSoloSyncPCTime.AutoSize = True
         Me.chkCFSoloSyncPCTime.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkCFSoloSyncPCTime.ForeColor = System.Drawing.SystemColors.ControlText
@@ -419,7 +420,7 @@ Partial Class frmConfig
         '
         'cboCFSoloNTPServer
         '
-        Me.cboCFSoloNTPServer.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.cboCFSoloNTPServer.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.cboCFSoloNTPServer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboCFSoloNTPServer.FormattingEnabled = True
         Me.cboCFSoloNTPServer.Items.AddRange(New Object() {"pool.ntp.org", "europe.pool.ntp.org", "asia.pool.ntp.org", "oceania.pool.ntp.org", "north-america.pool.ntp.org", "south-america.pool.ntp.org", "africa.pool.ntp.org"})
@@ -430,7 +431,7 @@ Partial Class frmConfig
         '
         'cboCFSoloTimeZone
         '
-        Me.cboCFSoloTimeZone.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.cboCFSoloTimeZone.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.cboCFSoloTimeZone.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboCFSoloTimeZone.FormattingEnabled = True
         Me.cboCFSoloTimeZone.Items.AddRange(New Object() {"PGM", "232"})

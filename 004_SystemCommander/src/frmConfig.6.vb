@@ -352,7 +352,7 @@ Partial Public Class frmConfig
             ' Address and port are assigned before Init so Init uses the current network and
             ' settings.
             CFLinkTCP.IPAddress = CurrentNetwork.IPAddress
-            CFLinkTCP.Port = My.Settings.EthernetPort
+            CFLinkTCP.Port = My.Settings.TCPPort
             CFLinkTCP.Init()
         End If
     End Sub

@@ -175,8 +175,12 @@ Partial Public Class frmConfig
     Public Function GoOffline() As Boolean
         Online = False
         CurrentNetwork = Nothing
-        ' Chooses the transport from the current settings, so these must match the ones used in
-        ' GoOnline. The serial port is not closed here.
+        ' The settings may have changed since GoOnline (Connection Settings, Connect via TCP), so
+        ' every transport's handler goes; the one to close is chosen from the current settings. The
+        ' serial port is not closed here.
+        If CFLinkSerial IsNot Nothing Then RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
+        RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
+        RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
         If My.Settings.ConnectionMode = "Serial" Then
             RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
         ElseIf My.Settings.EthernetMode = "UDP" Then
@@ -430,7 +434,8 @@ Partial Public Class frmConfig
                 Me.Invoke(d)
             Else
                 'its on the right thread
-                m_Scanner.Abort()
+                ' Mono can fail (and end the process) aborting the scanner waiting in this Invoke; it ends by itself once this returns.
+                If Type.GetType("Mono.Runtime") Is Nothing Then m_Scanner.Abort()
                 m_Scanning = False
                 'enable/disable things that are disabled while scanning
                 mnuNetwork.Enabled = True

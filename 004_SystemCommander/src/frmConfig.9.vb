@@ -766,7 +766,7 @@ Partial Public Class frmConfig
                         Exit Sub
                     End If
                 Case "SLS"
-                    Dim strArray() As String = Data.Split(":")
+                    Dim strArray() As String = Data.Split(New Char() {":"c}, 3)
 
                     If strArray.Length > 1 Then
                         ' Startup entries use the same numbering from 11 as slots, so "13" is

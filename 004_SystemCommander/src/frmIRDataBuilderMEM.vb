@@ -172,6 +172,10 @@ Public Class frmIRDataBuilderMEM
     End Sub
 
     Private Sub frmIRDataBuilderMEM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Only the handler GoOnline added goes: the connection is the main window's and stays open.
+        If CFLinkSerial IsNot Nothing Then RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
+        RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
+        RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
     End Sub
 
 

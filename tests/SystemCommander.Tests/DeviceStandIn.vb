@@ -36,6 +36,7 @@ Public Class DeviceStandIn
         SystemCommander.My.Settings.AdapterName = Link
         SystemCommander.My.Settings.TCPIP = Bridge
         SystemCommander.My.Settings.TCPPort = 10207
+        SystemCommander.My.Settings.EthernetPort = "10207"
     End Sub
 
     ''' <summary>The LAN Bridge's address (the CF Solo is at .3).</summary>

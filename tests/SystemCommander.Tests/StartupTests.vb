@@ -1,6 +1,7 @@
 Imports System.Threading
 Imports System.Windows.Forms
 
+<Collection("Program")>
 Public Class StartupTests
 
     ''' <summary>
