@@ -65,14 +65,17 @@ Public Class UDPComms
             udp.Close()
         Catch ex As Exception
         End Try
+        ' Mono can fail (and end the process) aborting these threads, e.g. one waiting in a window's Invoke; there
+        ' they are let go instead and end at their next turn, as each loop checks.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            udpReceive = Nothing : udpReceiveParse = Nothing : udpSend = Nothing
+        End If
         Try
             udpReceive.Abort()
         Catch ex As Exception
         End Try
         Try
-            ' Mono can fail (and end the process) aborting this thread while it waits in a window's Invoke;
-            ' there it is let go instead and ends at its next turn, as ParseReply checks.
-            If Type.GetType("Mono.Runtime") Is Nothing Then udpReceiveParse.Abort() Else udpReceiveParse = Nothing
+            udpReceiveParse.Abort()
         Catch ex As Exception
         End Try
         Try
@@ -98,7 +101,7 @@ Public Class UDPComms
             ' A ThreadAbortException from Close is caught without logging. The runtime rethrows it
             ' at the end of the Catch, which ends the thread.
             Try
-                If udp Is Nothing Then Exit Do
+                If udp Is Nothing Or udpSend IsNot Threading.Thread.CurrentThread Then Exit Do
 
                 If m_SendQueue.Count > 0 Then
                     Dim m As String = m_SendQueue(0)
@@ -134,7 +137,7 @@ Public Class UDPComms
     Private Sub ParseReply()
         Dim myRegex As Regex = CFLinkFrame.FrameRegex
         Do
-            If udpReceiveParse IsNot Threading.Thread.CurrentThread AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Do
+            If udpReceiveParse IsNot Threading.Thread.CurrentThread Then Exit Do
             Try
                 ' Both halves of a pair must be present before either is taken.
                 If m_ReceiveQueue.Count < 2 Then
@@ -183,7 +186,7 @@ Public Class UDPComms
     Private Sub Receive()
         Dim ipEndPoint As Net.IPEndPoint = New Net.IPEndPoint(Net.IPAddress.Any, 0)
         Do
-            If udp Is Nothing Then Exit Do
+            If udp Is Nothing Or udpReceive IsNot Threading.Thread.CurrentThread Then Exit Do
             If udp.Client Is Nothing Then Exit Do
             Try
                 ' This blocks until a datagram arrives. Socket and disposal errors are ignored,
