@@ -6,7 +6,7 @@ Imports Newtonsoft.Json.Linq
 ''' scanned. Every device is at version 1.2.0; 1.3.0 of each model lies in the program's firmware folder, and the
 ''' firmware server stand-in also holds SW16 1.4.0.
 ''' </summary>
-Public Class OnlineProgram
+Public Class FirmwareProgram
     Implements IDisposable
 
     Public ReadOnly Devices As New DeviceStandIn("--no-app 05")
@@ -60,12 +60,12 @@ End Class
 ''' window, Single, Multi, Fixed), the discovery export, About, a control's help text and the new-firmware popup.
 ''' </summary>
 Public Class ProgramJobsTests
-    Implements IClassFixture(Of OnlineProgram)
+    Implements IClassFixture(Of FirmwareProgram)
 
-    Private ReadOnly online As OnlineProgram
+    Private ReadOnly online As FirmwareProgram
     Private ReadOnly program As TheProgram
 
-    Public Sub New(ByVal online As OnlineProgram)
+    Public Sub New(ByVal online As FirmwareProgram)
         Me.online = online
         program = online.Program
     End Sub
