@@ -346,7 +346,7 @@ Public Class DeviceJobsTests
             End If
             OnlineProgram.WaitUntil(Function() Not Application.OpenForms.OfType(Of frmIRDataBuilderMEM).Any())
         Next
-        Assert.Equal("TV1:POWER", p.UI(Function() main.Status_IR2.txtData.Text))
+        OnlineProgram.WaitUntil(Function() p.UI(Function() main.Status_IR2.txtData.Text = "TV1:POWER"))
     End Sub
 
     ''' <summary>Chooses the node and sends the command from the Build Command tab to the bridge's network.</summary>
