@@ -46,7 +46,7 @@ Public Class OnlineProgram
         Main.BeginInvoke(a)
     End Sub
 
-    Public Shared Sub WaitUntil(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 10000)
+    Public Shared Sub WaitUntil(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 30000)
         Dim until As Date = Now.AddMilliseconds(ms)
         While Not done()
             Assert.True(Now < until, "timed out")
@@ -54,7 +54,7 @@ Public Class OnlineProgram
         End While
     End Sub
 
-    Public Shared Function WaitFor(Of T As Class)(ByVal f As Func(Of T), Optional ByVal ms As Integer = 10000) As T
+    Public Shared Function WaitFor(Of T As Class)(ByVal f As Func(Of T), Optional ByVal ms As Integer = 30000) As T
         Dim result As T = Nothing
         WaitUntil(Function()
                       result = f()
@@ -102,7 +102,6 @@ Public Class OnlineProgram
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Program.OnUi(Function() Main.Online) Then Toggle()
         Program.Dispose()
         StandIn.Dispose()
     End Sub

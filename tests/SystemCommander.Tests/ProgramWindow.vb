@@ -33,7 +33,6 @@ Public Class ProgramWindow
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Program.OnUi(AddressOf Main.btnOnlineState.PerformClick)
         Dim asked = Task.Run(Sub() Press(Message("has not been saved", 5, False), "Yes"))
         Program.Dispose()
         asked.Wait()

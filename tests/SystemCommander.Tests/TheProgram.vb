@@ -74,7 +74,13 @@ Public Class TheProgram
 
     ''' <summary>Closes the main window and waits for the program's end.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If app.IsAlive Then Main.BeginInvoke(New Action(AddressOf Main.Close))
+        ' The comms objects are shared and outlive this window in the test process: it goes offline first, so that
+        ' its handlers leave them.
+        Try
+            If OnUi(Function() Main.Online) Then OnUi(Sub() Main.btnOnlineState.PerformClick())
+            Main.BeginInvoke(New Action(AddressOf Main.Close))
+        Catch ex As InvalidOperationException ' the test closed it already
+        End Try
         Assert.True(app.Join(10000), "the program did not end when its main window closed")
         Server.Dispose()
     End Sub
