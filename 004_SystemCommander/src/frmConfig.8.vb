@@ -436,6 +436,8 @@ Partial Public Class frmConfig
                 'its on the right thread
                 ' Mono can fail (and end the process) aborting the scanner waiting in this Invoke; it ends by itself once this returns.
                 If Type.GetType("Mono.Runtime") Is Nothing Then m_Scanner.Abort()
+                ' Each scan adds this handler again; without the abort above the earlier copies would run too.
+                RemoveHandler Me.FinishScanning, AddressOf Me.FinishScanningHandler
                 m_Scanning = False
                 'enable/disable things that are disabled while scanning
                 mnuNetwork.Enabled = True
