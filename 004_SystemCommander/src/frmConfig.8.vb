@@ -181,14 +181,8 @@ Partial Public Class frmConfig
         If CFLinkSerial IsNot Nothing Then RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
         RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
         RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
-        If My.Settings.ConnectionMode = "Serial" Then
-            RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
-        ElseIf My.Settings.EthernetMode = "UDP" Then
-            RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
-            CFLinkUDP.Close()
-        Else
-            RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
-            CFLinkTCP.Close()
+        If My.Settings.ConnectionMode <> "Serial" Then
+            If My.Settings.EthernetMode = "UDP" Then CFLinkUDP.Close() Else CFLinkTCP.Close()
         End If
         Return True
     End Function

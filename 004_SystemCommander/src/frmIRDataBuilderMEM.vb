@@ -36,7 +36,7 @@ Public Class frmIRDataBuilderMEM
     End Function
     ''' <summary>
     ''' Must take the same branch as GoOnline, so the settings must not change while the dialog is
-    ''' open.
+    ''' open. The link stays open: it is the main window's.
     ''' </summary>
     Public Function GoOffline() As Boolean
         Select Case My.Settings.ConnectionMode
@@ -45,10 +45,8 @@ Public Class frmIRDataBuilderMEM
             Case Else
                 If My.Settings.EthernetMode = "UDP" Then
                     RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
-                    CFLinkUDP.Close() 'Temporary - Of course it is better to leave the socket open all the time
                 Else 'Else TCP
                     RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
-                    CFLinkTCP.Close() 'Temporary - Of course it is better to leave the socket open all the time
                 End If
         End Select
 
@@ -172,10 +170,7 @@ Public Class frmIRDataBuilderMEM
     End Sub
 
     Private Sub frmIRDataBuilderMEM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Only the handler GoOnline added goes: the connection is the main window's and stays open.
-        If CFLinkSerial IsNot Nothing Then RemoveHandler CFLinkSerial.DataReceived, AddressOf IncomingCFLinkData
-        RemoveHandler CFLinkUDP.DataReceived, AddressOf IncomingCFLinkData
-        RemoveHandler CFLinkTCP.DataReceived, AddressOf IncomingCFLinkData
+        GoOffline()
     End Sub
 
 

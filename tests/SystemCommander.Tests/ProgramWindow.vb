@@ -45,11 +45,7 @@ Public Class ProgramWindow
     End Sub
 
     Public Shared Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20)
-        Dim until = Now.AddSeconds(seconds)
-        Do Until condition()
-            Assert.True(Now < until, "timed out")
-            Thread.Sleep(100)
-        Loop
+        OnlineProgram.WaitUntil(condition, seconds * 1000)
     End Sub
 
     ''' <summary>Selects the device node whose text is device ("[02] LANBridge") and then its tab, which
