@@ -285,7 +285,7 @@ Partial Public Class frmConfig
         If row IsNot Nothing Then e.Value = row("Desc")
     End Sub
 
-    Private Sub dgvCombo_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgvSlots.CellBeginEdit, dgvSubs.CellBeginEdit, dgvModuleRelay.CellBeginEdit, dgvModuleIO.CellBeginEdit, dgvModuleCOM.CellBeginEdit
+    Friend Sub dgvCombo_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgvSlots.CellBeginEdit, dgvSubs.CellBeginEdit, dgvModuleRelay.CellBeginEdit, dgvModuleIO.CellBeginEdit, dgvModuleCOM.CellBeginEdit
         Dim list As DataTable = msMonoComboList(sender, e.ColumnIndex)
         If list Is Nothing Then Exit Sub
         Dim cell As DataGridViewComboBoxCell = sender(e.ColumnIndex, e.RowIndex)

@@ -73,6 +73,10 @@ Public Class frmDeviceConflict
 
 #Region "Load & Display"
     Private Sub frmDeviceConflict_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Under Mono the new ID's cells get their list from the main window's handler. Made at their first edit, the
+        ' form's binding context would move the current cell to the first row and the pick to that row: it is made here.
+        BindingContext = New BindingContext
+        AddHandler dgvConflict.CellBeginEdit, AddressOf frmConfig.dgvCombo_CellBeginEdit
         msDisplayConflict()
     End Sub
 

@@ -419,18 +419,35 @@ Public Class DeviceConflictTests
         p = program
     End Sub
 
-    ' Job 4: two devices that answer to one ID are shown in frmDeviceConflict, given new IDs on OK, and the next
-    ' scan finds both.
+    ' Job 4: two devices that answer to one ID are shown in frmDeviceConflict with new IDs proposed; an ID picked
+    ' from the list that another row holds is refused, a free one is set on OK, and the next scan finds both.
     <Fact>
     Public Sub DevicesSharingAnIdGetNewIdsAndTheNextScanFindsThem()
         Dim conflict As frmDeviceConflict = OnlineProgram.WaitFor(Function() Application.OpenForms.OfType(Of frmDeviceConflict).FirstOrDefault())
-        Dim rows As String = conflict.Invoke(Function() String.Join(";", conflict.dgvConflict.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))))
-        Assert.Equal("IRBlaster IRB0006 06 06;SW16 SW10007 06 07", rows)
+        Dim rows = Function() conflict.Invoke(Function() String.Join(";", conflict.dgvConflict.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))))
+        Assert.Equal("IRBlaster IRB0006 06 06;SW16 SW10007 06 07", rows())
         Assert.Contains("  [06] SW16", p.Tree())
 
+        Pick(conflict, "06")
+        Assert.Equal("IRBlaster IRB0006 06 06;SW16 SW10007 06 06", rows())
+        conflict.BeginInvoke(New Action(AddressOf conflict.OK_Button.PerformClick))
+        OnlineProgram.CloseMessage("Conflicting ID")
+        Pick(conflict, "09")
         conflict.Invoke(Sub() conflict.OK_Button.PerformClick())
-        OnlineProgram.WaitUntil(Function() p.Tree().Contains("  [07] SW16"), 30000)
+        OnlineProgram.WaitUntil(Function() p.Tree().Contains("  [09] SW16"), 30000)
         Assert.Contains("  [06] IRBlaster", p.Tree())
+    End Sub
+
+    ''' <summary>Picks an ID from the second row's "New CFLink ID" list, as a click on it does, and leaves the cell.</summary>
+    Private Shared Sub Pick(ByVal conflict As frmDeviceConflict, ByVal id As String)
+        conflict.Invoke(Sub()
+                            Dim grid = conflict.dgvConflict
+                            grid.CurrentCell = grid("colCFLinkID", 1)
+                            grid.BeginEdit(False)
+                            Dim list = CType(grid.EditingControl, ComboBox)
+                            list.SelectedIndex = list.Items.IndexOf(id)
+                            grid.CurrentCell = grid("colModel", 0)
+                        End Sub)
     End Sub
 
 End Class
