@@ -199,6 +199,7 @@ Partial Public Class frmConfig
                     sender.m_Command = frm.m_Command
                     sender.txtData.Text = frm.m_Data
                 End If
+                frm.Dispose()
 
             Case "MEM"
                 Dim frm As New frmIRDataBuilderMEM
@@ -223,6 +224,7 @@ Partial Public Class frmConfig
                 If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     sender.txtData.Text = frm.m_Data
                 End If
+                frm.Dispose()
         End Select
     End Sub
 
@@ -309,6 +311,7 @@ Partial Public Class frmConfig
                     sender.m_Command = frm.m_Command
                     sender.txtData.Text = frm.m_Data
                 End If
+                frm.Dispose()
 
             Case "MEM"
                 Dim frm As New frmIRDataBuilderMEM
@@ -331,6 +334,7 @@ Partial Public Class frmConfig
                 If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     sender.txtData.Text = frm.m_Data
                 End If
+                frm.Dispose()
         End Select
     End Sub
 

@@ -201,6 +201,7 @@ Partial Public Class frmConfig
                 'Do Query
                 msNonQueryRule("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, frmRLS.txtRuleName.Text, frmRLS.txtSearchString.Text, frmRLS.cboMacro.Text)
             End If
+            frmRLS.Dispose()
         Else
             MessageBox.Show("You must create a macro first, because rules need macros to trigger.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             btnAddMacro.PerformClick()
@@ -238,6 +239,7 @@ Partial Public Class frmConfig
             ' The grid shows the new values first. The dataset is then updated with the same text.
             msNonQueryRule("UPDATE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, frmRLS.txtRuleName.Text, frmRLS.txtSearchString.Text, frmRLS.cboMacro.Text)
         End If
+        frmRLS.Dispose()
     End Sub
     Private Sub btnRemoveRule_Click(sender As Object, e As EventArgs) Handles btnRemoveRule.Click
         ' One DELETE is sent per selected row, keyed only on the rule name.

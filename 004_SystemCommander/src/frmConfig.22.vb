@@ -181,6 +181,7 @@ Partial Public Class frmConfig
             End If
 
         End If
+        frmRuleDuplicate.Dispose()
 
     End Sub
 

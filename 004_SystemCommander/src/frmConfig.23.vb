@@ -68,6 +68,7 @@ Partial Public Class frmConfig
             End If
 
         End If
+        frmDlg.Dispose()
     End Sub
 
     Private Sub mnuRemoveMacro_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRemoveMacro.Click
@@ -125,6 +126,7 @@ Partial Public Class frmConfig
             treeMacro.SelectedNode.Nodes.Add(nn)
             treeMacro.ExpandAll()
         End If
+        frmDlg.Dispose()
     End Sub
 
     Private Sub mnuTestMacro_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuTestMacro.Click
@@ -152,6 +154,7 @@ Partial Public Class frmConfig
             treeMacro.SelectedNode.Text = mfFormatActionNode(frmDlg.txtDelayRepeat.Value, frmDlg.txtCommand.Text)
             msNonQueryAction("UPDATE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, frmDlg.m_MacroName, treeMacro.SelectedNode.Name, 0, frmDlg.txtDelayRepeat.Value, frmDlg.txtCommand.Text)
         End If
+        frmDlg.Dispose()
     End Sub
 
     Private Sub mnuRemoveAction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRemoveAction.Click
@@ -205,6 +208,7 @@ Partial Public Class frmConfig
             End If
 
         End If
+        frmDlg.Dispose()
     End Sub
 
     Private Sub mnuMoveUpAction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuMoveUpAction.Click

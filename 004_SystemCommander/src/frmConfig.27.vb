@@ -248,6 +248,7 @@ Partial Public Class frmConfig
             btnSCHRefresh.Enabled = True
             btnSCHSave.Enabled = True
         End If
+        frmNewSchedule.Dispose()
     End Sub
 
     Private Sub dgvSCH_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSCH.CellDoubleClick

@@ -54,6 +54,7 @@ Partial Public Class frmConfig
             btnSCHRefresh.Enabled = True
             btnSCHSave.Enabled = True
         End If
+        objfrmSchedule.Dispose()
 
     End Sub
 
@@ -442,6 +443,7 @@ Partial Public Class frmConfig
                 Next
             End If
         End If
+        objfrmMacroDuplicate.Dispose()
     End Sub
 
     Private Sub mnuRemoveScheduleMacro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveSchMacro.Click, mnuRemoveHolMacro.Click

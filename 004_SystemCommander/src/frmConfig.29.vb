@@ -61,6 +61,7 @@ Partial Public Class frmConfig
             mTree.SelectedNode.Nodes.Add(newNode)
             mTree.ExpandAll()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub mnuEditScheduleAction_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEditHolAction.Click, mnuEditSchAction.Click
@@ -102,6 +103,7 @@ Partial Public Class frmConfig
             End With
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub mnuRemoveScheduleAction_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRemoveHolAction.Click, mnuRemoveSchAction.Click
@@ -201,6 +203,7 @@ Partial Public Class frmConfig
 
             End If
         End If
+        frm.Dispose()
     End Sub
 
 

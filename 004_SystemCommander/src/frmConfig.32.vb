@@ -50,6 +50,7 @@ Partial Public Class frmConfig
                 ' Rows.Add appends, so the last row is the rule just added.
                 dgvIRR.Rows(dgvIRR.Rows.Count - 1).Selected = True
             End If
+            frmIR.Dispose()
         Else
             MessageBox.Show("You must create a macro first, because IR rules need macros to trigger.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' After the warning the add-macro dialog opens at once, and the rule dialog is not
@@ -117,6 +118,7 @@ Partial Public Class frmConfig
             ' the grid shows.
             msNonQueryIRRule("UPDATE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, frmIR.txtRuleName.Text, frmIR.m_PortNum, frmIR.txtIRCode.Text, frmIR.m_ActionType, dgvIRR.SelectedRows(0).Cells("colIRActionData").Value)
         End If
+        frmIR.Dispose()
     End Sub
 
     Private Sub btnRemoveIRRule_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemoveIRRule.Click

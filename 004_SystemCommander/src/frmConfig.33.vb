@@ -227,6 +227,7 @@ Partial Public Class frmConfig
 
             End If
         End If
+        frm.Dispose()
     End Sub
 
 

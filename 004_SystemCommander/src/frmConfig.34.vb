@@ -119,6 +119,7 @@ Partial Public Class frmConfig
                 Next
             End If
         End If
+        _DuplicateMacro.Dispose()
     End Sub
 
     ''' <summary>
@@ -192,6 +193,7 @@ Partial Public Class frmConfig
             treeIRMacros.SelectedNode.Nodes.Add(_ActionNode)
             treeIRMacros.ExpandAll()
         End If
+        _MacroAction.Dispose()
     End Sub
 
     Private Sub mnuEditIRAction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditIRAction.Click
@@ -213,6 +215,7 @@ Partial Public Class frmConfig
                                treeIRMacros.SelectedNode.Name, 0, _MacroAction.txtDelayRepeat.Value,
                                _MacroAction.txtCommand.Text)
         End If
+        _MacroAction.Dispose()
     End Sub
 
     Private Sub mnuRemoveIRAction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveIRAction.Click
@@ -292,6 +295,7 @@ Partial Public Class frmConfig
 
             'End of Cfx
         End If
+        _DuplicateMacro.Dispose()
     End Sub
 
     ''' <summary>

@@ -124,6 +124,7 @@ Partial Public Class frmConfig
                 btnOnlineState.PerformClick()
             End If
         End If
+        settings.Dispose()
     End Sub 'mnuSettings_Click
 
     Private Sub mnuAbout_Click(sender As Object, e As EventArgs) Handles mnuAbout.Click
@@ -140,6 +141,7 @@ Partial Public Class frmConfig
         If updMulti.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             btnScan.PerformClick()
         End If
+        updMulti.Dispose()
     End Sub 'mnuUpdateFirmwareMulti_Click
 
     Private Sub mnuUpdateFirmwareSingle_Click(sender As Object, e As EventArgs) Handles mnuUpdateFirmwareSingle.Click
@@ -157,6 +159,7 @@ Partial Public Class frmConfig
             If updSingle.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 btnScan.PerformClick()
             End If
+            updSingle.Dispose()
         Else
             ' we need to use a different window for this, as its a split-window that will 
             ' also show a terminal.
@@ -175,6 +178,7 @@ Partial Public Class frmConfig
                 ' remove the device from the list....
                 m_SelectedNode.Remove()
             End If
+            updSingleFixed.Dispose()
         End If
     End Sub 'mnuUpdateFirmwareSingle_Click
 

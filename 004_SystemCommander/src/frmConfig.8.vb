@@ -455,6 +455,7 @@ Partial Public Class frmConfig
                     ' A new scan is started only when the dialog returns OK, to pick up the
                     ' changed IDs.
                     If frm.ShowDialog(Me) = DialogResult.OK Then btnScan.PerformClick()
+                    frm.Dispose()
                 End If
                 UpdateTreeIcons()
             End If

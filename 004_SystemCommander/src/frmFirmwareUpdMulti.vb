@@ -282,6 +282,7 @@ Public Class frmFirmwareUpdMulti
                 If cdf.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     Me.btnUpload.PerformClick()
                 End If
+                cdf.Dispose()
             Else
                 AddHandler Me.FinishUpload, AddressOf FinishUploadHandler
                 m_UploadThread = New System.Threading.Thread(AddressOf UploadFirmware)

@@ -97,6 +97,7 @@ Public Class frmMacroAction
         If res = System.Windows.Forms.DialogResult.OK Then
             Me.txtCommand.Text = act.m_Action
         End If
+        act.Dispose()
 
     End Sub
 
