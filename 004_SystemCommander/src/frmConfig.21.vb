@@ -166,6 +166,7 @@ Partial Public Class frmConfig
                     btnRLSRefresh.Enabled = True
                     btnRLSSave.Enabled = True
                     msRLSDisplayFromDevice()
+                    m_Querying = False
                     MsgBox("Rule data has been successfully loaded. If you want to save these rules to the hardware device memory, click the 'Save To Device' button.")
                 Catch ex As Exception
                     MsgBox("Error restoring rules from backup file. See the log for details.")

@@ -206,6 +206,7 @@ Partial Public Class frmConfig
                     btnSCHRefresh.Enabled = True
                     btnSCHSave.Enabled = True
                     msSCHDisplayFromDevice()
+                    m_Querying = False
                     MsgBox("Schedule data has been successfully loaded. If you want to save these schedules to the hardware device memory, click the 'Save To Device' button.")
 
                 Catch ex As Exception

@@ -469,6 +469,7 @@ Partial Public Class frmConfig
 
                     ' Called on the UI thread here, so the display runs directly without Invoke.
                     msIRRLSDisplayFromDevice()
+                    m_Querying = False
 
                     MsgBox("IR Rule data has been successfully loaded. If you want to save these IR rules to the hardware device memory, click the 'Save To Device' button.")
                 Catch ex As Exception

@@ -82,18 +82,23 @@ Public Class RulesSchedulesTests
         Return p.Rows(grid).Concat(trees.SelectMany(Function(t) p.Nodes(t))).ToArray()
     End Function
 
-    ''' <summary>Saves what shown() gives to the device and loads it back, then backs it up to file and
-    ''' restores it (answering warning), each time giving the same again.</summary>
+    ''' <summary>Saves what shown() gives to the device and loads it back, then, altered by change and not
+    ''' saved, backs it up to file and restores it (answering warning), each time giving the same again;
+    ''' Load From Device after the restore gives the device's again.</summary>
     Private Sub SavedAndRestored(ByVal save As Button, ByVal refresh As Button, ByVal backup As Button, ByVal restore As Button,
-                                 ByVal file As String, ByVal warning As String, ByVal shown As Func(Of String()))
+                                 ByVal file As String, ByVal warning As String, ByVal shown As Func(Of String()), ByVal change As Action)
         Dim idle As Func(Of Boolean) = Function() refresh.Enabled
         Dim before = shown()
         p.Run(save, idle)
         p.Run(refresh, idle)
         Assert.Equal(before, shown())
+        p.Program.OnUi(change)
+        Dim changed = shown()
         file = IO.Path.Combine(files, file)
         p.File(AddressOf backup.PerformClick, file, "successfully backed up")
         p.File(AddressOf restore.PerformClick, file, warning, "successfully loaded")
+        Assert.Equal(changed, shown())
+        p.Run(refresh, idle)
         Assert.Equal(before, shown())
     End Sub
 
@@ -137,7 +142,11 @@ Public Class RulesSchedulesTests
              End Sub)
         Close(rule, rule.btnOK)
         Assert.Equal({"Button 1|RSWXSTA\xF4P01:1|Lights", "Lights: Delay: 1000, Command: " & RelayOn & " / Delay: 0, Command: " & RelayOff}, Shown(m.dgvRLS, m.treeMacro))
-        SavedAndRestored(m.btnRLSSave, m.btnRLSRefresh, m.btnRLSBackup, m.btnRLSRestore, "rules.cfrls", "will clear any rules", Function() Shown(m.dgvRLS, m.treeMacro))
+        SavedAndRestored(m.btnRLSSave, m.btnRLSRefresh, m.btnRLSBackup, m.btnRLSRestore, "rules.cfrls", "will clear any rules", Function() Shown(m.dgvRLS, m.treeMacro),
+                         Sub()
+                             m.treeMacro.SelectedNode = m.treeMacro.Nodes(0).Nodes(1)
+                             m.btnRemoveMacroAction.PerformClick()
+                         End Sub)
 
         ' The macro test sends the actions in turn, as the device would run them.
         p.Program.OnUi(Sub() m.treeMacro.SelectedNode = m.treeMacro.Nodes(0))
@@ -181,7 +190,12 @@ Public Class RulesSchedulesTests
         Close(dup, dup.btnOK)
         Assert.Equal({"Power ext|External Receiver|" & IRCode.Replace("0108", "0109") & "|Direct Command|" & RelayOn,
                       "Power|On-board Receiver|" & IRCode & "|Macro|TV On"}, Shown(m.dgvIRR, m.treeIRMacros).Take(2))
-        SavedAndRestored(m.btnIRRSave, m.btnIRRRefresh, m.btnIRRBackup, m.btnIRRRestore, "ir.cfirrls", "will clear any IR rules", Function() Shown(m.dgvIRR, m.treeIRMacros))
+        SavedAndRestored(m.btnIRRSave, m.btnIRRRefresh, m.btnIRRBackup, m.btnIRRRestore, "ir.cfirrls", "will clear any IR rules", Function() Shown(m.dgvIRR, m.treeIRMacros),
+                         Sub()
+                             m.dgvIRR.ClearSelection()
+                             m.dgvIRR.Rows(0).Selected = True
+                             m.btnRemoveIRRule.PerformClick()
+                         End Sub)
     End Sub
 
     <Fact>
@@ -225,8 +239,16 @@ Public Class RulesSchedulesTests
         NewSchedule("Christmas", 4, "Xmas", Sub(f) f.dtpH_StopTime.Value = Today.AddHours(18.5))
         Assert.Equal({"Christmas: 18:30:00", "Daily: 3", "Monthly 15th: 00000000000000100000000000000000 000000100000 00000 0000000 000000000000",
                       "Monthly 2nd Tue: 00000000000000000000000000000000 000000000000 01000 0010000 100000000000", "Once: ", "Weekly: 2 0100010"}, Settings())
+        Dim pick As Action(Of String) = Sub(name)
+                                             m.dgvSCH.ClearSelection()
+                                             m.dgvSCH.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("colScheduleName").Value) = name).Selected = True
+                                         End Sub
         SavedAndRestored(m.btnSCHSave, m.btnSCHRefresh, m.btnSCHBackup, m.btnSCHRestore, "schedules.cfsch", "will clear any scheduling",
-                         Function() Shown(m.dgvSCH, m.treeSchMacro, m.treeHolMacro).Concat(Settings()).ToArray())
+                         Function() Shown(m.dgvSCH, m.treeSchMacro, m.treeHolMacro).Concat(Settings()).ToArray(),
+                         Sub()
+                             pick("Once")
+                             m.btnRemoveSchedule.PerformClick()
+                         End Sub)
     End Sub
 
     <Fact>
