@@ -204,7 +204,7 @@ Public Class frmSchedule
                 clbM_CustomDayOfWeek.SetItemChecked(i, l_row(MONTHLY_BY_DAY_OF_WEEK_DAYS).ToString.Substring(i, 1))
             Next
             For i = 0 To clbM_MonthOfYear.Items.Count - 1
-                clbM_MonthOfYear.SetItemChecked(i, l_row(MONTHLY_BY_DAY_OF_WEEK_MONTHS).ToString.Substring(i, 1))
+                clbM_MonthOfYear.SetItemChecked(i, l_row(If(rdM_ByDayOfMonth.Checked, MONTHLY_BY_DAY_MONTHS, MONTHLY_BY_DAY_OF_WEEK_MONTHS)).ToString.Substring(i, 1))
             Next
 
             dtpH_StopTime.Text = l_row(HOLIDAY_End)

@@ -249,6 +249,18 @@ Public Class RulesSchedulesTests
                              pick("Once")
                              m.btnRemoveSchedule.PerformClick()
                          End Sub)
+
+        ' Edit shows the months of a monthly schedule of either kind, and OK keeps them.
+        Dim kept = Settings()
+        For Each months In New Dictionary(Of String, Integer()) From {{"Monthly 15th", {6}}, {"Monthly 2nd Tue", {0}}}
+            p.Program.OnUi(Sub() pick(months.Key))
+            p.Later(AddressOf m.btnEditSchedule.PerformClick)
+            Dim f = p.Window(Of frmSchedule)()
+            Dim ticked = p.Program.OnUi(Function() f.clbM_MonthOfYear.CheckedIndices.Cast(Of Integer)().ToArray())
+            Close(f, f.btnOK)
+            Assert.Equal(months.Value, ticked)
+        Next
+        Assert.Equal(kept, Settings())
     End Sub
 
     <Fact>
