@@ -54,7 +54,8 @@ namespace NotificationWindow
                 }
             };
             Timer timer = new Timer { Interval = Delay };
-            timer.Tick += (sender, e) => { timer.Dispose(); form.Close(); };
+            // Mono refuses to close a form disabled by a modal dialog: the next tick tries again.
+            timer.Tick += (sender, e) => { form.Close(); if (form.IsDisposed) timer.Dispose(); };
             form.FormClosed += (sender, e) => form.Dispose();
             form.Show();
             timer.Start();
