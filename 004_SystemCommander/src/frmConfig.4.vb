@@ -136,8 +136,14 @@ Partial Public Class frmConfig
         ' The handler is attached before ShowDialog so messages the dialog sends during the update
         ' reach this form.
         AddHandler updMulti.OutgoingCFLink, New frmFirmwareUpdMulti.OutgoingCFLinkEventHandler(AddressOf OutgoingCFLink)
+        ' The dialog scans through this form's link: as in this form's own scan, the WHO replies
+        ' are not taken as answers to this form, which would re-read the selected device each time
+        ' and hold up the dialog's handler behind it.
+        m_Scanning = True
+        Dim result = updMulti.ShowDialog(Me)
+        m_Scanning = False
         ' Only an OK result triggers a rescan of the devices.
-        If updMulti.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If result = Windows.Forms.DialogResult.OK Then
             btnScan.PerformClick()
         End If
     End Sub 'mnuUpdateFirmwareMulti_Click

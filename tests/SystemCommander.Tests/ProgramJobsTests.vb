@@ -97,12 +97,13 @@ Public Class ProgramJobsTests
         TheProgram.WaitFor(Function() online.Device("[04] MOD4").Tag.AppVersion = "1.3.0", "the rescan did not show 1.3.0")
     End Sub
 
-    ' The folder holds a folder per model; only the models found there are updated.
+    ' The folder holds a folder per model; only the models found there are updated. A selected LAN Bridge changes nothing.
     <Fact>
     Public Sub MultiUpdateGivesEachDeviceItsModelsLatestFile()
         Dim folder = online.Folder & "multi"
         FirmwareServerStandIn.Firmware(folder, "SW16", "1.3.0")
         FirmwareServerStandIn.Firmware(folder, "IRBlaster", "1.3.0")
+        online.SelectDevice("[02] LANBridge")
         program.Main.BeginInvoke(New Action(AddressOf program.Main.mnuUpdateFirmwareMulti.PerformClick))
         Dim form = TheProgram.Window(Of frmFirmwareUpdMulti)()
         program.OnUi(Sub() form.txtFolder.Text = folder)
