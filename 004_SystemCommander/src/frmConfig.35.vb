@@ -391,8 +391,9 @@ Partial Public Class frmConfig
     Private Delegate Sub CycleThroughNodesDelegate(ByVal rootNode As TreeNodeCollection)
 
     ''' <summary>
-    ''' Selects every node depth-first, pausing one second on each. This runs on the UI thread, so
-    ''' the form does not repaint or respond during the walk; 30 nodes take about 30 seconds.
+    ''' Selects every node depth-first, pausing one second on each. This runs on the UI thread, which
+    ''' handles its messages during each pause (the node's replies among them, which reach it through
+    ''' Invoke), so the replies find their node still selected; 30 nodes take about 30 seconds.
     ''' </summary>
     Private Sub CycleThroughNodes(Optional ByVal rootNode As TreeNodeCollection = Nothing)
         If Me.InvokeRequired Then
@@ -406,7 +407,11 @@ Partial Public Class frmConfig
             For Each node As TreeNode In rootNode
                 treeDevices.SelectedNode = node
 
-                Thread.Sleep(1000)
+                Dim selectedUntil As Date = Now.AddSeconds(1)
+                Do While Now < selectedUntil
+                    Application.DoEvents()
+                    Thread.Sleep(1)
+                Loop
 
                 ' Adds one step per node, matching the GetNodeCount(True) maximum. If nodes are
                 ' added during the walk, Value would pass Maximum and the setter would throw.

@@ -41,9 +41,9 @@ Public Class FirmwareProgram
         Program.OnUi(Sub() Program.Main.treeDevices.SelectedNode = node)
     End Sub
 
-    ''' <summary>Asks the device who it is through the main window and waits for the stand-in's reply holding answer.</summary>
-    Public Sub Asks(ByVal id As Integer, ByVal command As String, ByVal answer As String)
-        Program.OnUi(Sub() Program.Main.SendToCFLink(CommonCode.BuildCFLinkCommand(id, command), False))
+    ''' <summary>Sends the device a command (asks who it is, or sets a setting to data) through the main window and waits for the stand-in's reply holding answer.</summary>
+    Public Sub Asks(ByVal id As Integer, ByVal command As String, ByVal answer As String, Optional ByVal data As String = "")
+        Program.OnUi(Sub() Program.Main.SendToCFLink(CommonCode.BuildCFLinkCommand(id, command, data), False))
         TheProgram.WaitFor(Function() Devices.Lines.Any(Function(l) l.Contains(answer)), "no reply " & answer)
     End Sub
 
@@ -131,10 +131,13 @@ Public Class ProgramJobsTests
         online.Asks(5, "QMINWHO", "-> 05 RMINWHO CFMini:CFM0005:1.3.0:")
     End Sub
 
-    ' A name with characters a file name can't hold (and a backslash, a folder separator under Mono) loses them.
+    ' A name with characters a file name can't hold (and a backslash, a folder separator under Mono) loses them. The
+    ' LAN Bridge's own settings are the device's, here a DNS set first.
     <Fact>
     Public Sub ExportWritesEachNetworksDevicesAsJson()
         online.Device("[08] CFSOLO")
+        online.SelectDevice("[02] LANBridge")
+        online.Asks(2, "CLANDNS", "-> 02 RLANDNS 10.207.9.9", "10.207.9.9")
         program.Main.BeginInvoke(New Action(AddressOf program.Main.mnuExportProject.PerformClick))
         TheProgram.Answer(DialogResult.OK, "requested to reply with their current configuration")
         Dim form = TheProgram.WaitFor(Function() Application.OpenForms.OfType(Of frmExport).FirstOrDefault(Function(f) f.Visible), "frmExport did not open", 90)
@@ -146,6 +149,7 @@ Public Class ProgramJobsTests
         Dim network = JObject.Parse(IO.File.ReadAllText(file))
         Assert.Equal(online.Devices.Bridge, network("IPAddress").ToString())
         Assert.Contains("SW16", network("DeviceList").Select(Function(d) d("Model").ToString()))
+        Assert.Equal("10.207.9.9", network("DeviceList").Single(Function(d) d("Model").ToString() = "LANBridge")("DNS").ToString())
     End Sub
 
     <Fact>
