@@ -169,6 +169,7 @@ Partial Public Class frmConfig
                     m_Querying = False
                     MsgBox("Rule data has been successfully loaded. If you want to save these rules to the hardware device memory, click the 'Save To Device' button.")
                 Catch ex As Exception
+                    m_Querying = False
                     MsgBox("Error restoring rules from backup file. See the log for details.")
                     CommonCode.WriteToLog("Rules Restore Error: " & ex.ToString, True)
                 End Try

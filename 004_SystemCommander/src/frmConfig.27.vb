@@ -198,6 +198,7 @@ Partial Public Class frmConfig
                     Try 'to decode the bytes arrangement to convert them into a schedule collection
                         m_Schedules = CFSCHBuilder.fromBytes(schData)
                     Catch ex As Exception
+                        m_Querying = False
                         MsgBox("An error occurred restoring the Schedule data: " & ex.Message)
                         Exit Sub
                     End Try
@@ -210,6 +211,7 @@ Partial Public Class frmConfig
                     MsgBox("Schedule data has been successfully loaded. If you want to save these schedules to the hardware device memory, click the 'Save To Device' button.")
 
                 Catch ex As Exception
+                    m_Querying = False
                     MsgBox("Error restoring schedules from backup file. See the log for details.")
                     WriteToLog("Schedules Restore Error: " & ex.ToString, True)
                 End Try

@@ -473,6 +473,7 @@ Partial Public Class frmConfig
 
                     MsgBox("IR Rule data has been successfully loaded. If you want to save these IR rules to the hardware device memory, click the 'Save To Device' button.")
                 Catch ex As Exception
+                    m_Querying = False
                     MsgBox("Error restoring IR rules from backup file. See the log for details.")
                     WriteToLog("IR Rules Restore Error: " & ex.ToString, True)
                 End Try

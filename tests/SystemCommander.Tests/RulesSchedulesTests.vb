@@ -196,6 +196,23 @@ Public Class RulesSchedulesTests
                              m.dgvIRR.Rows(0).Selected = True
                              m.btnRemoveIRRule.PerformClick()
                          End Sub)
+
+        ' After a restore from a file that is no backup, of IR rules or of schedules, the device is read again.
+        Dim saved = Shown(m.dgvIRR, m.treeIRMacros)
+        Dim junk = IO.Path.Combine(files, "notes.txt")
+        IO.File.WriteAllText(junk, "not a backup")
+        p.File(AddressOf m.btnIRRRestore.PerformClick, junk, "will clear any IR rules", "Error restoring IR rules from backup file")
+        Assert.Empty(Shown(m.dgvIRR, m.treeIRMacros))
+        ' Load From Device stays off after it; going to another tab and back reads the device.
+        p.Program.OnUi(Sub() m.tabMain.SelectedIndex = 0)
+        p.Show("[06] IRBlaster", m.tabIRRules, Function() m.btnIRRRefresh.Enabled)
+        Assert.Equal(saved, Shown(m.dgvIRR, m.treeIRMacros))
+        p.Show("[02] LANBridge", m.tabSchedule, Function() m.btnSCHRefresh.Enabled)
+        p.File(AddressOf m.btnSCHRestore.PerformClick, junk, "will clear any scheduling", "error occurred restoring the Schedule data")
+        Assert.Empty(Shown(m.dgvSCH, m.treeSchMacro, m.treeHolMacro))
+        Cleared("[06] IRBlaster", m.tabIRRules, m.btnIRRRefresh, m.btnClearIRRules, m.btnClearIRMacros)
+        p.Run(m.btnIRRRefresh, Function() m.btnIRRRefresh.Enabled)
+        Assert.Equal(saved, Shown(m.dgvIRR, m.treeIRMacros))
     End Sub
 
     <Fact>
@@ -354,18 +371,6 @@ Public Class RulesSchedulesTests
             Refused(f.btnOK, If(name = "", "'Schedule Name' cannot be blank", "'Schedule Name' already exists"))
             Close(f, f.btnCancel)
         Next
-    End Sub
-
-    <Fact>
-    Public Sub RestoringAFileThatIsNoBackupIsRefused()
-        Dim junk = IO.Path.Combine(files, "notes.txt")
-        IO.File.WriteAllText(junk, "not a backup")
-        p.Show("[02] LANBridge", m.tabSchedule, Function() m.btnSCHRefresh.Enabled)
-        p.File(AddressOf m.btnSCHRestore.PerformClick, junk, "will clear any scheduling", "error occurred restoring the Schedule data")
-        Assert.Empty(Shown(m.dgvSCH, m.treeSchMacro, m.treeHolMacro))
-        p.Show("[06] IRBlaster", m.tabIRRules, Function() m.btnIRRRefresh.Enabled)
-        p.File(AddressOf m.btnIRRRestore.PerformClick, junk, "will clear any IR rules", "Error restoring IR rules from backup file")
-        Assert.Empty(Shown(m.dgvIRR, m.treeIRMacros))
     End Sub
 
 End Class
