@@ -92,7 +92,7 @@ Public Class ProgramJobsTests
         program.OnUi(Sub() form.cboModel.Text = "MOD4")
         TheProgram.WaitFor(Function() program.OnUi(Function() form.cboCFDevice.Text = "04 (v1.2.0)"), "the MOD4 was not found")
         program.OnUi(Sub() form.btnUpload.PerformClick())
-        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("DONE.")), "the upload did not complete")
+        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("DONE.") AndAlso form.btnCancel.Text = "Close"), "the upload did not complete")
         program.OnUi(Sub() form.btnCancel.PerformClick())
         TheProgram.WaitFor(Function() online.Device("[04] MOD4").Tag.AppVersion = "1.3.0", "the rescan did not show 1.3.0")
     End Sub
@@ -108,7 +108,7 @@ Public Class ProgramJobsTests
         Dim form = TheProgram.Window(Of frmFirmwareUpdMulti)()
         program.OnUi(Sub() form.txtFolder.Text = folder)
         program.OnUi(Sub() form.btnUpload.PerformClick())
-        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("UPLOAD COMPLETED FOR 2 DEVICE(S).")), "the uploads did not complete", 60)
+        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("UPLOAD COMPLETED FOR 2 DEVICE(S).") AndAlso form.btnCancel.Text = "Close"), "the uploads did not complete", 60)
         program.OnUi(Sub() form.btnCancel.PerformClick())
         TheProgram.WaitFor(Function() online.Device("[07] SW16").Tag.AppVersion = "1.3.0" AndAlso online.Device("[06] IRBlaster").Tag.AppVersion = "1.3.0", "the rescan did not show 1.3.0")
     End Sub
@@ -126,7 +126,7 @@ Public Class ProgramJobsTests
 
         program.OnUi(Sub() form.txtFirmware.Text = CommonCode.firmwareDataPath & "CFMini/CFMini_App_v1.3.0.cfx")
         program.OnUi(Sub() form.btnUpload.PerformClick())
-        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("Firmware Update Complete.")), "the upload did not complete")
+        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("Firmware Update Complete.") AndAlso form.btnCancel.Text = "Close"), "the upload did not complete")
         program.OnUi(Sub() form.btnCancel.PerformClick())
         online.Asks(5, "QMINWHO", "-> 05 RMINWHO CFMini:CFM0005:1.3.0:")
     End Sub
