@@ -100,12 +100,12 @@ namespace IxdeNex
             byte[] dircmd_entries_bytes = IRRuleCol.ToDirectCmdsByte(IRRule_entry_start_addr, out dircmd_entry_start_addr);
             byte[] IRRule_entries_bytes = IRRuleCol.ToIRRulesByte(dircmd_entry_start_addr);
 
-            _CFIRRLSBuffer.PutBytes(macro_entries_bytes, macro_entry_start_addr, (ushort)macro_entries_bytes.Length);
+            Array.Copy(macro_entries_bytes, 0, _CFIRRLSBuffer.app, macro_entry_start_addr, macro_entries_bytes.Length);
             // The names are crossed here: IRRule_entry_start_addr holds the direct command start
             // and dircmd_entry_start_addr holds the rule start. The header writes below keep the
             // same pairing.
-            _CFIRRLSBuffer.PutBytes(dircmd_entries_bytes, IRRule_entry_start_addr, (ushort)dircmd_entries_bytes.Length);
-            _CFIRRLSBuffer.PutBytes(IRRule_entries_bytes, dircmd_entry_start_addr, (ushort)IRRule_entries_bytes.Length);
+            Array.Copy(dircmd_entries_bytes, 0, _CFIRRLSBuffer.app, IRRule_entry_start_addr, dircmd_entries_bytes.Length);
+            Array.Copy(IRRule_entries_bytes, 0, _CFIRRLSBuffer.app, dircmd_entry_start_addr, IRRule_entries_bytes.Length);
 
             UInt16 macro_entry_count = (ushort)IRRuleCol.macros.Count;
             UInt16 direct_cmd_entry_count = (ushort)IRRuleCol.Direct_cmd_count;
@@ -288,16 +288,16 @@ namespace IxdeNex
             }
 
             //calculate total bytes from each entry.
-            UInt16 bytes_of_macro_entries = (UInt16)(dircmd_entry_start_addr - macro_entry_start_addr);
-            UInt16 bytes_of_dircmd_entries = (UInt16)(IRRule_entry_start_addr - dircmd_entry_start_addr);
-            UInt16 bytes_of_IRRule_entries = (UInt16)(end_addr_spiflash - IRRule_entry_start_addr + 1);
+            UInt32 bytes_of_macro_entries = (UInt32)(dircmd_entry_start_addr - macro_entry_start_addr);
+            UInt32 bytes_of_dircmd_entries = (UInt32)(IRRule_entry_start_addr - dircmd_entry_start_addr);
+            UInt32 bytes_of_IRRule_entries = (UInt32)(end_addr_spiflash - IRRule_entry_start_addr + 1);
             byte[] macro_entries_bytes = new byte[bytes_of_macro_entries];
             byte[] dircmd_entries_bytes = new byte[bytes_of_dircmd_entries];
             byte[] IRRule_entries_bytes = new byte[bytes_of_IRRule_entries];
 
-            _CFIRRLSbuffer.GetBytes(macro_entries_bytes, macro_entry_start_addr, bytes_of_macro_entries);
-            _CFIRRLSbuffer.GetBytes(dircmd_entries_bytes, dircmd_entry_start_addr, bytes_of_dircmd_entries);
-            _CFIRRLSbuffer.GetBytes(IRRule_entries_bytes, IRRule_entry_start_addr, bytes_of_IRRule_entries);
+            Array.Copy(_CFIRRLSbuffer.app, macro_entry_start_addr, macro_entries_bytes, 0, bytes_of_macro_entries);
+            Array.Copy(_CFIRRLSbuffer.app, dircmd_entry_start_addr, dircmd_entries_bytes, 0, bytes_of_dircmd_entries);
+            Array.Copy(_CFIRRLSbuffer.app, IRRule_entry_start_addr, IRRule_entries_bytes, 0, bytes_of_IRRule_entries);
 
             CFIRRLSCol.FromMacrosByte(macro_entry_start_addr, macro_entry_count, macro_entries_bytes);
             CFIRRLSCol.FromDirectCmdsByte(dircmd_entry_start_addr, direct_cmd_entry_count, dircmd_entries_bytes);

@@ -113,6 +113,13 @@ public class IxdeNexTests
         Assert.Equal(ACTION_TYPE.DIRECT_CMD, back.irrules[1].type);
         Assert.Equal(IRPORT_NO.PORT02, back.irrules[1].port);
         Assert.Equal(CodeStr, back.irrules[1].ircode_str);
+
+        // A rules section longer than 65535 bytes reads back whole.
+        IRRuleCollection many = Rules();
+        for (int i = 0; i < 1500; i++)
+            many.irrules.Add(new IRRule("R" + i, IRPORT_NO.PORT01, CodeStr, ACTION_TYPE.MACRO, "M1"));
+        back = CFIRRLSBuilder.fromBytes(string.Concat(((string[])CFIRRLSBuilder.getBytes(many)).Skip(1)));
+        Assert.Equal(many.irrules.Select(r => r.name), back.irrules.Select(r => r.name));
     }
 
     [Fact]
