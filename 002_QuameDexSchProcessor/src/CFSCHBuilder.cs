@@ -177,20 +177,20 @@ namespace QuameDex.SchProcessor
             {
                 throw new ArgumentException("Error: Checksum doesn't match. Corrupted CFIRX file!");
             }
-            ushort length_of_macro = (ushort)(direct_cmd_entries_start_spiaddr - macro_entries_start_spiaddr);
-            ushort length_of_cmd = (ushort)(holiday_entries_start_spiaddr - direct_cmd_entries_start_spiaddr);
-            ushort length_of_holiday = (ushort)(sch_entries_start_spiaddr - holiday_entries_start_spiaddr);
-            ushort length_of_sch = (ushort)(end_addr - sch_entries_start_spiaddr + 1);
+            uint length_of_macro = direct_cmd_entries_start_spiaddr - macro_entries_start_spiaddr;
+            uint length_of_cmd = holiday_entries_start_spiaddr - direct_cmd_entries_start_spiaddr;
+            uint length_of_holiday = sch_entries_start_spiaddr - holiday_entries_start_spiaddr;
+            uint length_of_sch = end_addr - sch_entries_start_spiaddr + 1;
 
             byte[] macros_byte = new byte[length_of_macro];
             byte[] cmds_byte = new byte[length_of_cmd];
             byte[] holiday_action_byte = new byte[length_of_holiday];
             byte[] sch_byte = new byte[length_of_sch];
 
-            buf.GetBytes(macros_byte, macro_entries_start_spiaddr, length_of_macro);
-            buf.GetBytes(cmds_byte, direct_cmd_entries_start_spiaddr, length_of_cmd);
-            buf.GetBytes(holiday_action_byte, holiday_entries_start_spiaddr, length_of_holiday);
-            buf.GetBytes(sch_byte, sch_entries_start_spiaddr, length_of_sch);
+            Array.Copy(buf.app, macro_entries_start_spiaddr, macros_byte, 0, length_of_macro);
+            Array.Copy(buf.app, direct_cmd_entries_start_spiaddr, cmds_byte, 0, length_of_cmd);
+            Array.Copy(buf.app, holiday_entries_start_spiaddr, holiday_action_byte, 0, length_of_holiday);
+            Array.Copy(buf.app, sch_entries_start_spiaddr, sch_byte, 0, length_of_sch);
 
             //Unpack
             result.FromMacrosByte(macro_entries_start_spiaddr, macro_entries_count, macros_byte);
@@ -227,10 +227,10 @@ namespace QuameDex.SchProcessor
             byte[] Data_holiday = SchCol.ToHolidayActionsByte(holiday_entries_start_spiaddr, out sch_entries_start_spiaddr);
             byte[] Data_sch = SchCol.ToSchedulersByte(sch_entries_start_spiaddr);
 
-            buf.PutBytes(Data_macro, macro_entries_start_spiaddr, (ushort)Data_macro.Length);
-            buf.PutBytes(Data_cmd, cmd_entries_start_spiaddr, (ushort)Data_cmd.Length);
-            buf.PutBytes(Data_holiday, holiday_entries_start_spiaddr, (ushort)Data_holiday.Length);
-            buf.PutBytes(Data_sch, sch_entries_start_spiaddr, (ushort)Data_sch.Length);
+            Array.Copy(Data_macro, 0, buf.app, macro_entries_start_spiaddr, Data_macro.Length);
+            Array.Copy(Data_cmd, 0, buf.app, cmd_entries_start_spiaddr, Data_cmd.Length);
+            Array.Copy(Data_holiday, 0, buf.app, holiday_entries_start_spiaddr, Data_holiday.Length);
+            Array.Copy(Data_sch, 0, buf.app, sch_entries_start_spiaddr, Data_sch.Length);
 
             macro_entries_count = (ushort)SchCol.macros.Count;
             cmd_entries_count = (ushort)SchCol.Direct_cmd_count;

@@ -54,6 +54,17 @@ public class SchProcessorTests
             new object[] { lamp.COMMON_SCH_Enable, lamp.type, lamp.COMMON_RecurInterval, lamp.COMMON_RecurLimit, lamp.DAILY_Interval });
         Assert.Equal(new object[] { SCHEDULER_TYPE.HOLIDAY, "18:30:00", false },
             new object[] { hol.COMMON_SCH_Type, hol.HOLIDAY_End, hol.COMMON_End_enable });
+
+        // A macros section longer than 65535 bytes reads back whole.
+        SchedulerCollection many = Schedules();
+        for (int i = 0; i < 2000; i++)
+        {
+            SchMacro m = new SchMacro("M" + i);
+            m.actions.Add(new SchMacroAction(Cmd, 500));
+            many.macros.Add(m);
+        }
+        back = CFSCHBuilder.fromBytes(string.Concat((string[])CFSCHBuilder.getBytes(many)));
+        Assert.Equal(many.macros.Select(m => m.name), back.macros.Select(m => m.name));
     }
 
     [Fact]
