@@ -38,6 +38,12 @@ public class RulesProcessorTests
         Assert.Equal("START", lines.GetValue(0));
         Assert.Equal("END", lines.GetValue(lines.Length - 1));
         Assert.Equal(Describe(Sample()), Describe(processor.fromBytes(Pages(lines))));
+
+        // Entries longer than 65535 bytes in all read back whole.
+        RulesCollection many = Sample();
+        for (int i = 0; i < 1000; i++)
+            many.rules.Add(new Rule("R" + i, new string('S', 100), "Off"));
+        Assert.Equal(Describe(many), Describe(processor.fromBytes(Pages(processor.getBytes(many)))));
     }
 
     [Fact]

@@ -71,7 +71,7 @@ namespace QuameDex.Rules
 
                 uint end_addr = (uint)(SIZE_OF_BOOT_PAGE + entries.Count - 1);
                 uint num_pages = end_addr / SIZE_OF_BOOT_PAGE + 1;
-                buf.PutBytes(entries.ToArray(), CFRLS_MACRO_ENTRIES_SPIADDR, (ushort)entries.Count);
+                Array.Copy(entries.ToArray(), 0, buf.app, CFRLS_MACRO_ENTRIES_SPIADDR, entries.Count);
                 buf.PutBytes(BitConverter.GetBytes(File_version), CFRLS_FILE_VERSION_SPIADDR, 4);
                 buf.PutBytes(BitConverter.GetBytes(end_addr), CFRLS_END_ADDR_SPIADDR, 4);
                 buf.PutBytes(BitConverter.GetBytes((ushort)num_pages), CFRLS_TOTAL_PAGES_SPIADDR, 2);
