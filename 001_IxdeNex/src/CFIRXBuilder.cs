@@ -242,7 +242,7 @@ namespace IxdeNex
                 _CFIRXBuffer.PutBytes(vectorBytes, start_addr_of_vector, 4);
 
                 _CFIREntry = getCFIREntry(myIRFiles[i]);
-                _CFIRXBuffer.PutBytes(_CFIREntry.ToArray(), entry_start_addr, (ushort)_CFIREntry.Count);
+                Array.Copy(_CFIREntry.ToArray(), 0, _CFIRXBuffer.app, entry_start_addr, _CFIREntry.Count);
 
                 entry_start_addr += (UInt32)_CFIREntry.Count;
 
@@ -403,9 +403,9 @@ namespace IxdeNex
 
                 //CFIREntry
 
-                ushort bytes_of_CFIREntry = (ushort)(cfirx_end_addr - cfirx_start_addr + 1);
+                UInt32 bytes_of_CFIREntry = cfirx_end_addr - cfirx_start_addr + 1;
                 byte[] CFIREntry_bytes = new byte[bytes_of_CFIREntry];
-                _bufferCFIRX.GetBytes(CFIREntry_bytes, cfirx_start_addr, bytes_of_CFIREntry);
+                Array.Copy(_bufferCFIRX.app, cfirx_start_addr, CFIREntry_bytes, 0, bytes_of_CFIREntry);
 
                 IRFile readData = getCFIRFile(CFIREntry_bytes);
 

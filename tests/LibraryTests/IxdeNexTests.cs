@@ -72,6 +72,13 @@ public class IxdeNexTests
         Assert.Equal("TV", files[1].DeviceFamily);
         Assert.Equal("POWER", files[1].IRFunctions.Single().FunctionID);
         Assert.Equal(CodeStr, files[1].IRFunctions[0].Get_STR());
+
+        // An IR file entry longer than 65535 bytes reads back whole.
+        IRFile big = PowerFile();
+        for (int i = 0; i < 2000; i++)
+            big.IRFunctions.Add(big.IRFunctions[0]);
+        files = CFIRXBuilder.fromBytes(((string[])CFIRXBuilder.getBytes(new List<IRFile> { big, PowerFile() })).Skip(1).ToList());
+        Assert.Equal(new[] { 2001, 1 }, files.Select(f => f.IRFunctions.Count));
     }
 
     [Fact]
