@@ -72,6 +72,13 @@ public class IxdeNexTests
         Assert.Equal("TV", files[1].DeviceFamily);
         Assert.Equal("POWER", files[1].IRFunctions.Single().FunctionID);
         Assert.Equal(CodeStr, files[1].IRFunctions[0].Get_STR());
+
+        // An IR file entry longer than 65535 bytes reads back whole.
+        IRFile big = PowerFile();
+        for (int i = 0; i < 2000; i++)
+            big.IRFunctions.Add(big.IRFunctions[0]);
+        files = CFIRXBuilder.fromBytes(((string[])CFIRXBuilder.getBytes(new List<IRFile> { big, PowerFile() })).Skip(1).ToList());
+        Assert.Equal(new[] { 2001, 1 }, files.Select(f => f.IRFunctions.Count));
     }
 
     [Fact]
@@ -113,6 +120,13 @@ public class IxdeNexTests
         Assert.Equal(ACTION_TYPE.DIRECT_CMD, back.irrules[1].type);
         Assert.Equal(IRPORT_NO.PORT02, back.irrules[1].port);
         Assert.Equal(CodeStr, back.irrules[1].ircode_str);
+
+        // A rules section longer than 65535 bytes reads back whole.
+        IRRuleCollection many = Rules();
+        for (int i = 0; i < 1500; i++)
+            many.irrules.Add(new IRRule("R" + i, IRPORT_NO.PORT01, CodeStr, ACTION_TYPE.MACRO, "M1"));
+        back = CFIRRLSBuilder.fromBytes(string.Concat(((string[])CFIRRLSBuilder.getBytes(many)).Skip(1)));
+        Assert.Equal(many.irrules.Select(r => r.name), back.irrules.Select(r => r.name));
     }
 
     [Fact]
