@@ -20,7 +20,7 @@ namespace IxdeNex
         /// </summary>
         public const UInt32 CFIRRLS_LAST_PAGE = 0x3FFF;
 
-        public const UInt32 CFIRRLS_START_SPIADDR = CFIRRLS_FIRST_PAGE * 0x100;
+        public const UInt32 CFIRRLS_START_SPIADDR = CFIRRLS_FIRST_PAGE * SIZE_OF_BOOT_PAGE;
         /// <summary>
         /// Header layout, all little-endian: checksum(4), end address(4), total pages(4), three
         /// section start addresses(4 each), three counts(2 each), file version(4). That ends at
@@ -44,7 +44,7 @@ namespace IxdeNex
         /// Entries begin on the second page, so the whole first page (SIZE_OF_BOOT_PAGE) is
         /// reserved for the header.
         /// </summary>
-        public const UInt32 CFIRRLS_MACRO_ENTRIES_SPIADDR = CFIRRLS_CHECKSUM_SPIADDR + 0x100;
+        public const UInt32 CFIRRLS_MACRO_ENTRIES_SPIADDR = CFIRRLS_CHECKSUM_SPIADDR + SIZE_OF_BOOT_PAGE;
 
         public const UInt32 File_version = 3;
 
@@ -89,23 +89,20 @@ namespace IxdeNex
             UInt32 total_pages_spiflash;
             //Calculate addr for Macro Entries in spiflash
             UInt32 macro_entry_start_addr = CFIRRLS_MACRO_ENTRIES_SPIADDR;
-            //Calculate addr for IRRule Entries in spiflash
-            UInt32 IRRule_entry_start_addr;
             //Calculate addr for DirectCMD Entries in spiflash
             UInt32 dircmd_entry_start_addr;
+            //Calculate addr for IRRule Entries in spiflash
+            UInt32 IRRule_entry_start_addr;
 
             // Each section starts where the previous one ended, so these three calls must run in
             // this order. The out values carry the running address forward.
-            byte[] macro_entries_bytes = IRRuleCol.ToMacrosByte(macro_entry_start_addr, out IRRule_entry_start_addr);
-            byte[] dircmd_entries_bytes = IRRuleCol.ToDirectCmdsByte(IRRule_entry_start_addr, out dircmd_entry_start_addr);
-            byte[] IRRule_entries_bytes = IRRuleCol.ToIRRulesByte(dircmd_entry_start_addr);
+            byte[] macro_entries_bytes = IRRuleCol.ToMacrosByte(macro_entry_start_addr, out dircmd_entry_start_addr);
+            byte[] dircmd_entries_bytes = IRRuleCol.ToDirectCmdsByte(dircmd_entry_start_addr, out IRRule_entry_start_addr);
+            byte[] IRRule_entries_bytes = IRRuleCol.ToIRRulesByte(IRRule_entry_start_addr);
 
             Array.Copy(macro_entries_bytes, 0, _CFIRRLSBuffer.app, macro_entry_start_addr, macro_entries_bytes.Length);
-            // The names are crossed here: IRRule_entry_start_addr holds the direct command start
-            // and dircmd_entry_start_addr holds the rule start. The header writes below keep the
-            // same pairing.
-            Array.Copy(dircmd_entries_bytes, 0, _CFIRRLSBuffer.app, IRRule_entry_start_addr, dircmd_entries_bytes.Length);
-            Array.Copy(IRRule_entries_bytes, 0, _CFIRRLSBuffer.app, dircmd_entry_start_addr, IRRule_entries_bytes.Length);
+            Array.Copy(dircmd_entries_bytes, 0, _CFIRRLSBuffer.app, dircmd_entry_start_addr, dircmd_entries_bytes.Length);
+            Array.Copy(IRRule_entries_bytes, 0, _CFIRRLSBuffer.app, IRRule_entry_start_addr, IRRule_entries_bytes.Length);
 
             UInt16 macro_entry_count = (ushort)IRRuleCol.macros.Count;
             UInt16 direct_cmd_entry_count = (ushort)IRRuleCol.Direct_cmd_count;
@@ -115,9 +112,9 @@ namespace IxdeNex
             // give 556 bytes, end address 0x32022B, and 3 pages after rounding up.
             UInt32 total_bytes_of_CFIRRLS = (UInt32)(SIZE_OF_BOOT_PAGE + macro_entries_bytes.Length + dircmd_entries_bytes.Length + IRRule_entries_bytes.Length);
             end_addr_spiflash = CFIRRLS_START_SPIADDR + total_bytes_of_CFIRRLS - 1;
-            total_pages_spiflash = total_bytes_of_CFIRRLS / 256;
+            total_pages_spiflash = total_bytes_of_CFIRRLS / SIZE_OF_BOOT_PAGE;
 
-            if ((total_bytes_of_CFIRRLS % 256) > 0)
+            if ((total_bytes_of_CFIRRLS % SIZE_OF_BOOT_PAGE) > 0)
             {
                 total_pages_spiflash++;
             }
@@ -125,8 +122,8 @@ namespace IxdeNex
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(end_addr_spiflash), CFIRRLS_END_ADDR_SPIADDR, 4);
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(total_pages_spiflash), CFIRRLS_TOTAL_PAGES_SPIADDR, 4);
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(macro_entry_start_addr), CFIRRLS_MACRO_ENTRIES_START_SPIADDR, 4);
-            _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(IRRule_entry_start_addr), CFIRRLS_DIRECT_CMD_ENTRIES_START_SPIADDR, 4);
-            _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(dircmd_entry_start_addr), CFIRRLS_IRRULE_ENTRIES_START_SPIADDR, 4);
+            _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(dircmd_entry_start_addr), CFIRRLS_DIRECT_CMD_ENTRIES_START_SPIADDR, 4);
+            _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(IRRule_entry_start_addr), CFIRRLS_IRRULE_ENTRIES_START_SPIADDR, 4);
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(macro_entry_count), CFIRRLS_MACRO_ENTRIES_COUNT_SPIADDR, 2);
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(direct_cmd_entry_count), CFIRRLS_DIRECT_CMD_ENTRIES_COUNT_SPIADDR, 2);
             _CFIRRLSBuffer.PutBytes(BitConverter.GetBytes(IRRule_entry_count), CFIRRLS_IRRULE_ENTRIES_COUNT_SPIADDR, 2);
@@ -157,7 +154,7 @@ namespace IxdeNex
             {
                 // Each line is the 4-byte little-endian page address as 8 hex characters, followed
                 // by 256 data bytes as 512 hex characters, 520 characters in all.
-                tempU32 = CFIRRLS_START_SPIADDR + (i * 256);
+                tempU32 = CFIRRLS_START_SPIADDR + (i * SIZE_OF_BOOT_PAGE);
                 tempU32Byte = BitConverter.GetBytes(tempU32);
                 tempU32String = Helper.convert_hex_to_ascii_hex(tempU32Byte);
 
@@ -288,9 +285,9 @@ namespace IxdeNex
             }
 
             //calculate total bytes from each entry.
-            UInt32 bytes_of_macro_entries = (UInt32)(dircmd_entry_start_addr - macro_entry_start_addr);
-            UInt32 bytes_of_dircmd_entries = (UInt32)(IRRule_entry_start_addr - dircmd_entry_start_addr);
-            UInt32 bytes_of_IRRule_entries = (UInt32)(end_addr_spiflash - IRRule_entry_start_addr + 1);
+            UInt32 bytes_of_macro_entries = dircmd_entry_start_addr - macro_entry_start_addr;
+            UInt32 bytes_of_dircmd_entries = IRRule_entry_start_addr - dircmd_entry_start_addr;
+            UInt32 bytes_of_IRRule_entries = end_addr_spiflash - IRRule_entry_start_addr + 1;
             byte[] macro_entries_bytes = new byte[bytes_of_macro_entries];
             byte[] dircmd_entries_bytes = new byte[bytes_of_dircmd_entries];
             byte[] IRRule_entries_bytes = new byte[bytes_of_IRRule_entries];
