@@ -30,8 +30,8 @@ namespace HelperLibrary
         /// </summary>
         public row_buffer()
         {
-            // The range is inclusive, so 0x7FFFFF covers all 8388608 bytes.
-            FillBytes(app, 0xFF, 0x000000, 0x7FFFFF);
+            // The range is inclusive, so TOTAL_BYTES - 1 covers every byte.
+            FillBytes(app, 0xFF, 0x000000, TOTAL_BYTES - 1);
             // Inclusive 0x00..0xFF fills all 256 bytes of the page.
             FillBytes(blank_page, 0xFF, 0x00, 0xFF);
         }

@@ -18,7 +18,7 @@ namespace IxdeNex
         {
             // Unwritten flash reads as 0xFF, so every byte starts erased; the checksum and the
             // vector-table end test rely on this fill.
-            FillBytes(app, 0xFF, 0, 0x400000 - 1);
+            FillBytes(app, 0xFF, 0, TOTAL_BYTES - 1);
             FillBytes(blank_page, 0xFF, 0, 255);
         }
 

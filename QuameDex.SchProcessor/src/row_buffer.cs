@@ -12,7 +12,7 @@ namespace QuameDex.SchProcessor
 
         public row_buffer()
         {
-            FillBytes(app, 0xFF, 0, 0x3FFFFF);
+            FillBytes(app, 0xFF, 0, TOTAL_BYTES - 1);
             FillBytes(blank_page, 0xFF, 0x00, 0xFF);
         }
 
