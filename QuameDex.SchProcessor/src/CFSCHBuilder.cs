@@ -92,7 +92,7 @@ namespace QuameDex.SchProcessor
             List<string> data_list = new List<string>();
 
             row_buffer buf = new row_buffer();
-            byte[] ascii_hex_dest;
+            byte[] page_bytes;
             int actual_length;
 
             //Analyz hex dump to read
@@ -110,18 +110,18 @@ namespace QuameDex.SchProcessor
                     bytes_string = bytes_string.Remove(0, actual_length);
                 }
             }
-            uint hex_addr;
+            uint page_addr;
             for (int i = 0; i < data_list.Count; i++)
             {
                 if (data_list[i].Length == 520)
                 {
-                    hex_addr = BitConverter.ToUInt32(Helper.convert_ascii_hex_to_hex(data_list[i].Substring(0, 8)), 0);
-                    ascii_hex_dest = Helper.convert_ascii_hex_to_hex(data_list[i].Substring(8, (data_list[i].Length - 8)));
-                    if (hex_addr > row_buffer.TOTAL_BYTES - (uint)ascii_hex_dest.Length)
+                    page_addr = BitConverter.ToUInt32(Helper.convert_ascii_hex_to_hex(data_list[i].Substring(0, 8)), 0);
+                    page_bytes = Helper.convert_ascii_hex_to_hex(data_list[i].Substring(8, (data_list[i].Length - 8)));
+                    if (page_addr > row_buffer.TOTAL_BYTES - (uint)page_bytes.Length)
                     {
                         throw new ArgumentException("Error: Invalid CFIRRLS image bytes!");
                     }
-                    buf.PutBytes(ascii_hex_dest, hex_addr, (ushort)ascii_hex_dest.Length);
+                    buf.PutBytes(page_bytes, page_addr, (ushort)page_bytes.Length);
                 }
                 else if (data_list[i] != "END")
                 {
@@ -131,34 +131,34 @@ namespace QuameDex.SchProcessor
             uint checksum = 0;
             uint calc_checksum = 0;
 
-            byte[] ushort_cast = new byte[4];
-            buf.GetBytes(ushort_cast, 0, 4);
-            checksum = BitConverter.ToUInt32(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, 4, 4);
-            buf.GetBytes(ushort_cast, 8, 4);
-            uint end_addr = BitConverter.ToUInt32(ushort_cast, 0);
+            byte[] field_bytes = new byte[4];
+            buf.GetBytes(field_bytes, CFSCH_CHECKSUM_SPIADDR, 4);
+            checksum = BitConverter.ToUInt32(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_FILE_VERSION_SPIADDR, 4);
+            buf.GetBytes(field_bytes, CFSCH_END_ADDR_SPIADDR, 4);
+            uint end_addr = BitConverter.ToUInt32(field_bytes, 0);
 
-            buf.GetBytes(ushort_cast, CFSCH_MACRO_ENTRIES_START_SPIADDR, 4);
-            uint macro_entries_start_spiaddr = BitConverter.ToUInt32(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_DIRECT_CMD_ENTRIES_START_SPIADDR, 4);
-            uint direct_cmd_entries_start_spiaddr = BitConverter.ToUInt32(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_HOLIDAY_ENTRIES_START_SPIADDR, 4);
-            uint holiday_entries_start_spiaddr = BitConverter.ToUInt32(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_SCH_ENTRIES_START_SPIADDR, 4);
-            uint sch_entries_start_spiaddr = BitConverter.ToUInt32(ushort_cast, 0);
+            buf.GetBytes(field_bytes, CFSCH_MACRO_ENTRIES_START_SPIADDR, 4);
+            uint macro_entries_start_spiaddr = BitConverter.ToUInt32(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_DIRECT_CMD_ENTRIES_START_SPIADDR, 4);
+            uint direct_cmd_entries_start_spiaddr = BitConverter.ToUInt32(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_HOLIDAY_ENTRIES_START_SPIADDR, 4);
+            uint holiday_entries_start_spiaddr = BitConverter.ToUInt32(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_SCH_ENTRIES_START_SPIADDR, 4);
+            uint sch_entries_start_spiaddr = BitConverter.ToUInt32(field_bytes, 0);
 
-            ushort_cast = new byte[2];
-            buf.GetBytes(ushort_cast, CFSCH_TOTAL_PAGES_SPIADDR, 2);
-            uint num_page = BitConverter.ToUInt16(ushort_cast, 0);
+            field_bytes = new byte[2];
+            buf.GetBytes(field_bytes, CFSCH_TOTAL_PAGES_SPIADDR, 2);
+            uint num_page = BitConverter.ToUInt16(field_bytes, 0);
 
-            buf.GetBytes(ushort_cast, CFSCH_MACRO_ENTRIES_COUNT_SPIADDR, 2);
-            ushort macro_entries_count = BitConverter.ToUInt16(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_DIRECT_CMD_ENTRIES_COUNT_SPIADDR, 2);
-            ushort cmd_entries_count = BitConverter.ToUInt16(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_HOLIDAY_ENTRIES_COUNT_SPIADDR, 2);
-            ushort holiday_entries_count = BitConverter.ToUInt16(ushort_cast, 0);
-            buf.GetBytes(ushort_cast, CFSCH_SCH_ENTRIES_COUNT_SPIADDR, 2);
-            ushort sch_entries_count = BitConverter.ToUInt16(ushort_cast, 0);
+            buf.GetBytes(field_bytes, CFSCH_MACRO_ENTRIES_COUNT_SPIADDR, 2);
+            ushort macro_entries_count = BitConverter.ToUInt16(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_DIRECT_CMD_ENTRIES_COUNT_SPIADDR, 2);
+            ushort cmd_entries_count = BitConverter.ToUInt16(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_HOLIDAY_ENTRIES_COUNT_SPIADDR, 2);
+            ushort holiday_entries_count = BitConverter.ToUInt16(field_bytes, 0);
+            buf.GetBytes(field_bytes, CFSCH_SCH_ENTRIES_COUNT_SPIADDR, 2);
+            ushort sch_entries_count = BitConverter.ToUInt16(field_bytes, 0);
 
             if (end_addr >= row_buffer.TOTAL_BYTES
                 || macro_entries_start_spiaddr > direct_cmd_entries_start_spiaddr
@@ -204,7 +204,7 @@ namespace QuameDex.SchProcessor
 
         public static Array getBytes(SchedulerCollection SchCol)
         {
-            List<string> tmp_url = new List<string>();
+            List<string> page_lines = new List<string>();
             row_buffer buf = new row_buffer();
 
             uint checksum = 0;
@@ -239,8 +239,8 @@ namespace QuameDex.SchProcessor
 
             total_length = (uint)(SIZE_OF_BOOT_PAGE + Data_macro.Length + Data_cmd.Length + Data_holiday.Length + Data_sch.Length);
             end_addr = total_length - 1;
-            num_pages = total_length / CFSCH_MACRO_ENTRIES_SPIADDR;
-            if ((total_length % CFSCH_MACRO_ENTRIES_SPIADDR) > 0)
+            num_pages = total_length / SIZE_OF_BOOT_PAGE;
+            if ((total_length % SIZE_OF_BOOT_PAGE) > 0)
             {
                 num_pages++;
             }
@@ -263,21 +263,19 @@ namespace QuameDex.SchProcessor
             buf.PutBytes(BitConverter.GetBytes(checksum), CFSCH_CHECKSUM_SPIADDR, 4);
 
             //URL and Body
-            string tmp_line;
-            byte[] tmp_body = new byte[SIZE_OF_BOOT_PAGE];
-            uint tmp_addr = 0;
-            byte[] ushort_cast = new byte[4];
+            byte[] page_bytes = new byte[SIZE_OF_BOOT_PAGE];
+            uint page_addr = 0;
+            byte[] addr_bytes;
 
             for (uint i = 0; i < num_pages; i++)
             {
-                tmp_addr = i * CFSCH_MACRO_ENTRIES_SPIADDR;
-                ushort_cast = BitConverter.GetBytes(tmp_addr);
-                buf.GetBytes(tmp_body, tmp_addr, SIZE_OF_BOOT_PAGE);
-                tmp_line = Helper.convert_hex_to_ascii_hex(ushort_cast) + Helper.convert_hex_to_ascii_hex(tmp_body);
-                tmp_url.Add(tmp_line);
+                page_addr = i * SIZE_OF_BOOT_PAGE;
+                addr_bytes = BitConverter.GetBytes(page_addr);
+                buf.GetBytes(page_bytes, page_addr, SIZE_OF_BOOT_PAGE);
+                page_lines.Add(Helper.convert_hex_to_ascii_hex(addr_bytes) + Helper.convert_hex_to_ascii_hex(page_bytes));
             }
             System.IO.File.WriteAllText("HexDump_w.Txt", Utils.HexDump(buf.app, 16));
-            return tmp_url.ToArray();
+            return page_lines.ToArray();
         }
     }
 }
