@@ -309,20 +309,20 @@ namespace QuameDex.SchProcessor
                 interval = (UInt32)interval_time.TotalSeconds;
             }
 
-            UInt32 enddate = 0;
+            UInt32 recur_limit_secs = 0;
             // The recurrence limit is stored as seconds after the start time, not as an absolute
             // time. For a start at 08:00 with a limit of 17:00, the value is 9 h = 32400.
             if (COMMON_RecurLimit_enable)
             {
                 DateTime recur_interval_stopon_datetime = starting_datetime.Add(TimeSpan.Parse(COMMON_RecurLimit));
-                enddate = Helper.DateTime2Time_T(recur_interval_stopon_datetime);
-                if (enddate > starting_time_secs) // PM
+                recur_limit_secs = Helper.DateTime2Time_T(recur_interval_stopon_datetime);
+                if (recur_limit_secs > starting_time_secs) // PM
                 {
-                    enddate -= starting_time_secs;
+                    recur_limit_secs -= starting_time_secs;
                 }
                 else // AM
                 {
-                    enddate = (UInt32)(starting_date + 86400 + (UInt32)TimeSpan.Parse(COMMON_RecurLimit).TotalSeconds - starting_time_secs);
+                    recur_limit_secs = starting_date + 86400 + (UInt32)TimeSpan.Parse(COMMON_RecurLimit).TotalSeconds - starting_time_secs;
                 }
             }
 
@@ -350,7 +350,7 @@ namespace QuameDex.SchProcessor
             header_data.AddRange(BitConverter.GetBytes(starting_date));
             header_data.AddRange(BitConverter.GetBytes(starting_time_secs));
             header_data.AddRange(BitConverter.GetBytes(interval));
-            header_data.AddRange(BitConverter.GetBytes(enddate));
+            header_data.AddRange(BitConverter.GetBytes(recur_limit_secs));
             header_data.AddRange(BitConverter.GetBytes(expire_datetime_secs));
             // Each case pads its block to exactly 7 bytes, so the name always starts at offset 37
             // of the entry.
@@ -656,23 +656,23 @@ namespace QuameDex.SchProcessor
 
         public byte[] ToHolidayActionsByte(UInt32 start_address, out UInt32 next_available_address)
         {
-            UInt32 cur_length = 0;
+            UInt32 entry_address = 0;
             ArrayList macros_data = new ArrayList();
             for (int i = 0; i < this.holiday_macros.Count; i++)
             {
                 // The address is taken before the entry is appended, so it points at the entry's
                 // first byte. With start_address 100 and entries of 20 and 30 bytes, the addresses
                 // are 100 and 120, and next_available_address is 150.
-                cur_length = start_address + (UInt32)(macros_data.Count);
+                entry_address = start_address + (UInt32)(macros_data.Count);
                 macros_data.AddRange(this.holiday_macros[i].ToHolidayActionByte());
-                macro_index_bank.Add(this.holiday_macros[i].name, cur_length);
+                macro_index_bank.Add(this.holiday_macros[i].name, entry_address);
             }
             next_available_address = (UInt32)(start_address + macros_data.Count);
             return macros_data.ToArray(typeof(byte)) as byte[];
         }
         public void FromHolidayActionsByte(UInt32 start_address, UInt32 macros_count, byte[] bytes)
         {
-            UInt32 cur_length = 0;
+            UInt32 entry_address = 0;
             List<byte[]> macros_bytes = Helper.slice_macro_entries(bytes);
             if (macros_bytes.Count != macros_count)
             {
@@ -683,30 +683,30 @@ namespace QuameDex.SchProcessor
             {
                 // These addresses must match the ones ToHolidayActionsByte gave, so start_address
                 // must be the same value that was used when writing.
-                cur_length = start_address + (UInt32)(from);
+                entry_address = start_address + (UInt32)(from);
                 from += macros_bytes[i].Length;
                 SchHolidayMacro temp_macro = new SchHolidayMacro();
                 temp_macro.FromHolidayActionByte(macros_bytes[i]);
                 this.holiday_macros.Add(temp_macro);
-                action_data_bank.Add(cur_length, temp_macro.name);
+                action_data_bank.Add(entry_address, temp_macro.name);
             }
         }
         public byte[] ToMacrosByte(UInt32 start_address, out UInt32 next_available_address)
         {
-            UInt32 cur_length = 0;
+            UInt32 entry_address = 0;
             ArrayList macros_data = new ArrayList();
             for (int i = 0; i < this.macros.Count; i++)
             {
-                cur_length = start_address + (UInt32)(macros_data.Count);
+                entry_address = start_address + (UInt32)(macros_data.Count);
                 macros_data.AddRange(this.macros[i].ToMacroByte());
-                macro_index_bank.Add(this.macros[i].name, cur_length);
+                macro_index_bank.Add(this.macros[i].name, entry_address);
             }
             next_available_address = (UInt32)(start_address + macros_data.Count);
             return macros_data.ToArray(typeof(byte)) as byte[];
         }
         public void FromMacrosByte(UInt32 start_address, UInt32 macros_count, byte[] bytes)
         {
-            UInt32 cur_length = 0;
+            UInt32 entry_address = 0;
             List<byte[]> macros_bytes = Helper.slice_macro_entries(bytes);
             if (macros_bytes.Count != macros_count)
             {
@@ -715,17 +715,17 @@ namespace QuameDex.SchProcessor
             int from = 0;
             for (int i = 0; i < macros_count; i++)
             {
-                cur_length = start_address + (UInt32)(from);
+                entry_address = start_address + (UInt32)(from);
                 from += macros_bytes[i].Length;
                 SchMacro temp_macro = new SchMacro();
                 temp_macro.FromMacroByte(macros_bytes[i]);
                 this.macros.Add(temp_macro);
-                action_data_bank.Add(cur_length, temp_macro.name);
+                action_data_bank.Add(entry_address, temp_macro.name);
             }
         }
         public byte[] ToDirectCmdsByte(UInt32 start_address, out UInt32 next_available_address)
         {
-            UInt32 entry_length = 0;
+            UInt32 entry_address = 0;
             ArrayList directCmds_data = new ArrayList();
             for (int i = 0; i < this.schedulers.Count; i++)
             {
@@ -734,7 +734,7 @@ namespace QuameDex.SchProcessor
                     // Only schedulers with the DIRECT_CMD type add an entry here. The command
                     // string itself is the key, so schedulers with the same command text would
                     // collide in macro_index_bank.
-                    entry_length = start_address + (UInt32)(directCmds_data.Count);
+                    entry_address = start_address + (UInt32)(directCmds_data.Count);
                     byte[] direct_payload = Helper.cmd_string_to_cmd_bytes(this.schedulers[i].action_data);
                     // This counter is never reset here, so each call adds to the total from
                     // earlier calls.
@@ -745,7 +745,7 @@ namespace QuameDex.SchProcessor
                     directCmds_data.AddRange(BitConverter.GetBytes((UInt16)direct_payload.Length));
                     directCmds_data.AddRange(direct_payload);
                     directCmds_data.Add((byte)0x7d);
-                    macro_index_bank.Add(this.schedulers[i].action_data, entry_length);
+                    macro_index_bank.Add(this.schedulers[i].action_data, entry_address);
                 }
             }
             next_available_address = (uint)(start_address + directCmds_data.Count);
@@ -754,7 +754,7 @@ namespace QuameDex.SchProcessor
 
         public void FromDirectCmdsByte(UInt32 start_address, UInt32 direct_cmd_entries_count, byte[] bytes)
         {
-            UInt32 entry_length = 0;
+            UInt32 entry_address = 0;
             String cmdstring = "";
             List<byte[]> cmds_bytes = Helper.slice_direct_cmd_entries(bytes);
             if (cmds_bytes.Count != direct_cmd_entries_count)
@@ -765,13 +765,13 @@ namespace QuameDex.SchProcessor
             int from = 0;
             for (int i = 0; i < direct_cmd_entries_count; i++)
             {
-                entry_length = start_address + (UInt32)(from);
+                entry_address = start_address + (UInt32)(from);
                 cmdstring = Helper.cmd_bytes_to_cmd_string(cmds_bytes[i]);
                 // The 1 + 2 + 1 adds back the 0x7b, the UInt16 length and the 0x7d from the
                 // framing in ToDirectCmdsByte, so the addresses stay in step with the written
                 // image.
                 from += cmds_bytes[i].Length + 1 + 2 + 1;
-                action_data_bank.Add(entry_length, cmdstring);
+                action_data_bank.Add(entry_address, cmdstring);
             }
         }
         public byte[] ToSchedulersByte(UInt32 start_address)
