@@ -98,8 +98,8 @@ namespace QuameDex.SchProcessor
                     {
                         throw new ArgumentException("Error: macro entries corrupted!");
                     }
-                    ushort macro_name_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    ushort entry_size = (ushort)(1 + 4 + macro_name_length + 1);
+                    ushort macro_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
+                    ushort entry_size = (ushort)(1 + 4 + macro_length + 1);
  
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x7d)
                     {
@@ -174,8 +174,8 @@ namespace QuameDex.SchProcessor
                     {
                         throw new ArgumentException("Error: action entries corrupted!");
                     }
-                    ushort action_name_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    ushort entry_size = (ushort)(1 + 2 + action_name_length + 1);
+                    ushort action_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
+                    ushort entry_size = (ushort)(1 + 2 + action_length + 1);
  
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x5d)
                     {

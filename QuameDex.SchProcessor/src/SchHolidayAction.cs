@@ -27,11 +27,11 @@ namespace QuameDex.SchProcessor
             //Convert
             byte[] cmd = Helper.cmd_string_to_cmd_bytes(command);
 
-            byte[] ushort_cast = BitConverter.GetBytes((ushort)(cmd.Length + 1));
+            byte[] length_bytes = BitConverter.GetBytes((ushort)(cmd.Length + 1));
 
             //Packing
             result.Add((byte)0x5B);
-            result.AddRange(ushort_cast);
+            result.AddRange(length_bytes);
             result.Add(repeats);
             result.AddRange(cmd);
             result.Add((byte)0x5d);
@@ -48,10 +48,10 @@ namespace QuameDex.SchProcessor
             }
 
             //UnPacking
-            int name_length = BitConverter.ToUInt16(bytes, 1);
+            int action_length = BitConverter.ToUInt16(bytes, 1);
             repeats = bytes[3];
 
-            byte[] cmd = new byte[(name_length - 1)];
+            byte[] cmd = new byte[(action_length - 1)];
 
             Array.Copy(bytes, 4, cmd, 0, cmd.Length);
 

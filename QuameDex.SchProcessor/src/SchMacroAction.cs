@@ -26,13 +26,13 @@ namespace QuameDex.SchProcessor
             //Convert
             byte[] cmd = Helper.cmd_string_to_cmd_bytes(command);
 
-            byte[] ushort_cast = BitConverter.GetBytes((ushort)(cmd.Length + 4));
-            byte[] uint_cast = BitConverter.GetBytes(delay);
+            byte[] length_bytes = BitConverter.GetBytes((ushort)(cmd.Length + 4));
+            byte[] delay_bytes = BitConverter.GetBytes(delay);
             
             //Packing
             result.Add((byte)0x5B);
-            result.AddRange(ushort_cast);
-            result.AddRange(uint_cast);
+            result.AddRange(length_bytes);
+            result.AddRange(delay_bytes);
             result.AddRange(cmd);
             result.Add((byte)0x5d);
 
@@ -48,10 +48,10 @@ namespace QuameDex.SchProcessor
             }
 
             //UnPacking
-            int name_length = BitConverter.ToUInt16(bytes, 1);
+            int action_length = BitConverter.ToUInt16(bytes, 1);
             delay = BitConverter.ToUInt32(bytes, 3);
 
-            byte[] cmd = new byte[(name_length - 4)];
+            byte[] cmd = new byte[(action_length - 4)];
 
             Array.Copy(bytes, 7, cmd, 0, cmd.Length);
 
