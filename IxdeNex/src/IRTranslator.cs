@@ -190,7 +190,7 @@ namespace IxdeNex
             wFrqDivString = ProntoRAW.Substring(5, 4);
             hLenString = ProntoRAW.Substring(10, 4);
             rLenString = ProntoRAW.Substring(15, 4);
-            int hLenByte, rLenByte;
+            int headerStart, repeaterStart;
             int hLenCount = Int32.Parse(hLenString, System.Globalization.NumberStyles.HexNumber);
             int rLenCount = Int32.Parse(rLenString, System.Globalization.NumberStyles.HexNumber);
             // Four preamble words plus two words per pair, e.g. 1 header and 1 repeater pair gives
@@ -200,74 +200,74 @@ namespace IxdeNex
                 return null;
             }
 
-            hLenByte = 0x14;
-            rLenByte = hLenByte + hLenCount * 2 * 5;
+            headerStart = 0x14;
+            repeaterStart = headerStart + hLenCount * 2 * 5;
             // Device ticks per Pronto unit, the inverse of the factor used in BurstList_To_RAW.
             float SINGLE_TIME = Int32.Parse(wFrqDivString, System.Globalization.NumberStyles.HexNumber) / 4.145146f;
-            int hVal;
-            int rVal;
-            int hRes;
-            int rRes;
-            String hstr = "";
-            String rstr = "";
+            int onVal;
+            int offVal;
+            int onTicks;
+            int offTicks;
+            String onStr = "";
+            String offStr = "";
             for (int i = 0; i < hLenCount; i++)
             {
-                hstr = ProntoRAW.Substring(hLenByte + i * 10, 4);
-                hVal = Int32.Parse(hstr, System.Globalization.NumberStyles.HexNumber);
-                rstr = ProntoRAW.Substring(hLenByte + i * 10 + 5, 4);
-                rVal = Int32.Parse(rstr, System.Globalization.NumberStyles.HexNumber);
-                hRes = (int)(hVal * SINGLE_TIME / 25);
-                rRes = (int)(rVal * SINGLE_TIME / 25);
+                onStr = ProntoRAW.Substring(headerStart + i * 10, 4);
+                onVal = Int32.Parse(onStr, System.Globalization.NumberStyles.HexNumber);
+                offStr = ProntoRAW.Substring(headerStart + i * 10 + 5, 4);
+                offVal = Int32.Parse(offStr, System.Globalization.NumberStyles.HexNumber);
+                onTicks = (int)(onVal * SINGLE_TIME / 25);
+                offTicks = (int)(offVal * SINGLE_TIME / 25);
                 //convert into IR String
-                int temp = hRes / 255;
-                int temp2 = hRes % 255;
-                for (int index = 0; index < temp; index++)
+                int fullChunks = onTicks / 255;
+                int remainder = onTicks % 255;
+                for (int index = 0; index < fullChunks; index++)
                 {
                     ir.IRData.Header += "01";
                     ir.IRData.Header += "FF";
                 }
                 ir.IRData.Header += "01";
-                ir.IRData.Header += temp2.ToString("X").PadLeft(2, '0');
-                temp = rRes / 255;
-                temp2 = rRes % 255;
-                for (int index = 0; index < temp; index++)
+                ir.IRData.Header += remainder.ToString("X").PadLeft(2, '0');
+                fullChunks = offTicks / 255;
+                remainder = offTicks % 255;
+                for (int index = 0; index < fullChunks; index++)
                 {
                     ir.IRData.Header += "00";
                     ir.IRData.Header += "FF";
                 }
                 ir.IRData.Header += "00";
-                ir.IRData.Header += temp2.ToString("X").PadLeft(2, '0');
+                ir.IRData.Header += remainder.ToString("X").PadLeft(2, '0');
             }
 
             for (int i = 0; i < rLenCount; i++)
             {
-                hstr = ProntoRAW.Substring(rLenByte + i * 10, 4);
-                hVal = Int32.Parse(hstr, System.Globalization.NumberStyles.HexNumber);
-                rstr = ProntoRAW.Substring(rLenByte + i * 10 + 5, 4);
-                rVal = Int32.Parse(rstr, System.Globalization.NumberStyles.HexNumber);
-                hRes = (int)(hVal * SINGLE_TIME / 25);
-                rRes = (int)(rVal * SINGLE_TIME / 25);
-                hRes = (int)(hVal * SINGLE_TIME / 25);
-                rRes = (int)(rVal * SINGLE_TIME / 25);
+                onStr = ProntoRAW.Substring(repeaterStart + i * 10, 4);
+                onVal = Int32.Parse(onStr, System.Globalization.NumberStyles.HexNumber);
+                offStr = ProntoRAW.Substring(repeaterStart + i * 10 + 5, 4);
+                offVal = Int32.Parse(offStr, System.Globalization.NumberStyles.HexNumber);
+                onTicks = (int)(onVal * SINGLE_TIME / 25);
+                offTicks = (int)(offVal * SINGLE_TIME / 25);
+                onTicks = (int)(onVal * SINGLE_TIME / 25);
+                offTicks = (int)(offVal * SINGLE_TIME / 25);
                 //convert into IR String
-                int temp = hRes / 255;
-                int temp2 = hRes % 255;
-                for (int index = 0; index < temp; index++)
+                int fullChunks = onTicks / 255;
+                int remainder = onTicks % 255;
+                for (int index = 0; index < fullChunks; index++)
                 {
                     ir.IRData.Repeater += "01";
                     ir.IRData.Repeater += "FF";
                 }
                 ir.IRData.Repeater += "01";
-                ir.IRData.Repeater += temp2.ToString("X").PadLeft(2, '0');
-                temp = rRes / 255;
-                temp2 = rRes % 255;
-                for (int index = 0; index < temp; index++)
+                ir.IRData.Repeater += remainder.ToString("X").PadLeft(2, '0');
+                fullChunks = offTicks / 255;
+                remainder = offTicks % 255;
+                for (int index = 0; index < fullChunks; index++)
                 {
                     ir.IRData.Repeater += "00";
                     ir.IRData.Repeater += "FF";
                 }
                 ir.IRData.Repeater += "00";
-                ir.IRData.Repeater += temp2.ToString("X").PadLeft(2, '0');
+                ir.IRData.Repeater += remainder.ToString("X").PadLeft(2, '0');
             }
             ir.wFrqDiv = Int32.Parse(wFrqDivString, System.Globalization.NumberStyles.HexNumber);
             return ir;
