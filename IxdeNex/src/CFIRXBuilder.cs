@@ -234,7 +234,7 @@ namespace IxdeNex
 
                 // Vector i sits at 0x100 + 8*i. More than 128 files would run past page 4 into the
                 // entry area at 0x500.
-                start_addr_of_vector = 0x100 + ((UInt32)i * 8);
+                start_addr_of_vector = CFIRX_VECTOR_PAGE0_SPIADDR + ((UInt32)i * 8);
                 end_addr_of_vector = start_addr_of_vector + 4;
 
                 byte[] vectorBytes;
@@ -358,7 +358,7 @@ namespace IxdeNex
                 throw new ArgumentException("Error: Invalid CFIRX image bytes!");
             }
 
-            for (UInt32 i = 4; i <= endCFIRXAddr; i++)
+            for (UInt32 i = CFIRX_END_ADDR_SPIADDR; i <= endCFIRXAddr; i++)
             {
                 sum_calcd += (UInt32)_bufferCFIRX.app[i];
             }
@@ -375,7 +375,7 @@ namespace IxdeNex
             {
                 UInt32 addr_vector_start;
                 UInt32 addr_vector_end;
-                addr_vector_start = 0x100 + ((UInt32)temp_i * 8);
+                addr_vector_start = CFIRX_VECTOR_PAGE0_SPIADDR + ((UInt32)temp_i * 8);
                 addr_vector_end = addr_vector_start + 4;
 
                 byte[] tempData = new byte[4];

@@ -311,7 +311,7 @@ namespace IxdeNex
                 // Length counts UTF-16 characters, not encoded bytes. A null value throws
                 // NullReferenceException here rather than ArgumentOutOfRangeException. The same
                 // holds for every setter below.
-                if (value.Length > 10)
+                if (value.Length > DeviceIDLen)
                 {
                     throw new ArgumentOutOfRangeException("DeviceID length greater than 10 bytes");
                 }
@@ -329,7 +329,7 @@ namespace IxdeNex
             get { return manufacturer; }
             set
             {
-                if (value.Length > 20)
+                if (value.Length > ManufacturerLen)
                 {
                     throw new ArgumentOutOfRangeException("Manufacturer length greater than 20 bytes");
                 }
@@ -347,7 +347,7 @@ namespace IxdeNex
             get { return devicemodel; }
             set
             {
-                if (value.Length > 20)
+                if (value.Length > DeviceModelLen)
                 {
                     throw new ArgumentOutOfRangeException("DeviceModel length greater than 20 bytes");
                 }
@@ -365,7 +365,7 @@ namespace IxdeNex
             get { return remotemodel; }
             set
             {
-                if (value.Length > 20)
+                if (value.Length > RemoteModelLen)
                 {
                     throw new ArgumentOutOfRangeException("RemoteModel length greater than 20 bytes");
                 }
@@ -383,7 +383,7 @@ namespace IxdeNex
             get { return description; }
             set
             {
-                if (value.Length > 100)
+                if (value.Length > DescriptionLen)
                 {
                     throw new ArgumentOutOfRangeException("Description length greater than 100 bytes");
                 }
@@ -398,16 +398,16 @@ namespace IxdeNex
         /// </summary>
         public string FileName
         {
-            get { return filemame; }
+            get { return filename; }
             set
             {
-                if (value.Length > 50)
+                if (value.Length > FileNameLen)
                 {
                     throw new ArgumentOutOfRangeException("FileName length greater than 50 bytes");
                 }
                 else
                 {
-                    filemame = value;
+                    filename = value;
                 }
             }
         }
@@ -419,7 +419,7 @@ namespace IxdeNex
             get { return lastmodified; }
             set
             {
-                if (value.Length > 10)
+                if (value.Length > LastModifiedLen)
                 {
                     throw new ArgumentOutOfRangeException("LastModified length greater than 10 bytes");
                 }
@@ -437,7 +437,7 @@ namespace IxdeNex
             get { return devicefamily; }
             set
             {
-                if (value.Length > 20)
+                if (value.Length > DeviceFamilyLen)
                 {
                     throw new ArgumentOutOfRangeException("DeviceFamily length greater than 20 bytes");
                 }
@@ -456,7 +456,7 @@ namespace IxdeNex
         private string devicemodel = "";
         private string remotemodel = "";
         private string description = "";
-        private string filemame = "";
+        private string filename = "";
         private string lastmodified = "";
         private string devicefamily = "";
 
