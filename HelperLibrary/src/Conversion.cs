@@ -78,9 +78,7 @@ namespace HelperLibrary
             DateTime sTime = new DateTime(1970, 1, 1);
 
             // The fractional seconds are dropped by the cast, so 1970-01-01 00:00:01.9 gives 1.
-            uint ttime_t = (uint)(datetime - sTime).TotalSeconds;
-
-            return ttime_t;
+            return (uint)(datetime - sTime).TotalSeconds;
 
         }
 
@@ -143,7 +141,7 @@ namespace HelperLibrary
                 if (data[i] == '\\' && data[i + 1] == 'x')
                 {
                     string hex_byte = data.Substring(i + 2, 2);
-                    ret_arr.Add((byte)(byte.Parse(hex_byte, System.Globalization.NumberStyles.HexNumber)));
+                    ret_arr.Add(byte.Parse(hex_byte, System.Globalization.NumberStyles.HexNumber));
                     i += 3;
                 }
                 else

@@ -277,8 +277,7 @@ namespace IxdeNex
                 sum += (UInt32)_CFIRXBuffer.app[i];
             }
 
-            byte[] _sumBytes = BitConverter.GetBytes(sum);
-            _CFIRXBuffer.PutBytes(_sumBytes, CFIRX_CHECKSUM_SPIADDR, 4);
+            _CFIRXBuffer.PutBytes(BitConverter.GetBytes(sum), CFIRX_CHECKSUM_SPIADDR, 4);
 
             string temp;
             byte[] tempBytes = new byte[256];
@@ -407,9 +406,7 @@ namespace IxdeNex
                 byte[] CFIREntry_bytes = new byte[bytes_of_CFIREntry];
                 Array.Copy(_bufferCFIRX.app, cfirx_start_addr, CFIREntry_bytes, 0, bytes_of_CFIREntry);
 
-                IRFile readData = getCFIRFile(CFIREntry_bytes);
-
-                CFIRFiles.Add(readData);
+                CFIRFiles.Add(getCFIRFile(CFIREntry_bytes));
             }
 
             File.WriteAllText("HexDump_r.Txt", Utils.HexDump(_bufferCFIRX.app, 16));

@@ -188,8 +188,7 @@ namespace IxdeNex
                     return null;
                 }
                 IRGroups = GroupIR(IRBursts);
-                IRFunction ret = BuildIR(freqDiv, IRGroups);
-                return ret;
+                return BuildIR(freqDiv, IRGroups);
             }
             catch 
             {

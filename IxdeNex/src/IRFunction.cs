@@ -167,18 +167,15 @@ namespace IxdeNex
 
             header = IRData.Header;
             repeater = IRData.Repeater;
-            int HL = header.Length;
-            hL = HL.ToString("X").PadLeft(4, '0');
-            int RL = repeater.Length;
-            rL = RL.ToString("X").PadLeft(4, '0');
+            hL = header.Length.ToString("X").PadLeft(4, '0');
+            rL = repeater.Length.ToString("X").PadLeft(4, '0');
 
             if ((header != "") || (repeater != ""))
             {
                 str_payload = str_repeats + str_preamble + hL + rL + str_frqDiv + header + repeater;
-                int pl = str_payload.Length;
                 // The leading length counts only the payload that follows, not its own four
                 // characters.
-                str_IRCode = pl.ToString("X").PadLeft(4, '0') + str_payload;
+                str_IRCode = str_payload.Length.ToString("X").PadLeft(4, '0') + str_payload;
             }
 
             return str_IRCode;
@@ -191,7 +188,6 @@ namespace IxdeNex
             // Repeats above 255 are truncated to one byte.
             byte repeats = (byte)MinRepeats;
             byte preamble = 0;
-            int frqDiv = wFrqDiv;
 
             // Each byte is two hex characters; an odd trailing character is dropped.
             HL = IRData.Header.Length / 2;
@@ -208,14 +204,13 @@ namespace IxdeNex
                 bytes.Add(preamble);
                 bytes.AddRange(BitConverter.GetBytes((UInt16)HL));
                 bytes.AddRange(BitConverter.GetBytes((UInt16)RL));
-                bytes.AddRange(BitConverter.GetBytes((UInt16)frqDiv));
+                bytes.AddRange(BitConverter.GetBytes((UInt16)wFrqDiv));
                 bytes.AddRange(header);
                 bytes.AddRange(repeater);
 
-                int l = bytes.Count;
                 // The length prefix is inserted last so that it counts every byte after it, itself
                 // excluded.
-                bytes.InsertRange(0, BitConverter.GetBytes((UInt16)l));
+                bytes.InsertRange(0, BitConverter.GetBytes((UInt16)bytes.Count));
             }
             return bytes.ToArray();
         }

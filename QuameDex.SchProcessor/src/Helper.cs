@@ -30,14 +30,12 @@ namespace QuameDex.SchProcessor
 
         public static uint DateTime2Time_T(DateTime datetime)
         {
-            var time_t = (uint)(datetime - new DateTime (1970, 1, 1)).TotalSeconds;
-            return time_t;
+            return (uint)(datetime - new DateTime (1970, 1, 1)).TotalSeconds;
         }
 
         public static DateTime Time_T2DateTime(uint time_t)
         {
-            DateTime result = new DateTime(1970, 1, 1).AddSeconds(time_t);
-            return result;
+            return new DateTime(1970, 1, 1).AddSeconds(time_t);
         }
 
         public static List<byte[]> slice_direct_cmd_entries(byte[] bytes)
