@@ -135,7 +135,7 @@ Public Class DeviceJobsTests
         p.Toggle()
     End Sub
 
-    ' Job 2: Connection Settings, Direct TCP with Test; OK saves it and goes online again that way.
+    ' Connection Settings, Direct TCP with Test; OK saves it and goes online again that way.
     <Fact>
     Public Sub ConnectionSettingsAreTestedSavedAndUsedByTheNextGoOnline()
         p.Post(Sub() main.mnuSettings.PerformClick())
@@ -156,7 +156,7 @@ Public Class DeviceJobsTests
         BackToUdp()
     End Sub
 
-    ' Job 3: online in UDP both networks are found; Connect via TCP on one goes online to its bridge; offline
+    ' Online in UDP both networks are found; Connect via TCP on one goes online to its bridge; offline
     ' empties the tree.
     <Fact>
     Public Sub GoingOnlineFindsTheNetworksAndConnectViaTcpReachesTheBridge()
@@ -213,7 +213,7 @@ Public Class DeviceJobsTests
         BackToUdp()
     End Sub
 
-    ' Job 5: the LAN Bridge page shows what the bridge has; a slot and a startup command with colons are saved
+    ' The LAN Bridge page shows what the bridge has; a slot and a startup command with colons are saved
     ' and read back.
     <Fact>
     Public Sub TheLanBridgePageSavesSlotsAndStartupCommandsAndReadsThemBack()
@@ -258,7 +258,7 @@ Public Class DeviceJobsTests
         Assert.True(p.Program.OnUi(Function() main.dtCFSoloTMETime.Enabled And main.chkCFSoloSyncPCTime.Checked))
     End Sub
 
-    ' Job 6: a relay module keeps its power-on states, and its relays follow the buttons.
+    ' A relay module keeps its power-on states, and its relays follow the buttons.
     <Fact>
     Public Sub ARelayModuleKeepsItsPowerOnStatesAndItsRelaysFollowTheButtons()
         p.Choose("Slot 2: MOD-RY4")
@@ -290,7 +290,7 @@ Public Class DeviceJobsTests
         Assert.Equal("L", p.Program.OnUi(Function() main.dgvModuleRelay(1, 1).Value))
     End Sub
 
-    ' Job 6, IR data: the MEM builder lists the device IDs in IR memory (saved by the IR file manager) each time
+    ' IR data: the MEM builder lists the device IDs in IR memory (saved by the IR file manager) each time
     ' it opens, and OK puts device:function into the port's data.
     <Fact>
     Public Sub TheMemBuilderListsTheIrMemoryEachTimeItOpens()
@@ -339,7 +339,7 @@ Public Class DeviceJobsTests
              End Sub)
     End Sub
 
-    ' Job 7: a built command reaches the device and its reply is logged; the sent line copied from the log goes
+    ' A built command reaches the device and its reply is logged; the sent line copied from the log goes
     ' out again from the raw tab.
     <Fact>
     Public Sub ATestCommandIsAnsweredAndACopiedLogLineSendsItAgain()
@@ -363,7 +363,7 @@ Public Class DeviceJobsTests
         p.Program.OnUi(Sub() main.tabTest.SelectedTab = main.tabTestBuilder)
     End Sub
 
-    ' Job 8: the log colours what is sent, what comes back and errors (with the error list's text); its menu
+    ' The log colours what is sent, what comes back and errors (with the error list's text); its menu
     ' goes to the end and clears it.
     <Fact>
     Public Sub TheLogColoursItsLinesAndItsMenuGoesToTheEndAndClears()
@@ -419,7 +419,7 @@ Public Class DeviceConflictTests
         p = program
     End Sub
 
-    ' Job 4: two devices that answer to one ID are shown in frmDeviceConflict with new IDs proposed; an ID picked
+    ' Two devices that answer to one ID are shown in frmDeviceConflict with new IDs proposed; an ID picked
     ' from the list that another row holds is refused, a free one is set on OK, and the next scan finds both.
     <Fact>
     Public Sub DevicesSharingAnIdGetNewIdsAndTheNextScanFindsThem()

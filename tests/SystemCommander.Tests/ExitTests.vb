@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Job 16, exit: unsaved rules or schedules are asked about (No keeps the window), and the window's place is saved on
+''' Exit: unsaved rules or schedules are asked about (No keeps the window), and the window's place is saved on
 ''' exit and restored at the next start.
 ''' </summary>
 Public Class ExitTests

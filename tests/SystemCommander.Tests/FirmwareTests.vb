@@ -39,7 +39,7 @@ Public Class FirmwareServerStandIn
 End Class
 
 ''' <summary>
-''' Job 13, firmware check: GitHubAPI and the Firmware window (frmFirmware) against the firmware server stand-in.
+''' Firmware check: GitHubAPI and the Firmware window (frmFirmware) against the firmware server stand-in.
 ''' </summary>
 Public Class FirmwareTests
     Implements IDisposable

@@ -56,7 +56,7 @@ Public Class FirmwareProgram
 End Class
 
 ''' <summary>
-''' Jobs 13 to 15 in the running program: firmware updates that the device stand-in takes as its new version (main
+''' In the running program: firmware updates that the device stand-in takes as its new version (main
 ''' window, Single, Multi, Fixed), the discovery export, About, a control's help text and the new-firmware popup.
 ''' </summary>
 Public Class ProgramJobsTests

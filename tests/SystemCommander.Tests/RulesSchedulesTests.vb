@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports SystemCommander
 
 ''' <summary>
-''' JOBS.md 9 to 12 through the main window against the device stand-in: rules, IR rules and
+''' Through the main window against the device stand-in: rules, IR rules and
 ''' schedules are made with their dialogs, saved to a device and loaded back, backed up to a file
 ''' and restored; IR files are added, sent to a port and kept in the device's IR memory.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports SystemCommander.My
 
 Public Class SettingsTests
 
-    ' Job 16: what was changed comes back after a restart, and so does what this run never touched
+    ' What was changed comes back after a restart, and so does what this run never touched
     ' (on a new machine, the defaults).
     <Fact>
     Public Sub SavedSettingsAndUntouchedOnesSurviveARestart()

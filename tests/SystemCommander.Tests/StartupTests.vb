@@ -1,7 +1,7 @@
 Public Class StartupTests
 
     ''' <summary>
-    ''' JOBS.md 1: the program's own start opens frmConfig, which loads the device library and the error list.
+    ''' The program's own start opens frmConfig, which loads the device library and the error list.
     ''' </summary>
     <Fact>
     Public Sub TheProgramStartsAndItsMainWindowLoads()
