@@ -177,10 +177,10 @@ Public Class DeviceCommon
         End Function
 
         ''' <summary>
-        ''' Despite its parameter name, this parses the mode. Unknown text returns OFF.
+        ''' Parses the mode. Unknown text returns OFF.
         ''' </summary>
-        Public Shared Function GetModeInteger(parityString As String) As ComPortMode
-            Select Case parityString
+        Public Shared Function GetModeInteger(modeString As String) As ComPortMode
+            Select Case modeString
                 Case "232"
                     Return Port_COM.ComPortMode.RS232
                 Case "4XXF"

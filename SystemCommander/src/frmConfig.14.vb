@@ -162,9 +162,9 @@ Partial Public Class frmConfig
          Else
             v_IOPorts = m_CFMini.IOPorts
          End If
-         Dim strPort As String
+         Dim strMode As String
          Dim intThres As Integer
-         Dim strIOMode As String
+         Dim strPOS As String
          Dim strPrts() As String
 
 
@@ -173,18 +173,18 @@ Partial Public Class frmConfig
          ' Field 0 is not read here.
          For loopCounter As Integer = 1 To m_IOPorts.Length - 1
             strPrts = m_IOPorts(loopCounter).Split(":")
-            strPort = strPrts(1)
+            strMode = strPrts(1)
             intThres = CInt(strPrts(2))
-            strIOMode = strPrts(3)
+            strPOS = strPrts(3)
 
             ' Entry n fills grid row n-1 and port n-1. Entries beyond the grid rows are skipped.
             If dgvModuleIO.RowCount > loopCounter - 1 Then
-               dgvModuleIO.Rows(loopCounter - 1).Cells(1).Value = strPort
+               dgvModuleIO.Rows(loopCounter - 1).Cells(1).Value = strMode
                dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Value = intThres / 10
-               dgvModuleIO.Rows(loopCounter - 1).Cells("colIOPOS").Value = strIOMode
+               dgvModuleIO.Rows(loopCounter - 1).Cells("colIOPOS").Value = strPOS
 
                ' An unrecognised code leaves the row styling and the port mode unchanged.
-               Select Case strPort
+               Select Case strMode
                   Case "D"
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").ReadOnly = True
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Style.ForeColor = Color.Gray
@@ -257,16 +257,16 @@ Partial Public Class frmConfig
 
          Dim strIOMode As String
          Dim strPrts() As String
-         Dim strIOPort As String
+         Dim strValue As String
 
          ' Here entries are positional: entry n updates status panel n, with field 1 as the mode
          ' and field 2 as the value.
          For loopCounter As Integer = 1 To m_IOStates.Length - 1
             strPrts = m_IOStates(loopCounter).Split(":")
             strIOMode = strPrts(1)
-            strIOPort = strPrts(2)
+            strValue = strPrts(2)
 
-            m_StatusIO(loopCounter).SetMode(strIOMode, strIOPort)
+            m_StatusIO(loopCounter).SetMode(strIOMode, strValue)
 
          Next
 
@@ -293,7 +293,7 @@ Partial Public Class frmConfig
 
          Dim strMode As String
          Dim strPrts() As String
-         Dim strIOPort As Integer
+         Dim intIOPort As Integer
          Dim strValue As String
 
          For loopCounter As Integer = 1 To m_IOStates.Length - 1
@@ -301,10 +301,10 @@ Partial Public Class frmConfig
             ' Unlike the full status list, change entries carry their own port number after the
             ' first character, so "P03:D:1" updates panel 3. Entries may therefore be partial or
             ' in any order.
-            strIOPort = CInt(strPrts(0).Substring(1))
+            intIOPort = CInt(strPrts(0).Substring(1))
             strMode = strPrts(1)
             strValue = strPrts(2)
-            m_StatusIO(strIOPort).SetMode(strMode, strValue)
+            m_StatusIO(intIOPort).SetMode(strMode, strValue)
          Next
 
       End If

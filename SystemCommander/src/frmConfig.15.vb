@@ -188,21 +188,21 @@ Partial Public Class frmConfig
 
     Private Sub gridModuleCOM_EditingControlShowing(ByVal sender As [Object], ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvModuleCOM.EditingControlShowing
 
-        Dim l_objCOMCFlmmb As ComboBox = TryCast(e.Control, ComboBox)
+        Dim l_cboModeEditor As ComboBox = TryCast(e.Control, ComboBox)
 
-        If l_objCOMCFlmmb IsNot Nothing Then
+        If l_cboModeEditor IsNot Nothing Then
             ' The grid reuses its editing control, so remove the handler before adding it.
             ' Otherwise each edit would attach another copy and the handler would run several
             ' times.
-            RemoveHandler l_objCOMCFlmmb.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
-            AddHandler l_objCOMCFlmmb.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
+            RemoveHandler l_cboModeEditor.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
+            AddHandler l_cboModeEditor.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
         End If
 
-        Dim l_objCOMFCMmb As ComboBox = TryCast(e.Control, ComboBox)
+        Dim l_cboFlowControlEditor As ComboBox = TryCast(e.Control, ComboBox)
 
-        If l_objCOMFCMmb IsNot Nothing Then
-            RemoveHandler l_objCOMFCMmb.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
-            AddHandler l_objCOMFCMmb.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
+        If l_cboFlowControlEditor IsNot Nothing Then
+            RemoveHandler l_cboFlowControlEditor.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
+            AddHandler l_cboFlowControlEditor.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
         End If
 
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class frmConfig
         Dim MacroFound() As DataRow
         Dim ActionFound() As DataRow
         Dim NewMacroName As String = ""
-        Dim strMacroName As String
+        Dim strNetworkName As String
         Dim m_CFUnit As Integer
         Dim m_Overwrite As Boolean
         Dim RuleFound() As DataRow
@@ -38,9 +38,7 @@ Partial Public Class frmConfig
 
                 For Each row In dgvRLS.SelectedRows
 
-                    ' strMacroName holds the chosen network name here. It is compared with
-                    ' CurrentNetwork.Name and passed as the network.
-                    strMacroName = frmRuleDuplicate.cboCFNetwork.Text
+                    strNetworkName = frmRuleDuplicate.cboCFNetwork.Text
                     ' The device text must start with "[" and two hex digits, as built for
                     ' m_CFDevice above. For example, "[0A] ..." yields "0A", which is 10.
                     m_CFUnit = CommonCode.HexString2Integer(frmRuleDuplicate.cboCFDevice.Text.Substring(1, 2))
@@ -49,46 +47,46 @@ Partial Public Class frmConfig
                     ' Same network and same device means the copy stays on this controller. The
                     ' rule name gets a "Copy Of " prefix, the grid is updated, no macro is copied,
                     ' and the overwrite option is not used on this path.
-                    If (CurrentNetwork.Name = strMacroName And m_SelectedNode.Tag.CFLinkID = m_CFUnit) Then
+                    If (CurrentNetwork.Name = strNetworkName And m_SelectedNode.Tag.CFLinkID = m_CFUnit) Then
                         dgvRLS.Rows.Add("Copy Of " & row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
-                        msNonQueryRule("ADD", strMacroName, m_CFUnit, "Copy Of " & row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
+                        msNonQueryRule("ADD", strNetworkName, m_CFUnit, "Copy Of " & row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
                     Else
                         If m_Overwrite Then
-                            msNonQueryRule("DELETE", strMacroName, m_CFUnit, row.Cells("colRuleName").Value, "", "")
-                            msNonQueryRule("ADD", strMacroName, m_CFUnit, row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
+                            msNonQueryRule("DELETE", strNetworkName, m_CFUnit, row.Cells("colRuleName").Value, "", "")
+                            msNonQueryRule("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
                         Else
                             ' DeviceID is matched as the decimal text of the unit number. Without
                             ' overwrite, a rule is only added when no rule with that name exists
                             ' on the target.
-                            Sqlstr = "NetworkName = '" & strMacroName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & row.Cells("colRuleName").Value & "'"
+                            Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & row.Cells("colRuleName").Value & "'"
                             RuleFound = m_DSRules.Tables("Rule").Select(Sqlstr)
                             If RuleFound.Length = 0 Then
-                                msNonQueryRule("ADD", strMacroName, m_CFUnit, row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
+                                msNonQueryRule("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
                             End If
                         End If
 
                         'If Macro Not Exist Create Them
-                        If Not CurrentNetwork.Name = strMacroName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
+                        If Not CurrentNetwork.Name = strNetworkName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
                             ' The source actions are read from the controller being shown. The
                             ' target check uses the chosen network and device.
                             SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & row.Cells("colRuleMacroName").Value & "'"
 
-                            DestSqlstr = "NetworkName = '" & strMacroName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & row.Cells("colRuleMacroName").Value & "'"
+                            DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & row.Cells("colRuleMacroName").Value & "'"
 
                             If m_Overwrite Then
                                 ' This order leaves the target macro with exactly the source's
                                 ' actions. Its actions are cleared, the macro is deleted and
                                 ' re-added, and then the source actions are copied in.
-                                msNonQueryAction("CLEAR", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value, 0, 0, 0, "")
-                                msNonQueryMacro("DELETE", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value)
-                                msNonQueryMacro("ADD", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value)
+                                msNonQueryAction("CLEAR", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value, 0, 0, 0, "")
+                                msNonQueryMacro("DELETE", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value)
+                                msNonQueryMacro("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value)
 
                                 ActionFound = m_DSRules.Tables("Action").Select(SrcSqlstr)
                                 If ActionFound.Length > 0 Then
                                     For Each ActionRow1 In ActionFound
                                         ' ActionID and ActionSeq are copied as they are, so the
                                         ' target keeps the source's action order.
-                                        msNonQueryAction("ADD", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value, ActionRow1("ActionID"), ActionRow1("ActionSeq"), ActionRow1("Delay"), ActionRow1("Command"))
+                                        msNonQueryAction("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value, ActionRow1("ActionID"), ActionRow1("ActionSeq"), ActionRow1("Delay"), ActionRow1("Command"))
                                     Next
                                 End If
                             Else
@@ -98,13 +96,13 @@ Partial Public Class frmConfig
                                 MacroFound = m_DSRules.Tables("Macro").Select(DestSqlstr)
                                 If MacroFound.Length = 0 Then
                                     'Create New Macro
-                                    msNonQueryMacro("ADD", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value)
+                                    msNonQueryMacro("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value)
 
                                     ActionFound = m_DSRules.Tables("Action").Select(SrcSqlstr)
 
                                     If ActionFound.Length > 0 Then
                                         For Each ActionRow In ActionFound
-                                            msNonQueryAction("ADD", strMacroName, m_CFUnit, row.Cells("colRuleMacroName").Value, ActionRow("ActionID"), ActionRow("ActionSeq"), ActionRow("Delay"), ActionRow("Command"))
+                                            msNonQueryAction("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleMacroName").Value, ActionRow("ActionID"), ActionRow("ActionSeq"), ActionRow("Delay"), ActionRow("Command"))
                                         Next
                                     End If
                                 End If
@@ -116,7 +114,7 @@ Partial Public Class frmConfig
                 Next
             Else
 
-                strMacroName = frmRuleDuplicate.cboCFNetwork.Text
+                strNetworkName = frmRuleDuplicate.cboCFNetwork.Text
                 m_CFUnit = CommonCode.HexString2Integer(frmRuleDuplicate.cboCFDevice.Text.Substring(1, 2))
                 ' The dialog can give the macro a different name. The new rule points at this
                 ' name.
@@ -126,52 +124,52 @@ Partial Public Class frmConfig
                 ' A single copy to the same controller shows the dialog's values in the grid as
                 ' entered, without the "Copy Of " prefix. It still goes through the overwrite or
                 ' name check below.
-                If (CurrentNetwork.Name = strMacroName And m_SelectedNode.Tag.CFLinkID = m_CFUnit) Then
+                If (CurrentNetwork.Name = strNetworkName And m_SelectedNode.Tag.CFLinkID = m_CFUnit) Then
                     dgvRLS.Rows.Add(frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
                 End If
 
                 If m_Overwrite Then
-                    msNonQueryRule("DELETE", strMacroName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, "", "")
-                    msNonQueryRule("ADD", strMacroName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
+                    msNonQueryRule("DELETE", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, "", "")
+                    msNonQueryRule("ADD", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
                 Else
-                    Sqlstr = "NetworkName = '" & strMacroName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & frmRuleDuplicate.txtRuleName.Text & "'"
+                    Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & frmRuleDuplicate.txtRuleName.Text & "'"
                     RuleFound = m_DSRules.Tables("Rule").Select(Sqlstr)
                     If RuleFound.Length = 0 Then
-                        msNonQueryRule("ADD", strMacroName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
+                        msNonQueryRule("ADD", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
                     End If
                 End If
 
 
                 'If Macro Not Exist Create Them
-                If Not CurrentNetwork.Name = strMacroName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
+                If Not CurrentNetwork.Name = strNetworkName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
                     ' The actions are read under the source row's macro name but written under
                     ' NewMacroName, so a macro can be copied under a different name.
                     SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvRLS.SelectedRows(0).Cells("colRuleMacroName").Value & "'"
 
-                    DestSqlstr = "NetworkName = '" & strMacroName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & NewMacroName & "'"
+                    DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & NewMacroName & "'"
 
                     If m_Overwrite Then
-                        msNonQueryAction("CLEAR", strMacroName, m_CFUnit, NewMacroName, 0, 0, 0, "")
-                        msNonQueryMacro("DELETE", strMacroName, m_CFUnit, NewMacroName)
-                        msNonQueryMacro("ADD", strMacroName, m_CFUnit, NewMacroName)
+                        msNonQueryAction("CLEAR", strNetworkName, m_CFUnit, NewMacroName, 0, 0, 0, "")
+                        msNonQueryMacro("DELETE", strNetworkName, m_CFUnit, NewMacroName)
+                        msNonQueryMacro("ADD", strNetworkName, m_CFUnit, NewMacroName)
 
                         ActionFound = m_DSRules.Tables("Action").Select(SrcSqlstr)
                         If ActionFound.Length > 0 Then
                             For Each ActionRow1 In ActionFound
-                                msNonQueryAction("ADD", strMacroName, m_CFUnit, NewMacroName, ActionRow1("ActionID"), ActionRow1("ActionSeq"), ActionRow1("Delay"), ActionRow1("Command"))
+                                msNonQueryAction("ADD", strNetworkName, m_CFUnit, NewMacroName, ActionRow1("ActionID"), ActionRow1("ActionSeq"), ActionRow1("Delay"), ActionRow1("Command"))
                             Next
                         End If
                     Else
                         MacroFound = m_DSRules.Tables("Macro").Select(DestSqlstr)
                         If MacroFound.Length = 0 Then
                             'Create New Macro
-                            msNonQueryMacro("ADD", strMacroName, m_CFUnit, NewMacroName)
+                            msNonQueryMacro("ADD", strNetworkName, m_CFUnit, NewMacroName)
 
                             ActionFound = m_DSRules.Tables("Action").Select(SrcSqlstr)
 
                             If ActionFound.Length > 0 Then
                                 For Each ActionRow In ActionFound
-                                    msNonQueryAction("ADD", strMacroName, m_CFUnit, NewMacroName, ActionRow("ActionID"), ActionRow("ActionSeq"), ActionRow("Delay"), ActionRow("Command"))
+                                    msNonQueryAction("ADD", strNetworkName, m_CFUnit, NewMacroName, ActionRow("ActionID"), ActionRow("ActionSeq"), ActionRow("Delay"), ActionRow("Command"))
                                 Next
                             End If
                         End If

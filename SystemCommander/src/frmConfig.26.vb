@@ -7,37 +7,37 @@ Partial Public Class frmConfig
 
     Private Sub btnSCHSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSCHSave.Click
 
-        Dim data As New TreeView
+        Dim macroTree As New TreeView
         ' Every lookup below reuses this filter, so only rows for the selected device on the
         ' current network are validated and sent. Quotes in the network name are doubled to fit
         ' DataTable.Select expression syntax.
-        Dim ParentNode As String = "NetworkName = '" & Replace(CurrentNetwork.Name, "'", "''") & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'"
+        Dim deviceFilter As String = "NetworkName = '" & Replace(CurrentNetwork.Name, "'", "''") & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'"
         ' This is a validation pass that runs before anything is built. The first macro with no
         ' actions stops the save and focuses the tree for its type, where type 5 is the holiday
         ' tree.
-        If (m_DSSchedules.Tables("Macro").Select(ParentNode)).Length > 0 Then
-            Dim SchMacros As DataTable = m_DSSchedules.Tables("Macro").Select(ParentNode).CopyToDataTable
+        If (m_DSSchedules.Tables("Macro").Select(deviceFilter)).Length > 0 Then
+            Dim SchMacros As DataTable = m_DSSchedules.Tables("Macro").Select(deviceFilter).CopyToDataTable
             For Each lDr As DataRow In SchMacros.Rows
                 Select Case lDr("MacroType")
                     Case 5
-                        data = treeHolMacro
+                        macroTree = treeHolMacro
                     Case Else
-                        data = treeSchMacro
+                        macroTree = treeSchMacro
                 End Select
-                Dim MacroNamen As String = " AND MacroType = '" & lDr("MacroType") & "'"
+                Dim macroTypeFilter As String = " AND MacroType = '" & lDr("MacroType") & "'"
                 ' Actions are fetched in ActionSeq order, matching how they are added to the macro
                 ' below.
-                Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(ParentNode & MacroNamen & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
+                Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(deviceFilter & macroTypeFilter & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
                 If schMacroActions.Length = 0 Then
                     MessageBox.Show("Macro '" & lDr("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    data.Focus()
+                    macroTree.Focus()
                     Exit Sub
                 End If
             Next
         End If
 
         ' A device with macros but no schedule rows is refused.
-        Dim drs() As DataRow = m_DSSchedules.Tables("Schedule").Select(ParentNode)
+        Dim drs() As DataRow = m_DSSchedules.Tables("Schedule").Select(deviceFilter)
         If drs.Length = 0 Then
             MessageBox.Show("Schedule entry is empty !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dgvSCH.Focus()
@@ -47,8 +47,8 @@ Partial Public Class frmConfig
         ' A fresh collection on each save, so nothing from an earlier save or query is resent.
         m_Schedules = New SchedulerCollection
 
-        If (m_DSSchedules.Tables("Macro").Select(ParentNode)).Length > 0 Then
-            Dim SchMacros As DataTable = m_DSSchedules.Tables("Macro").Select(ParentNode).CopyToDataTable
+        If (m_DSSchedules.Tables("Macro").Select(deviceFilter)).Length > 0 Then
+            Dim SchMacros As DataTable = m_DSSchedules.Tables("Macro").Select(deviceFilter).CopyToDataTable
             Dim view As New DataView(SchMacros)
             ' This keeps distinct type and name pairs, so a macro stored in several Macro rows is
             ' built only once.
@@ -60,8 +60,8 @@ Partial Public Class frmConfig
                         'MACRO-SCHEDULER-HOLIDAY MACROS 
 
                         Dim SchHolMacro As New SchHolidayMacro(lDr("MacroName"))
-                        Dim MacroNamen As String = " AND MacroType = '" & lDr("MacroType") & "'"
-                        Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(ParentNode & MacroNamen & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
+                        Dim macroTypeFilter As String = " AND MacroType = '" & lDr("MacroType") & "'"
+                        Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(deviceFilter & macroTypeFilter & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
                         ' Actions are appended in ActionSeq order, which is the order the device
                         ' receives them.
                         For i = 0 To schMacroActions.Length - 1
@@ -72,8 +72,8 @@ Partial Public Class frmConfig
                         'MACRO-SCHEDULER MACROS ONLY
 
                         Dim SchMacro As New SchMacro(lDr("MacroName"))
-                        Dim MacroNamen As String = " AND MacroType = '" & lDr("MacroType") & "'"
-                        Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(ParentNode & MacroNamen & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
+                        Dim macroTypeFilter As String = " AND MacroType = '" & lDr("MacroType") & "'"
+                        Dim schMacroActions() As DataRow = m_DSSchedules.Tables("Action").Select(deviceFilter & macroTypeFilter & "AND MacroName = '" & Replace(lDr("MacroName").ToString, "'", "''") & "'", "ActionSeq ASC")
 
                         For i = 0 To schMacroActions.Length - 1
 
@@ -84,7 +84,7 @@ Partial Public Class frmConfig
             Next
         End If
 
-        Dim drscheds() As DataRow = m_DSSchedules.Tables("Schedule").Select(ParentNode)
+        Dim drscheds() As DataRow = m_DSSchedules.Tables("Schedule").Select(deviceFilter)
         For i = 0 To drscheds.Length - 1
             Dim sched As Scheduler
             ' Any action type other than MACRO is sent as DIRECT_CMD.

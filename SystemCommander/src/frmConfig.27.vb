@@ -55,11 +55,11 @@ Partial Public Class frmConfig
                 ' Holiday macros go into holiday_macros and every other type into macros.
                 If Row("MacroType") = SCHEDULER_TYPE.Holiday Then
                     Dim holMacro As New SchHolidayMacro(Row("MacroName"))
-                    Dim tempHolidayMacroTypeTreeChild As String = " AND MacroType = '" & Row("MacroType") & "'"
-                    Dim FindNodes As String = FindScheduleRecords & tempHolidayMacroTypeTreeChild & "AND MacroName = '" & Row("MacroName") & "'"
+                    Dim macroTypeFilter As String = " AND MacroType = '" & Row("MacroType") & "'"
+                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Row("MacroName") & "'"
                     ' ActionSeq ascending keeps the actions in their configured order inside the
                     ' macro.
-                    Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(FindNodes, "ActionSeq ASC")
+                    Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(actionFilter, "ActionSeq ASC")
 
                     For Cnt = 0 To Actions.Length - 1
                         holMacro.actions.Add(New QuameDex.SchProcessor.SchHolidayAction(Actions(Cnt).Item("Command"), Actions(Cnt).Item("DelayRepeats")))
@@ -67,9 +67,9 @@ Partial Public Class frmConfig
                     m_Schedules.holiday_macros.Add(holMacro)
                 Else
                     Dim stdMacro As New SchMacro(Row("MacroName"))
-                    Dim tempStdMacroTypeTreeChild As String = " AND MacroType = '" & Row("MacroType") & "'"
-                    Dim FindNodes As String = FindScheduleRecords & tempStdMacroTypeTreeChild & "AND MacroName = '" & Row("MacroName") & "'"
-                    Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(FindNodes, "ActionSeq ASC")
+                    Dim macroTypeFilter As String = " AND MacroType = '" & Row("MacroType") & "'"
+                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Row("MacroName") & "'"
+                    Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(actionFilter, "ActionSeq ASC")
 
                     For Cnt = 0 To Actions.Length - 1
                         stdMacro.actions.Add(New QuameDex.SchProcessor.SchMacroAction(Actions(Cnt).Item("Command"), Actions(Cnt).Item("DelayRepeats")))

@@ -239,12 +239,12 @@ Partial Public Class frmConfig
                 v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + v_MacroName + "'"
                 ' MAX over this macro's actions is DBNull when it has none. For example, with IDs
                 ' 1, 2 and 5 the next ID is 6. If 5 is later deleted, the next ID is 3 again.
-                Dim v_CommandRowCount As Object = Me.m_DSIRRules.Tables("Action").Compute("MAX(ActionID)", v_SelectString)
-                If IsDBNull(v_CommandRowCount) Then
+                Dim v_MaxActionID As Object = Me.m_DSIRRules.Tables("Action").Compute("MAX(ActionID)", v_SelectString)
+                If IsDBNull(v_MaxActionID) Then
                     'This is the first action for this macro name
                     v_RowID = 1
                 Else
-                    v_RowID = CType(v_CommandRowCount, Integer) + 1
+                    v_RowID = CType(v_MaxActionID, Integer) + 1
                 End If
 
                 Me.m_DSIRRules.Tables("Action").Rows.Add(v_NetworkName, _

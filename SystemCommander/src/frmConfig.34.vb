@@ -325,8 +325,8 @@ Partial Public Class frmConfig
     ''' </summary>
     Private Sub mnuTestIRAction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestIRAction.Click
         Dim _Command As String = treeIRMacros.SelectedNode.Text
-        Dim _commandColonIndex As Integer = _Command.IndexOf(",")
-        _Command = _Command.Substring(_commandColonIndex + 1).Replace("Command:", "").Trim
+        Dim _commaIndex As Integer = _Command.IndexOf(",")
+        _Command = _Command.Substring(_commaIndex + 1).Replace("Command:", "").Trim
         SendToCFLinkRAW(_Command, False)
     End Sub
 

@@ -365,15 +365,15 @@ Public Class frmFirmwareUpdMulti
                     ' Field 0 is the model; field 3, when present, is used as the network address
                     ' and name.
                     If data_part.Length > 1 AndAlso data_part(1) = "App_Err" Then
-                        Dim app As String = ""
-                        If data_part.Length > 3 Then app = data_part(3)
+                        Dim bridgeIP As String = ""
+                        If data_part.Length > 3 Then bridgeIP = data_part(3)
 
                         If data_part(0) = "LANBridge" Then
                             'Add LAN bridge when it not exists ...
                             CurrentNetwork = New CFLinkNetwork
                             CurrentNetwork.CFLinkID = CFLinkID
-                            CurrentNetwork.IPAddress = app
-                            CurrentNetwork.Name = app
+                            CurrentNetwork.IPAddress = bridgeIP
+                            CurrentNetwork.Name = bridgeIP
                             Networks.Add(CurrentNetwork)
                             CurrentNetwork.AddDevice("LANBridge", CFLinkID)
                         Else
@@ -386,7 +386,7 @@ Public Class frmFirmwareUpdMulti
                         If Not m_Uploading Then
                             Dim item As New DeviceBase
                             item.Model = data_part(0)
-                            item.NetworkName = app
+                            item.NetworkName = bridgeIP
                             item.CFLinkID = CFLinkID
                             DeviceList.Add(item)
                         End If
@@ -681,7 +681,7 @@ Public Class frmFirmwareUpdMulti
                 Dim lines() As String = File.ReadAllLines(FileName)
                 UpdateProgressBar(0, lines.Length)
                 Dim lineCount As Integer = 0
-                Dim ackCount As Integer = 0
+                Dim retryCount As Integer = 0
                 Dim line As String
 
                 ' Each line gets up to 6 sends (the first plus 5 retries), each waiting 3 s for an
@@ -693,14 +693,14 @@ Public Class frmFirmwareUpdMulti
                         If AckWait.WaitOne(3000) Then
                             Exit While
                         End If
-                        If ackCount >= 5 Then
+                        If retryCount >= 5 Then
                             UpdateProgress("Upload firmware failed for " & description)
                             strm.Close()
                             GoTo endupload
                         End If
-                        ackCount += 1
+                        retryCount += 1
                     End While
-                    ackCount = 0
+                    retryCount = 0
                     lineCount += 1
                     UpdateProgressBar(lineCount)
                 End While

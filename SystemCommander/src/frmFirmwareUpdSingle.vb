@@ -419,22 +419,22 @@ Public Class frmFirmwareUpdSingle
                         ' the selected model.
                         Dim values() As String = Data.Split(","c)
                         Dim msgs() As String = values(0).Split(":"c)
-                        Dim mod4 As DeviceBase = CurrentNetwork.AddDevice(msgs(0), CFLinkID, "", False)
-                        If mod4 Is Nothing Then Exit Sub
+                        Dim dev As DeviceBase = CurrentNetwork.AddDevice(msgs(0), CFLinkID, "", False)
+                        If dev Is Nothing Then Exit Sub
                         If msgs(0) = ModelSelected AndAlso msgs.Length >= 4 Then
-                            mod4.Model = msgs(0)
-                            mod4.SerialNo = HexString2Integer(msgs(1))
-                            mod4.AppVersion = msgs(2)
-                            mod4.BootloaderVersion = msgs(3)
-                            msLoadCombo(msgs(0), CFLinkID, mod4.AppVersion, "")
+                            dev.Model = msgs(0)
+                            dev.SerialNo = HexString2Integer(msgs(1))
+                            dev.AppVersion = msgs(2)
+                            dev.BootloaderVersion = msgs(3)
+                            msLoadCombo(msgs(0), CFLinkID, dev.AppVersion, "")
                         End If
                     Case "CFX"
                         MsgBox("A device is incorrectly replying to WHO commands as CFX! - " + Data)
                     Case Else
                         Dim values() As String = Data.Split(","c)
-                        Dim uniout As DeviceBase = CurrentNetwork.AddDevice(values(0), CFLinkID, "", False)
-                        If uniout Is Nothing Then Exit Sub
-                        uniout.Status = DeviceCommon.StatusCode.OnlineNotInProject
+                        Dim unknownDevice As DeviceBase = CurrentNetwork.AddDevice(values(0), CFLinkID, "", False)
+                        If unknownDevice Is Nothing Then Exit Sub
+                        unknownDevice.Status = DeviceCommon.StatusCode.OnlineNotInProject
                 End Select
 
         End Select
