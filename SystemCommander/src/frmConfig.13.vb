@@ -66,7 +66,7 @@ Partial Public Class frmConfig
 
         ' All eight relay controls are reset and hidden before the first v_NumPorts are shown
         ' again, so no state from the last module is left over.
-        For I = 1 To 8
+        For I = 1 To MaxRelay
             m_StatusRelay(I).SetState(False)
             m_StatusRelay(I).Visible = False
         Next

@@ -76,7 +76,7 @@ Partial Public Class frmConfig
 
       ' Status panels are used 1-based. All eight are reset and hidden first, so panels past
       ' v_NumPorts stay hidden.
-      For i As Integer = 1 To 8
+      For i As Integer = 1 To MaxIO
          m_StatusIO(i).SetState("", False)
          m_StatusIO(i).Visible = False
       Next

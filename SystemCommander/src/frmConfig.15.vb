@@ -350,7 +350,7 @@ Partial Public Class frmConfig
 
         ' m_StatusCOM is used from index 1 to 4, so its upper bound must be at least 4. A
         ' v_NumPorts above the upper bound throws in the loop below.
-        For i = 1 To 4
+        For i = 1 To MaxCOM
             m_StatusCOM(i).cboPort.Items.Clear()
             m_StatusCOM(i).txtData.Clear()
             m_StatusCOM(i).Visible = False

@@ -144,7 +144,7 @@ Partial Public Class frmConfig
     ''' first, so panels beyond v_NumPorts stay hidden from an earlier module.
     ''' </summary>
     Private Sub msInitModuleIR(ByVal v_NumPorts As Integer)
-        For i As Integer = 1 To 8
+        For i As Integer = 1 To MaxIR
             m_StatusIR(i).cboPort.Items.Clear()
             m_StatusIR(i).txtData.Clear()
             m_StatusIR(i).Visible = False
@@ -255,7 +255,7 @@ Partial Public Class frmConfig
     ''' Same as msInitModuleIR, but with two panels, so v_NumPorts must be 0 to 2.
     ''' </summary>
     Private Sub msInitIRB(ByVal v_NumPorts As Integer)
-        For i As Integer = 1 To 2
+        For i As Integer = 1 To MaxIRB
             m_StatusIRB(i).cboPort.Items.Clear()
             m_StatusIRB(i).txtData.Clear()
             m_StatusIRB(i).Visible = False
@@ -388,11 +388,11 @@ Partial Public Class frmConfig
     ''' two-digit form.
     ''' </summary>
     Private Sub msInitSW16()
-        For i As Integer = 1 To 16
+        For i As Integer = 1 To MaxLED
             m_StatusLED(i).lblPort.Text = "P" & i.ToString.PadLeft(2, "0"c)
         Next
 
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To MaxBKL
             m_StatusBKL(i).lblPort.Text = "P" & i.ToString.PadLeft(2, "0"c)
         Next
     End Sub

@@ -41,12 +41,12 @@ Partial Public Class frmConfig
     ''' VB arrays take the upper bound, not the length, so this holds three entries (0 to 2), and
     ''' the arrays below hold 9, 9, 9, 5, 17 and 17.
     ''' </summary>
-    Private m_StatusIRB(2) As Status_IR
-    Private m_StatusRelay(8) As Status_Relay
-    Private m_StatusIO(8) As Status_IO
-    Private m_StatusIR(8) As Status_IR
-    Private m_StatusCOM(4) As Status_COM
-    Private m_StatusLED(16) As Status_SW
+    Private m_StatusIRB(MaxIRB) As Status_IR
+    Private m_StatusRelay(MaxRelay) As Status_Relay
+    Private m_StatusIO(MaxIO) As Status_IO
+    Private m_StatusIR(MaxIR) As Status_IR
+    Private m_StatusCOM(MaxCOM) As Status_COM
+    Private m_StatusLED(MaxLED) As Status_SW
     Private m_StatusBKL(16) As Status_SW
 
     Private m_Scanning As Boolean = False

@@ -44,7 +44,7 @@ Partial Public Class frmConfig
             ' replace them instead of joining them.
             msNonQueryIRAction("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", 0, 0, 0, "")
             msNonQueryIRMacro("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "")
-            msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", CType(1, IxdeNex.IRPORT_NO), "", CType(77, IxdeNex.ACTION_TYPE), "")
+            msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", IxdeNex.IRPORT_NO.PORT01, "", IxdeNex.ACTION_TYPE.MACRO, "")
 
             Dim macroNode As TreeNode
 
@@ -286,7 +286,7 @@ Partial Public Class frmConfig
             ' sent.
             msNonQueryIRAction("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", 0, 0, 0, "")
             msNonQueryIRMacro("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "")
-            msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", CType(1, IxdeNex.IRPORT_NO), "", CType(77, IxdeNex.ACTION_TYPE), "")
+            msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", IxdeNex.IRPORT_NO.PORT01, "", IxdeNex.ACTION_TYPE.MACRO, "")
             dgvIRR.Rows.Clear()
             treeIRMacros.Nodes.Clear()
             SendToCFLink(BuildCFLinkCommand(m_SelectedNode.Tag.CFLinkID, "CCFXRRD", ""), False)

@@ -102,7 +102,7 @@ Partial Public Class frmConfig
                         ' rather than sitting beside it.
                         If Overwrite Then
                             ' Let force table value updated without setup warning
-                            msNonQueryIRRule("DELETE", Network, DeviceID, dgvRow.Cells("colIRRuleName").Value, 1, String.Empty, 77, String.Empty)
+                            msNonQueryIRRule("DELETE", Network, DeviceID, dgvRow.Cells("colIRRuleName").Value, IxdeNex.IRPORT_NO.PORT01, String.Empty, IxdeNex.ACTION_TYPE.MACRO, String.Empty)
                             msNonQueryIRRule("ADD", Network, DeviceID, dgvRow.Cells("colIRRuleName").Value, dgvRow.Cells("colIRPortNum").Value, dgvRow.Cells("colIRCode").Value, GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value), dgvRow.Cells("colIRActionData").Value)
                         Else
                             ' Without Overwrite the rule is added only if the local Rule table has
@@ -179,7 +179,7 @@ Partial Public Class frmConfig
                 End If
                 If Overwrite Then
                     ' Let force table value updated without setup warning
-                    msNonQueryIRRule("DELETE", Network, DeviceID, frm.txtRuleName.Text, 1, String.Empty, 77, String.Empty)
+                    msNonQueryIRRule("DELETE", Network, DeviceID, frm.txtRuleName.Text, IxdeNex.IRPORT_NO.PORT01, String.Empty, IxdeNex.ACTION_TYPE.MACRO, String.Empty)
                     msNonQueryIRRule("ADD", Network, DeviceID, frm.txtRuleName.Text, CInt(Portnum), IRCode, ActionType, CType(IIf(ActionType = IxdeNex.ACTION_TYPE.Macro, MacroName, DirectCommand), String))
                 Else
                     Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND RuleName = '", frm.txtRuleName.Text, "'"}
