@@ -28,7 +28,7 @@ Partial Public Class frmConfig
         If m_SelectedNode.Tag.Model = "CFMini" Then
             If m_CFMini.CFLinkID <> txtMOD4CFLinkID.Value Then
                 ' The payload is the new ID in hex, then a colon, then the serial number.
-                SendToCFLink(BuildCFLinkCommand(CInt(m_CFMini.CFLinkID), "CMINDID", Integer2HexString(CInt(txtMOD4CFLinkID.Value)) & ":" & txtMOD4SerialNo.Text), False)
+                SendToCFLink(BuildCFLinkCommand(m_CFMini.CFLinkID, "CMINDID", Integer2HexString(CInt(txtMOD4CFLinkID.Value)) & ":" & txtMOD4SerialNo.Text), False)
                 ' The command is addressed with the old ID, so the local ID and the tree label
                 ' change only after it is sent; this blocks the UI thread for half a second first.
                 Thread.Sleep(500)
@@ -37,7 +37,7 @@ Partial Public Class frmConfig
             End If
         Else
             If m_MOD4.CFLinkID <> txtMOD4CFLinkID.Value Then
-                SendToCFLink(BuildCFLinkCommand(CInt(m_MOD4.CFLinkID), "CMODDID", Integer2HexString(CInt(txtMOD4CFLinkID.Value)) & ":" & txtMOD4SerialNo.Text.ToString), False)
+                SendToCFLink(BuildCFLinkCommand(m_MOD4.CFLinkID, "CMODDID", Integer2HexString(CInt(txtMOD4CFLinkID.Value)) & ":" & txtMOD4SerialNo.Text), False)
                 Thread.Sleep(500)
                 m_MOD4.CFLinkID = CInt(txtMOD4CFLinkID.Value)
                 m_SelectedNode.Text = "[" & Integer2HexString(CInt(txtMOD4CFLinkID.Value)) & "] " & m_MOD4.Model
@@ -53,9 +53,9 @@ Partial Public Class frmConfig
         l_strComSpec = cboComMOD4.Text & ":" & cboBaudRateMOD4.Text & ":" & txtDataBitsMOD4.Text & ":" & cboParityMOD4.Text & ":" & cboStopBitsMOD4.Text & ":" & cboFlowControlMOD4.Text
 
         If m_SelectedNode.Tag.Model = "CFMini" Then
-            SendToCFLink(BuildCFLinkCommand(CInt(m_CFMini.CFLinkID), "CMINSPC", l_strComSpec), False)
+            SendToCFLink(BuildCFLinkCommand(m_CFMini.CFLinkID, "CMINSPC", l_strComSpec), False)
         Else
-            SendToCFLink(BuildCFLinkCommand(CInt(m_MOD4.CFLinkID), "CMODSPC", l_strComSpec), False)
+            SendToCFLink(BuildCFLinkCommand(m_MOD4.CFLinkID, "CMODSPC", l_strComSpec), False)
         End If
     End Sub
 

@@ -218,7 +218,7 @@ Partial Public Class frmConfig
     ''' </summary>
     Private Sub dgvModuleCOM_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgvModuleCOM.CellValidating
 
-        Dim l_strHeading = CStr(dgvModuleCOM.Columns(e.ColumnIndex).Name)
+        Dim l_strHeading = dgvModuleCOM.Columns(e.ColumnIndex).Name
 
         If l_strHeading = "colCOMMode" Then
 

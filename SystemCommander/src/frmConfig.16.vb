@@ -363,7 +363,7 @@ Partial Public Class frmConfig
             Exit Sub
         ElseIf m_IRBlaster.CFLinkID <> txtIRBCFLinkID.Value Then
             ' Addressed to the current ID, carrying the new ID and the serial number.
-            SendToCFLink(BuildCFLinkCommand(m_IRBlaster.CFLinkID, "CIRBDID", Integer2HexString(CInt(txtIRBCFLinkID.Value)) & ":" & txtIRBSerialNo.Text.ToString), False)
+            SendToCFLink(BuildCFLinkCommand(m_IRBlaster.CFLinkID, "CIRBDID", Integer2HexString(CInt(txtIRBCFLinkID.Value)) & ":" & txtIRBSerialNo.Text), False)
             ' Blocks the UI thread for 500 ms. After that the local ID and tree label take the new
             ' value, whatever the unit answered.
             Threading.Thread.Sleep(500)
@@ -486,7 +486,7 @@ Partial Public Class frmConfig
             txtSW16CFLinkID.Focus()
             Exit Sub
         ElseIf m_SW16.CFLinkID <> txtSW16CFLinkID.Value Then
-            SendToCFLink(BuildCFLinkCommand(m_SW16.CFLinkID, "CSWXDID", Integer2HexString(CInt(txtSW16CFLinkID.Value)) & ":" & txtSW16SerialNo.Text.ToString), False)
+            SendToCFLink(BuildCFLinkCommand(m_SW16.CFLinkID, "CSWXDID", Integer2HexString(CInt(txtSW16CFLinkID.Value)) & ":" & txtSW16SerialNo.Text), False)
             Threading.Thread.Sleep(500)
             m_SW16.CFLinkID = CInt(txtSW16CFLinkID.Value)
             m_SelectedNode.Text = "[" & Integer2HexString(CInt(txtSW16CFLinkID.Value)) & "] " & m_SW16.Model

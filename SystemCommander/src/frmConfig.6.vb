@@ -79,7 +79,7 @@ Partial Public Class frmConfig
                 If v_FWMatch IsNot Nothing Then
                     If v_FWMatch.Groups.Count > 1 AndAlso v_FWMatch.Success Then
                         Dim firmware As New FirmwareVersion
-                        firmware.beta = IIf(v_FWMatch.Groups(2).Value = "b", True, False)
+                        firmware.beta = v_FWMatch.Groups(2).Value = "b"
                         firmware.version = New Version(v_FWMatch.Groups(1).Value)
                         ' The path is kept relative to firmwareDataPath, e.g.
                         ' "M\M_App_v1.2.3.cfx".

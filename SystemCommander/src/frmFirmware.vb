@@ -196,7 +196,7 @@ Public Class frmFirmware
                             ' A local file that the server no longer lists is added to the model
                             ' without a path. Its node already exists with a Tag of Nothing, so it
                             ' is never offered for download.
-                            If model.GetVersion(fileChecker.Groups(1).Value, IIf(fileChecker.Groups(2).Value = "b", True, False)) Is Nothing Then
+                            If model.GetVersion(fileChecker.Groups(1).Value, fileChecker.Groups(2).Value = "b") Is Nothing Then
 
                                 Dim version = New FirmwareVersion()
                                 version.version = New Version(fileChecker.Groups(1).Value)

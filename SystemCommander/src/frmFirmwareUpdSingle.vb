@@ -621,10 +621,10 @@ Public Class frmFirmwareUpdSingle
                     cboCFDevice.Items.Clear()
                     cboCFDevice.Enabled = True
                     If My.Settings.ConnectionMode <> "Serial" Then
-                        If cboCFNetwork.Text.ToString.Length > 0 Then
+                        If cboCFNetwork.Text.Length > 0 Then
                             Dim ips As String = ""
                             For Each m As Match In Regex.Matches(cboCFNetwork.Text, "\((.*?)\)")
-                                ips = CStr(m.Groups(1).Value)
+                                ips = m.Groups(1).Value
                             Next
                             CurrentNetwork = GetNetwork(ips)
 
@@ -666,10 +666,10 @@ Public Class frmFirmwareUpdSingle
                 Case "MOD4", "DIN-MOD4", "CFMini", "IRBlaster", "SW16", "IRLearner"
                     cboCFDevice.Items.Clear()
                     If My.Settings.ConnectionMode <> "Serial" Then
-                        If cboCFNetwork.Text.ToString.Length > 0 Then
+                        If cboCFNetwork.Text.Length > 0 Then
                             Dim ips As String = ""
                             For Each m As Match In Regex.Matches(cboCFNetwork.Text, "\((.*?)\)")
-                                ips = CStr(m.Groups(1).Value)
+                                ips = m.Groups(1).Value
                             Next
                             CurrentNetwork = GetNetwork(ips)
 
@@ -814,10 +814,10 @@ Public Class frmFirmwareUpdSingle
 
         If rbAuto.Checked Then
             If My.Settings.ConnectionMode <> "Serial" Then
-                If cboCFNetwork.Text.ToString.Length > 0 Then
+                If cboCFNetwork.Text.Length > 0 Then
                     Dim ips As String = ""
                     For Each m As Match In Regex.Matches(cboCFNetwork.Text, "\((.*?)\)")
-                        ips = CStr(m.Groups(1).Value)
+                        ips = m.Groups(1).Value
                     Next
                     CurrentNetwork = GetNetwork(ips)
 
