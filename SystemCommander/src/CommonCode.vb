@@ -541,11 +541,9 @@ Module CommonCode
 
             Case "ACTIONTYPE"
                 Select Case v_Code
-                    ' Matches the action codes listed above: 68 sends a command and 77 triggers a
-                    ' macro.
-                    Case 68
+                    Case QuameDex.SchProcessor.ACTION_TYPE.DIRECT_CMD
                         Return "Send Command"
-                    Case 77
+                    Case QuameDex.SchProcessor.ACTION_TYPE.MACRO
                         Return "Trigger Macro"
                 End Select
 

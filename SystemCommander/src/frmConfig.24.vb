@@ -201,12 +201,12 @@ Partial Public Class frmConfig
                     l_RowArr(0)(SchProps.HOLIDAY_End) = v_ScheduleRow(SchProps.HOLIDAY_End)
                 End If
             Case "UPDATE-MACRONAME"
-                ' Finds every schedule on the device whose action type is 77 and whose ACTION_DATA
+                ' Finds every schedule on the device whose action type is MACRO and whose ACTION_DATA
                 ' holds the old macro name. A macro rename then carries through to these
                 ' schedules.
                 l_strExpr = SchProps.NETWORK_NAME & " = '" & Replace(v_NetworkName, "'", "''") & "' AND " &
                                     SchProps.CFLink_ID & " = '" & Replace(v_CFLinkID, "'", "''") & "' AND " &
-                                    SchProps.ACTION_TYPE & " = '" & 77 & "' AND " &
+                                    SchProps.ACTION_TYPE & " = '" & QuameDex.SchProcessor.ACTION_TYPE.MACRO & "' AND " &
                                     SchProps.ACTION_DATA & " = '" & Replace(m_OldScheduleMacroName, "'", "''") & "'"
                 l_RowArr = m_DSSchedules.Tables( "Schedule").Select(l_strExpr)
 

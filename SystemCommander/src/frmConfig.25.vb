@@ -275,7 +275,7 @@ Partial Public Class frmConfig
                 v_macrotree = treeSchMacro
                 v_macrotree.Nodes.Add(newNode)
 
-                msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, 1, v_Schmacro.name)
+                msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.MACRO, v_Schmacro.name)
                 Dim v_IDX As Integer = 1
                 Dim v_ID As Integer
                 For Each v_Action As SchMacroAction In v_Schmacro.actions                   'Loop through Action Table
@@ -313,7 +313,7 @@ Partial Public Class frmConfig
                 v_holidaymacrotree = treeHolMacro
                 v_holidaymacrotree.Nodes.Add(newNode)
 
-                msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, 5, v_SchHolidayMacro.name)
+                msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.HOLIDAY, v_SchHolidayMacro.name)
                 Dim v_IDX As Integer = 1
                 Dim v_ID As Integer
                 For Each v_HolidayAction As SchHolidayAction In v_SchHolidayMacro.actions   'Loop through Action Table
