@@ -309,16 +309,16 @@ Partial Public Class frmConfig
                 ' Removing a macro leaves its Rule and Action rows in place.
                 If Not IsNothing(drow) Then m_DSRules.Tables("Macro").Rows.Remove(drow)      'delete row
             Case "CLEAR-DEVICE"
-                Dim RuleNameFilter As String = "NetworkName = '" & Replace(v_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(v_CFLinkID, "'", "''") & "'"
-                Dim uRules As DataRow() = m_DSRules.Tables("Macro").Select(RuleNameFilter)
-                For Each ruleRow As DataRow In uRules
-                    m_DSRules.Tables("Macro").Rows.Remove(ruleRow)
+                Dim MacroFilter As String = "NetworkName = '" & Replace(v_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(v_CFLinkID, "'", "''") & "'"
+                Dim uMacros As DataRow() = m_DSRules.Tables("Macro").Select(MacroFilter)
+                For Each macroRow As DataRow In uMacros
+                    m_DSRules.Tables("Macro").Rows.Remove(macroRow)
                 Next
             Case "TEST"
-                Dim RuleNameFilter As String = "NetworkName = '" & Replace(v_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(v_CFLinkID, "'", "''") & "' AND MacroName = '" & Replace(v_MacroName, "'", "''") & "'"
+                Dim ActionFilter As String = "NetworkName = '" & Replace(v_NetworkName, "'", "''") & "' AND DeviceID = '" & Replace(v_CFLinkID, "'", "''") & "' AND MacroName = '" & Replace(v_MacroName, "'", "''") & "'"
                 ' Only actions for this network, device and macro are loaded; a macro with none
                 ' opens an empty test grid.
-                Dim uActions As DataRow() = m_DSRules.Tables("Action").Select(RuleNameFilter)
+                Dim uActions As DataRow() = m_DSRules.Tables("Action").Select(ActionFilter)
                 Dim frmMT As New frmMacroTest
                 For Each actionRow As DataRow In uActions
                     ' The first grid column is left blank; only Delay and Command come from the

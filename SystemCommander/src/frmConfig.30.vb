@@ -458,11 +458,11 @@ Partial Public Class frmConfig
                                ByVal v_CFLinkID As String)
         Dim v_Macros As Data.DataTable
         Dim v_Rules() As Data.DataRow
-        Dim v_string As String
+        Dim v_Filter As String
         Dim v_IRTable As DataTable
         Dim v_dv As DataView
         Dim v_Actions() As DataRow
-        Dim v_MacroName As Object
+        Dim v_MacroRow As Object
         Dim v_RowIdx As Integer
         Dim v_Node As TreeNode
         Dim v_ActionNode As TreeNode
@@ -478,22 +478,22 @@ Partial Public Class frmConfig
         Me.treeIRMacros.Nodes.Clear()
         Me.dgvIRR.Rows.Clear()
 
-        v_string = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "'"
+        v_Filter = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "'"
         ' CopyToDataTable throws on an empty row set, so the tree is only built when this device
         ' has at least one macro.
-        If Me.m_DSIRRules.Tables("Macro").Select(v_string).Length > 0 Then
-            v_IRTable = Me.m_DSIRRules.Tables("Macro").Select(v_string).CopyToDataTable()
+        If Me.m_DSIRRules.Tables("Macro").Select(v_Filter).Length > 0 Then
+            v_IRTable = Me.m_DSIRRules.Tables("Macro").Select(v_Filter).CopyToDataTable()
             v_dv = New DataView(v_IRTable)
             ' Passing True yields distinct macro names, one tree node each.
             v_Macros = v_dv.ToTable(True, "MacroName")
 
-            For Each v_MacroName In v_Macros.Rows
+            For Each v_MacroRow In v_Macros.Rows
                 v_Node = New System.Windows.Forms.TreeNode
 
                 ' The node Name holds the macro name and each child Name holds the ActionID. The
                 ' edit and resequence code looks rows up by these values.
-                v_Node.Name = v_MacroName("MacroName")
-                v_Node.Text = v_MacroName("MacroName")
+                v_Node.Name = v_MacroRow("MacroName")
+                v_Node.Text = v_MacroRow("MacroName")
                 v_Node.ImageKey = "Macro.png"
                 v_Node.SelectedImageKey = "Macro.png"
 
@@ -501,7 +501,7 @@ Partial Public Class frmConfig
 
                 ' Sorting by ActionSeq makes the tree show the stored order that UPDATE-SEQ writes
                 ' back.
-                v_Actions = Me.m_DSIRRules.Tables("Action").Select(v_string & "AND MacroName = '" & v_MacroName("MacroName") & "'", "ActionSeq ASC")
+                v_Actions = Me.m_DSIRRules.Tables("Action").Select(v_Filter & "AND MacroName = '" & v_MacroRow("MacroName") & "'", "ActionSeq ASC")
 
                 For v_RowIdx = 0 To v_Actions.Length - 1
                     v_ActionNode = New System.Windows.Forms.TreeNode
@@ -520,7 +520,7 @@ Partial Public Class frmConfig
         End If
 
 
-        v_Rules = Me.m_DSIRRules.Tables("Rule").Select(v_string)
+        v_Rules = Me.m_DSIRRules.Tables("Rule").Select(v_Filter)
 
         For v_RowIdx = 0 To v_Rules.Length - 1
 

@@ -426,9 +426,9 @@ Partial Public Class frmConfig
     Private Sub mnuExportProject_Click(sender As System.Object, e As System.EventArgs) Handles mnuExportProject.Click
         ' The thread only marshals DoRefreshDevices back to the UI thread, so the export runs
         ' there once this handler returns.
-        Dim m_DoublerThread = New Thread(AddressOf DoRefreshDevices)
-        m_DoublerThread.IsBackground = True
-        m_DoublerThread.Start()
+        Dim refreshThread = New Thread(AddressOf DoRefreshDevices)
+        refreshThread.IsBackground = True
+        refreshThread.Start()
 
         ' These lines run before the export starts, because the worker's Invoke waits until this
         ' handler frees the UI thread.

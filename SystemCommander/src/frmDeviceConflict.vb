@@ -9,7 +9,7 @@ Public Class frmDeviceConflict
     Public ConflictDeviceList As List(Of DeviceBase)
     Public UsedIDList As List(Of Integer)
 
-    Private m_DT1 As New DataTable
+    Private m_IDTable As New DataTable
 
     Public Event OutgoingCFLink(ByVal Address As String, ByVal msg As String)
 
@@ -88,7 +88,7 @@ Public Class frmDeviceConflict
 
 
         Dim tmpDevice As DeviceBase
-        Dim tmpIndx As Integer
+        Dim idRowIndex As Integer
 
         Dim tmpList As New List(Of Integer)
 
@@ -112,68 +112,68 @@ Public Class frmDeviceConflict
         'Reload all available IDs:
         '-- Excluding used ID by other devices
         '-- Including available ID for the changing devices
-        m_DT1.Columns.Add("Code", Type.GetType("System.String"))
-        m_DT1.Columns.Add("Desc", Type.GetType("System.String"))
+        m_IDTable.Columns.Add("Code", Type.GetType("System.String"))
+        m_IDTable.Columns.Add("Desc", Type.GetType("System.String"))
 
         ' An ID held by a conflicting device stays selectable, but an ID held only by other
         ' devices is left out.
         For k = 2 To 239 '< cfCommUnknown
             If UsedIDList.Contains(k) And tmpList.Contains(k) Then
                 'This is available ID from this group of device with conflicted ID
-                m_DT1.Rows.Add(Integer2HexString(k), Integer2HexString(k))
+                m_IDTable.Rows.Add(Integer2HexString(k), Integer2HexString(k))
             ElseIf UsedIDList.Contains(k) And (Not tmpList.Contains(k)) Then
                 'This ID is used by other devices, so jump to the next ID
 
             Else
                 'This ID is not used by any device
-                m_DT1.Rows.Add(Integer2HexString(k), Integer2HexString(k))
+                m_IDTable.Rows.Add(Integer2HexString(k), Integer2HexString(k))
 
             End If
         Next
 
         ' The cells store the Code string, so later lookups and the duplicate check compare those
         ' strings.
-        colCFLinkID.DataSource = m_DT1
+        colCFLinkID.DataSource = m_IDTable
         colCFLinkID.DataPropertyName = "Code"
         colCFLinkID.ValueMember = "Code"
         colCFLinkID.DisplayMember = "Desc"
 
-        m_DT1.AcceptChanges()
+        m_IDTable.AcceptChanges()
 
 
-        Dim tmpIdx As Integer = 0
+        Dim rowsDone As Integer = 0
 
         ' The first row keeps its current ID, and each later row takes the next listed ID after
         ' the previous row's. Say the list holds 05, 06 and 09 and three devices share 05: they
         ' get 05, 06 and 09.
         For Each tmpRow As DataGridViewRow In dgvConflict.Rows
 
-            If tmpIdx = 0 Then
-                tmpRows = m_DT1.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
+            If rowsDone = 0 Then
+                tmpRows = m_IDTable.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
 
-                tmpIndx = m_DT1.Rows.IndexOf(tmpRows(0))
-                tmpIdx = tmpIdx + 1
+                idRowIndex = m_IDTable.Rows.IndexOf(tmpRows(0))
+                rowsDone = rowsDone + 1
             Else
                 'We don't want to assign the same ID
-                If m_DT1.Rows.Count > tmpIndx + 1 Then
+                If m_IDTable.Rows.Count > idRowIndex + 1 Then
                     'Get the next ID
-                    tmpRow.Cells("colCFLinkID").Value = m_DT1.Rows(tmpIndx + 1)(0)
+                    tmpRow.Cells("colCFLinkID").Value = m_IDTable.Rows(idRowIndex + 1)(0)
 
-                    tmpRows = m_DT1.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
+                    tmpRows = m_IDTable.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
 
-                    tmpIndx = m_DT1.Rows.IndexOf(tmpRows(0))
-                    tmpIdx = tmpIdx + 1
+                    idRowIndex = m_IDTable.Rows.IndexOf(tmpRows(0))
+                    rowsDone = rowsDone + 1
                 Else
                     'if the next ID is overflow
-                    tmpIndx = 0
+                    idRowIndex = 0
 
                     ' Past the end of the list the proposal wraps to the first listed ID.
-                    tmpRow.Cells("colCFLinkID").Value = m_DT1.Rows(tmpIndx)(0)
+                    tmpRow.Cells("colCFLinkID").Value = m_IDTable.Rows(idRowIndex)(0)
 
-                    tmpRows = m_DT1.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
+                    tmpRows = m_IDTable.Select("Code = '" & tmpRow.Cells("colCFLinkID").Value & "'")
 
-                    tmpIndx = m_DT1.Rows.IndexOf(tmpRows(0))
-                    tmpIdx = tmpIdx + 1
+                    idRowIndex = m_IDTable.Rows.IndexOf(tmpRows(0))
+                    rowsDone = rowsDone + 1
                 End If
 
             End If
