@@ -142,7 +142,7 @@ Partial Public Class frmConfig
                 Dim fname As String = dlgOpenFile.FileName
                 Try
                     'Read the file and remove the EOL characters, they screw with the JSON 
-                    'deserialization and RLSX processing
+                    'deserialization and CFRLS processing
                     Dim fileText As String = File.ReadAllText(fname)
                     ' The START line is the first element of the split, so joining from index 1
                     ' removes only that line.
