@@ -184,8 +184,7 @@ Partial Public Class frmConfig
 
             'Update TreeView 
             Dim _ActionNode As New TreeNode
-            ' _ActionID is never assigned in this method, so it holds the Integer default of 0
-            ' both here and in the ADD call above.
+            ' The ADD call above sets _ActionID (passed ByRef) to the new action's ID.
             _ActionNode.Name = _ActionID
             _ActionNode.Text = mfFormatActionNode(_MacroAction.txtDelayRepeat.Value, _MacroAction.txtCommand.Text)
             _ActionNode.ImageKey = "MacroAction.png"
