@@ -224,6 +224,11 @@ namespace IxdeNex
                 throw new ArgumentException("Error: Invalid parameter. List<IRFile> can not be null!");
             }
 
+            if (myIRFiles.Count > 128)
+            {
+                throw new ArgumentException("Error: Invalid parameter. List<IRFile> can not hold more than 128 files!");
+            }
+
             //for prevent overlapping between cfir entries and vector table
             UInt32 entry_start_addr = CFIRX_ENTRY_PAGE_SPIADDR;
 
@@ -335,9 +340,8 @@ namespace IxdeNex
                 }
                 else
                 {
-                    // Lines of other lengths must be exactly "END". A "START" line in the list
-                    // raises an error.
-                    if (bytes[i] != "END")
+                    // Lines of other lengths must be exactly "START" or "END".
+                    if (bytes[i] != "END" && bytes[i] != "START")
                     {
                         throw new ArgumentException("Incorrect Length");
                     }

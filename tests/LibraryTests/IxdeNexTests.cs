@@ -66,7 +66,7 @@ public class IxdeNexTests
     public void IRMemoryImageReadsBack()
     {
         string[] lines = (string[])CFIRXBuilder.getBytes(new List<IRFile> { PowerFile(), PowerFile() });
-        List<IRFile> files = CFIRXBuilder.fromBytes(lines.Skip(1).ToList());
+        List<IRFile> files = CFIRXBuilder.fromBytes(lines.ToList());
         Assert.Equal(2, files.Count);
         Assert.Equal("Acme", files[1].Manufacturer);
         Assert.Equal("TV", files[1].DeviceFamily);
@@ -85,12 +85,13 @@ public class IxdeNexTests
     public void IRMemoryImageChecksItsInput()
     {
         Assert.Throws<ArgumentException>(() => CFIRXBuilder.getBytes(new List<IRFile>()));
+        // The vector pages hold 128 entries; a 129th vector would overwrite the first entry.
+        Assert.Throws<ArgumentException>(() => CFIRXBuilder.getBytes(Enumerable.Range(0, 129).Select(i => PowerFile()).ToList()));
         IRFile file = PowerFile();
         file.IRFunctions[0].FunctionID = "TOOLONGNAME";
         Assert.Throws<ArgumentException>(() => CFIRXBuilder.getBytes(new List<IRFile> { file }));
 
         List<string> lines = ((string[])CFIRXBuilder.getBytes(new List<IRFile> { PowerFile() })).ToList();
-        Assert.Throws<ArgumentException>(() => CFIRXBuilder.fromBytes(lines));
         lines.RemoveAt(0);
         Assert.Contains("Invalid", Assert.Throws<ArgumentException>(() => CFIRXBuilder.fromBytes(new List<string> { "FFFF3F00" + lines[0].Substring(8) })).Message);
         lines[0] = FlipChecksum(lines[0]);
