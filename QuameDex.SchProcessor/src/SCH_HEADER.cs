@@ -15,7 +15,7 @@ namespace QuameDex.SchProcessor
             }
             set
             {
-                data |= (ushort)((value & 0xFFF) << 4);
+                data = (ushort)((data & ~(0xFFF << 4)) | ((value & 0xFFF) << 4));
             }
         }
 
@@ -30,7 +30,7 @@ namespace QuameDex.SchProcessor
             }
             set
             {
-                data |= (ushort)((value & 0x07) << 1);
+                data = (ushort)((data & ~(0x07 << 1)) | ((value & 0x07) << 1));
             }
         }
         
@@ -43,7 +43,7 @@ namespace QuameDex.SchProcessor
                 return (ushort)(data & 0x01);
             }
             set {
-                data |= (ushort)(value & 0x01);
+                data = (ushort)((data & ~0x01) | (value & 0x01));
             }
         }
         
