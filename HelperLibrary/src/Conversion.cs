@@ -138,7 +138,7 @@ namespace HelperLibrary
             {
                 // A \x escape reads the next two characters as hex, and i += 3 together with the
                 // loop increment skips all four characters of the escape.
-                if (data[i] == '\\' && data[i + 1] == 'x')
+                if (i + 3 < data.Length && data[i] == '\\' && data[i + 1] == 'x')
                 {
                     string hex_byte = data.Substring(i + 2, 2);
                     ret_arr.Add(byte.Parse(hex_byte, System.Globalization.NumberStyles.HexNumber));

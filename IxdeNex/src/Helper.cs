@@ -263,15 +263,15 @@ namespace IxdeNex
             return strbuilder.ToString();
         }
         /// <summary>
-        /// \xHH becomes one byte and any other character its low byte. A trailing backslash or a
-        /// short escape throws.
+        /// \xHH becomes one byte and any other character its low byte, also a trailing backslash
+        /// or a short escape.
         /// </summary>
         public static byte[] cmd_string_to_cmd_bytes(string data)
         {
             ArrayList bytes = new ArrayList();
             for (int i = 0; i < data.Length; i++)
             {
-                if (data[i] == '\\' && data[i + 1] == 'x')
+                if (i + 3 < data.Length && data[i] == '\\' && data[i + 1] == 'x')
                 {
                     string s = data.Substring(i + 2, 2);
                     bytes.Add(Byte.Parse(s, System.Globalization.NumberStyles.HexNumber));

@@ -221,7 +221,7 @@ namespace QuameDex.SchProcessor
 
             for (int i = 0; i < data.Length; i++)
             {
-                if (data[i] == '\\' && data[i + 1] == 'x')
+                if (i + 3 < data.Length && data[i] == '\\' && data[i + 1] == 'x')
                 {
                     hexByte = data.Substring(i + 2, 2);
                     result.Add(Byte.Parse(hexByte, NumberStyles.HexNumber));
