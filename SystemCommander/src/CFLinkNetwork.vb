@@ -154,6 +154,8 @@ Public Class CFLinkNetwork
         ' The ID is set before both checks so the counts include the move. For example, with two
         ' devices at 5, moving one to 7 leaves one device at 5, and 5 drops out of ConflictIDList.
         theDevice.CFLinkID = newID
+        If Not DeviceIDList.Contains(newID) Then DeviceIDList.Add(newID)
+        If GetDevicesByID(oldID).Count = 0 Then DeviceIDList.Remove(oldID)
         If CheckDeviceConflict(newID) = True Then
             If Not ConflictIDList.Contains(newID) Then ConflictIDList.Add(newID)
         End If
