@@ -85,9 +85,11 @@ Module CommonCode
     'Load the error list into a dataset
     Public Sub LoadErrorList()
 
+        Dim fls As FileStream = Nothing
+        Dim sr As Xml.XmlTextReader = Nothing
         Try
-            Dim fls As New FileStream((Application.StartupPath & "\ErrorList.XML"), FileMode.Open)
-            Dim sr As New Xml.XmlTextReader(fls)
+            fls = New FileStream((Application.StartupPath & "\ErrorList.XML"), FileMode.Open)
+            sr = New Xml.XmlTextReader(fls)
 
 
             ' Cleared first so that a reload replaces the table rather than adding to it.
@@ -102,6 +104,8 @@ Module CommonCode
 
         Finally
             ' Runs on success and on failure, so the cursor is always restored.
+            If sr IsNot Nothing Then sr.Close()
+            If fls IsNot Nothing Then fls.Close()
             Cursor.Current = Cursors.Default
         End Try
 
@@ -297,7 +301,7 @@ Module CommonCode
     Public Function ValidHexChars(ByRef theString As String) As Boolean
         ValidHexChars = False
         If theString <> String.Empty Then
-            If Regex.IsMatch(theString, "[A-Fa-f0-9]", RegexOptions.IgnoreCase) Then
+            If Regex.IsMatch(theString, "\A[A-Fa-f0-9]+\z", RegexOptions.IgnoreCase) Then
                 ValidHexChars = True
             End If
         End If
@@ -598,7 +602,7 @@ Module CommonCode
                 Append = True
             Else
                 'Backup & Rename the log file
-                File.Copy(Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) & "\log.txt", "log_" & Now.Day & "-" & Now.Month & "-" & Now.Year & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & ".txt", True)
+                File.Copy(Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) & "\log.txt", Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location) & "\log_" & Now.Day & "-" & Now.Month & "-" & Now.Year & "_" & Now.TimeOfDay.Hours & Now.TimeOfDay.Minutes & ".txt", True)
             End If
         End If
 
