@@ -157,16 +157,16 @@ Public Class DeviceLANBridge
                 ' give 14 entries, so the list index is not the slot number.
                 slot = New ConnectionSlot
                 ' Get slot attributes
-                If slotNode.HasAttribute("./num") Then slot.Number = slotNode.Attributes("./num").Value
+                If slotNode.HasAttribute("num") Then slot.Number = slotNode.Attributes("num").Value
                 ' Connection type and mode are upper-cased. The other slot values are stored as
                 ' read.
-                If slotNode.HasAttribute("./conn") Then slot.ConnType = slotNode.Attributes("./conn").Value.ToUpper
-                If slotNode.HasAttribute("./mode") Then slot.ConnMode = slotNode.Attributes("./mode").Value.ToUpper
-                If slotNode.HasAttribute("./port") Then slot.Port = slotNode.Attributes("./port").Value
-                If slotNode.HasAttribute("./ip") Then slot.IP = slotNode.Attributes("./ip").Value
-                If slotNode.HasAttribute("./max") Then slot.MaxConnections = slotNode.Attributes("./max").Value
-                If slotNode.HasAttribute("./timeout") Then slot.Timeout = slotNode.Attributes("./timeout").Value
-                If slotNode.HasAttribute("./echo") Then slot.Echo = slotNode.Attributes("./echo").Value
+                If slotNode.HasAttribute("conn") Then slot.ConnType = slotNode.Attributes("conn").Value.ToUpper
+                If slotNode.HasAttribute("mode") Then slot.ConnMode = slotNode.Attributes("mode").Value.ToUpper
+                If slotNode.HasAttribute("port") Then slot.Port = slotNode.Attributes("port").Value
+                If slotNode.HasAttribute("ip") Then slot.IP = slotNode.Attributes("ip").Value
+                If slotNode.HasAttribute("max") Then slot.MaxConnections = slotNode.Attributes("max").Value
+                If slotNode.HasAttribute("timeout") Then slot.Timeout = slotNode.Attributes("timeout").Value
+                If slotNode.HasAttribute("echo") Then slot.Echo = slotNode.Attributes("echo").Value
                 Me.Slots.Add(slot)
             Next
         Else
@@ -184,12 +184,12 @@ Public Class DeviceLANBridge
                 ' upper-cased.
                 subscription = New Subscription
                 ' Get slot attributes
-                If subNode.HasAttribute("./a") Then subscription.SlotA = subNode.Attributes("./a").Value
-                If subNode.HasAttribute("./b") Then subscription.SlotB = subNode.Attributes("./b").Value.ToUpper
-                If subNode.HasAttribute("./cflink") Then subscription.CFLinkID = subNode.Attributes("./cflink").Value
-                If subNode.HasAttribute("./module") Then subscription.Module = subNode.Attributes("./module").Value
-                If subNode.HasAttribute("./txcmd") Then subscription.TXCommandName = subNode.Attributes("./txcmd").Value
-                If subNode.HasAttribute("./rxcmd") Then subscription.RXCommandName = subNode.Attributes("./rxcmd").Value
+                If subNode.HasAttribute("a") Then subscription.SlotA = subNode.Attributes("a").Value
+                If subNode.HasAttribute("b") Then subscription.SlotB = subNode.Attributes("b").Value.ToUpper
+                If subNode.HasAttribute("cflink") Then subscription.CFLinkID = subNode.Attributes("cflink").Value
+                If subNode.HasAttribute("module") Then subscription.Module = subNode.Attributes("module").Value
+                If subNode.HasAttribute("txcmd") Then subscription.TXCommandName = subNode.Attributes("txcmd").Value
+                If subNode.HasAttribute("rxcmd") Then subscription.RXCommandName = subNode.Attributes("rxcmd").Value
                 Me.Subscriptions.Add(subscription)
             Next
         Else
