@@ -21,7 +21,7 @@ Imports System.Xml
         Dim portsNode As XmlElement = ModuleNode.SelectSingleNode("./ports")
         If portsNode IsNot Nothing Then
             For Each portElement As XmlElement In portsNode.SelectNodes("./port")
-                If portElement.HasAttribute("letter") Then
+                If portElement.HasAttribute("number") Then
                     Dim port As New DeviceCommon.Port_IR
                     ' The index comes from the 1-based number attribute minus one, so number 3
                     ' addresses index 2. A value outside 1 to 8 throws.
