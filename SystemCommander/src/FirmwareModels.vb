@@ -69,7 +69,7 @@ Public Class VersionStringComparer
         Dim match As Text.RegularExpressions.Match, matchY As Text.RegularExpressions.Match
         match = New Regex("_App_v(\d+\.\d+\.\d+)(b?)\.cfx").Match(x)
         matchY = New Regex("_App_v(\d+\.\d+\.\d+)(b?)\.cfx").Match(y)
-        If match IsNot Nothing And matchY IsNot Nothing Then
+        If match.Success And matchY.Success Then
             If match.Groups.Count > 1 And matchY.Groups.Count > 1 Then
                 If match.Groups(1).Value = matchY.Groups(1).Value Then
                     ' Y is compared against x, so for the same number "b" sorts before "", putting
