@@ -38,11 +38,13 @@ Public Class SerialComms
     Public Function Open(ByVal portName As String) As Boolean
 
         Try
-            ' Each Open starts another sender thread. It is marked background so it does not keep
-            ' the process alive.
-            SendProcessor = New Thread(AddressOf Send)
-            SendProcessor.IsBackground = True
-            SendProcessor.Start()
+            ' Open starts a sender thread only when none is running. It is marked background so it
+            ' does not keep the process alive.
+            If Not SendProcessor.IsAlive OrElse (SendProcessor.ThreadState And ThreadState.AbortRequested) <> 0 Then
+                SendProcessor = New Thread(AddressOf Send)
+                SendProcessor.IsBackground = True
+                SendProcessor.Start()
+            End If
 
         Catch ex As Exception
 
@@ -51,6 +53,7 @@ Public Class SerialComms
         Try
             ' Assigning the WithEvents field moves the ReceiveData and ErrorReceived handlers to
             ' the new port.
+            If SerialPort.IsOpen Then SerialPort.Close()
             SerialPort = New SerialPort(portName)
             SerialPort.BaudRate = 115200
             ' A single-byte code page keeps one char per received byte, so the F2 to F5 markers
@@ -158,8 +161,10 @@ Public Class SerialComms
         Dim bytesOut As Byte() = New Byte(sendbytes.Count - 1) {}
         sendbytes.CopyTo(bytesOut)
         ' Entries come in pairs, text then bytes, and Send depends on this order.
-        m_SendQueue.Add(msg)
-        m_SendQueue.Add(bytesOut)
+        SyncLock m_SendQueue
+            m_SendQueue.Add(msg)
+            m_SendQueue.Add(bytesOut)
+        End SyncLock
     End Sub
 
     Private Sub Send()
@@ -168,15 +173,18 @@ Public Class SerialComms
                 If Me.m_SendQueue.Count > 0 Then
                     Dim data As String = ""
 
-                    ' With one entry, the text may be queued before its bytes. The cast then
-                    ' fails, nothing is removed, and the next pass retries.
-                    If (Me.m_SendQueue.Count > 1) Then
-                        data = CStr(Me.m_SendQueue(0))
-                        Me.m_SendQueue.RemoveAt(0)
-                    End If
+                    ' Entries are added in pairs under the lock, so text and bytes are taken
+                    ' together.
+                    Dim theBytes As Byte()
+                    SyncLock Me.m_SendQueue
+                        If (Me.m_SendQueue.Count > 1) Then
+                            data = CStr(Me.m_SendQueue(0))
+                            Me.m_SendQueue.RemoveAt(0)
+                        End If
 
-                    Dim theBytes As Byte() = DirectCast(Me.m_SendQueue(0), Byte())
-                    Me.m_SendQueue.RemoveAt(0)
+                        theBytes = DirectCast(Me.m_SendQueue(0), Byte())
+                        Me.m_SendQueue.RemoveAt(0)
+                    End SyncLock
 
                     Try
                         SerialPort.Write(theBytes, 0, theBytes.Length)
