@@ -51,7 +51,7 @@ Public Class Status_IO
             Case "V", "S"     'Volume control (from Cresnet "V"), Serial send (from Cresnet "S")
                 pic1.Image = Nothing
                 txtValue.Visible = True
-                txtValue.Text = CStr(CInt(IOState))
+                txtValue.Text = If(IOMode = "S" AndAlso Not IsNumeric(IOState), IOState, CStr(CInt(IOState)))
 
                 btnOpen.Visible = False
                 btnClose.Visible = False
