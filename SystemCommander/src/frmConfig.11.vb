@@ -48,7 +48,7 @@ Partial Public Class frmConfig
             dt.Rows.Add("35", "UTC+11:00")
             dt.Rows.Add("36", "UTC+11:30")
             dt.Rows.Add("37", "UTC+12:00")
-            dt.Rows.Add("38", "UTC+12:44")
+            dt.Rows.Add("38", "UTC+12:45")
             dt.Rows.Add("39", "UTC+13:00")
             dt.Rows.Add("40", "UTC+14:00")
 
@@ -333,13 +333,14 @@ Partial Public Class frmConfig
             ' 1 and Saturday sends 7. The zone is the two-digit Code, not the text shown. The NTP
             ' flag is 1 or 0. The server is the list position plus one, so the first entry sends 1
             ' and no selection sends 0.
-            lv_TMEString = Now.Year.ToString & ":" &
-                           Now.Month.ToString.PadLeft(2, "0"c) & ":" &
-                           Now.Day.ToString.PadLeft(2, "0"c) & ":" &
-                           Now.DayOfWeek + 1 & ":" &
-                           Now.Hour.ToString.PadLeft(2, "0"c) & ":" &
-                           Now.Minute.ToString.PadLeft(2, "0"c) & ":" &
-                           Now.Second.ToString.PadLeft(2, "0"c) & ":" &
+            Dim lv_Now As DateTime = Now
+            lv_TMEString = lv_Now.Year.ToString & ":" &
+                           lv_Now.Month.ToString.PadLeft(2, "0"c) & ":" &
+                           lv_Now.Day.ToString.PadLeft(2, "0"c) & ":" &
+                           lv_Now.DayOfWeek + 1 & ":" &
+                           lv_Now.Hour.ToString.PadLeft(2, "0"c) & ":" &
+                           lv_Now.Minute.ToString.PadLeft(2, "0"c) & ":" &
+                           lv_Now.Second.ToString.PadLeft(2, "0"c) & ":" &
                            cboTimeZone.SelectedValue & ":" &
                            Convert.ToByte(chkSyncNTP.Checked) & ":" &
                            (cboNTPServer.SelectedIndex + 1)
