@@ -185,7 +185,7 @@ Partial Public Class frmConfig
 
                ' An unrecognised code leaves the row styling and the port mode unchanged.
                Select Case strMode
-                  Case "D"
+                  Case "D", "S"
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").ReadOnly = True
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Style.ForeColor = Color.Gray
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Style.Format = ""
@@ -209,7 +209,7 @@ Partial Public Class frmConfig
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOPOS").Style.ForeColor = Color.Gray
                      v_IOPorts(loopCounter - 1).Mode = DeviceCommon.Port_IO.IOMode.VoltageIn
 
-                  Case "V", "S"
+                  Case "V"
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").ReadOnly = False
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Style.ForeColor = Color.Black
                      dgvModuleIO.Rows(loopCounter - 1).Cells("colIOMinChange").Style.Format = "0.0 (V Threshold)"
