@@ -9,8 +9,8 @@ Partial Public Class frmConfig
         m_QueryDone = False
         m_IRFile.Clear()
         m_IRFileRecord.Clear()
-        ' Both buttons stay disabled until the finish handler runs. This keeps a query and a
-        ' save from sharing m_IRFileRecord and AckWait at the same time.
+        ' Both buttons stay disabled until the finish handler runs or the device lookup fails.
+        ' This keeps a query and a save from sharing m_IRFileRecord and AckWait at the same time.
         Me.btnIRMRefresh.Enabled = False
         Me.btnIRMSave.Enabled = False
         pgbIRMStatus.Value = 0
@@ -30,8 +30,12 @@ Partial Public Class frmConfig
             End If
         Catch ex As Exception
             MsgBox("An error has occured communicating with the selected device. Please rescan your CFLink network.")
+            Me.btnIRMRefresh.Enabled = True
+            Me.btnIRMSave.Enabled = True
+            pgbIRMStatus.Visible = False
             Exit Sub
         End Try
+        RemoveHandler FinishIRRQuery, AddressOf FinishIRRQueryHandler
         AddHandler FinishIRRQuery, AddressOf FinishIRRQueryHandler
         m_QueryThread = New Threading.Thread(AddressOf QueryIRR)
         m_QueryThread.IsBackground = True
@@ -57,6 +61,7 @@ Partial Public Class frmConfig
             v_CFLinkID = m_MOD4.CFLinkID
         End If
 
+        RemoveHandler FinishIRMSave, AddressOf FinishIRMSaveHandler
         AddHandler FinishIRMSave, AddressOf FinishIRMSaveHandler
         m_SaveThread = New Threading.Thread(AddressOf SaveIRR)
         m_SaveThread.IsBackground = True
@@ -284,10 +289,11 @@ altReturnQCFXIRR:
             Loop
 
         Catch ex As Exception
+            If Not TypeOf ex Is Threading.ThreadAbortException Then MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
         End Try
 FinishQuery:
-        ' This is reached on success, on timeout and after a swallowed exception, so the
+        ' This is reached on success, on timeout and after an error has been shown, so the
         ' buttons are always re-enabled.
         RaiseEvent FinishIRRQuery()
     End Sub
@@ -330,11 +336,7 @@ FinishQuery:
         Dim ListOfSelectedIRFiles As New List(Of IxdeNex.IRFile)
         Try
             m_IRFileRecord.Clear()
-            For Each singleNode As TreeNode In treeIRM.Nodes
-                If singleNode.Level = 0 Then
-                    ListOfSelectedIRFiles.Add(singleNode.Tag)
-                End If
-            Next
+            ListOfSelectedIRFiles = msIRMSelectedIRFiles()
             ' Only String entries from getBytes are sent. Entries of any other type are
             ' dropped by OfType.
             m_IRFileRecord = IxdeNex.CFIRXBuilder.getBytes(ListOfSelectedIRFiles).OfType(Of String).ToList
@@ -377,6 +379,18 @@ FinishSave:
         ' This is raised after an error as well, once the message box has been closed.
         RaiseEvent FinishIRMSave()
     End Sub
+    Private Function msIRMSelectedIRFiles() As List(Of IxdeNex.IRFile)
+        If Me.InvokeRequired Then
+            Return CType(Me.Invoke(New Func(Of List(Of IxdeNex.IRFile))(AddressOf msIRMSelectedIRFiles)), List(Of IxdeNex.IRFile))
+        End If
+        Dim ListOfSelectedIRFiles As New List(Of IxdeNex.IRFile)
+        For Each singleNode As TreeNode In treeIRM.Nodes
+            If singleNode.Level = 0 Then
+                ListOfSelectedIRFiles.Add(singleNode.Tag)
+            End If
+        Next
+        Return ListOfSelectedIRFiles
+    End Function
     Sub FinishIRMSaveHandler()
         If Me.InvokeRequired Then
             Dim d As New FinishIRMSaveDelegate(AddressOf FinishIRMSaveHandler)
