@@ -334,6 +334,7 @@ Partial Public Class frmConfig
                 ' The handler is removed once the modal dialog closes, so the closed test form no
                 ' longer sends through this form.
                 RemoveHandler frmMT.OutgoingCFLink, AddressOf OutgoingCFLink
+                frmMT.Dispose()
 
         End Select
     End Sub
