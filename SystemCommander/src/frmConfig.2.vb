@@ -54,7 +54,7 @@ Partial Public Class frmConfig
     Public Online As Boolean = False
     Public m_ChangingTabs As Boolean = False
 
-    Public LastSelectedTab As TabPage = tabLANBridge
+    Public LastSelectedTab As TabPage
 
     Private m_IRFile As New List(Of IRFile)
     Private m_IRFileRecord As New List(Of String)
@@ -121,6 +121,7 @@ Partial Public Class frmConfig
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        LastSelectedTab = tabLANBridge
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
