@@ -16,7 +16,7 @@ Partial Public Class frmConfig
 
         Select Case v_Option
             Case "ADD"
-                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & v_MacroName & "'"
+                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & Replace(v_MacroName, "'", "''") & "'"
                 Dim v_MaxID As Object = m_DSRules.Tables("Action").Compute("MAX(ActionID)", v_Filter)
                 Dim v_NewID As Integer
                 ' A macro with no actions has no MAX, so its first action gets 1. Otherwise the
@@ -41,7 +41,7 @@ Partial Public Class frmConfig
             Case "UPDATE-MACRONAME"
                 ' Rows are matched by m_OldMacroName, which the caller must set before this call.
                 ' v_MacroName is the new name.
-                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & m_OldMacroName & "'"
+                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & Replace(m_OldMacroName, "'", "''") & "'"
                 v_DataRows = m_DSRules.Tables("Action").Select(v_Filter)
                 For Each v_TempRow As DataRow In v_DataRows
                     v_TempRow("MACRONAME") = v_MacroName
@@ -71,7 +71,7 @@ Partial Public Class frmConfig
                 If v_DataTempRow IsNot Nothing Then m_DSRules.Tables("Action").Rows.Remove(v_DataTempRow)
 
             Case "CLEAR"
-                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & v_MacroName & "'"
+                v_Filter = "NetworkName = '" & v_NetworkName & "' AND DeviceID = '" & v_CFLinkID & "' AND MacroName = '" & Replace(v_MacroName, "'", "''") & "'"
                 v_DataRows = m_DSRules.Tables("Action").Select(v_Filter)
                 For Each v_DataQueryRow In v_DataRows
                     m_DSRules.Tables("Action").Rows.Remove(v_DataQueryRow)
@@ -140,7 +140,7 @@ Partial Public Class frmConfig
                 MacroNode.SelectedImageKey = "Macro.png"
                 treeMacro.Nodes.Add(MacroNode)
 
-                v_DataQueryRows = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & MacroTempDistinctTableRows("MacroName") & "'", "ActionSeq ASC")
+                v_DataQueryRows = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & Replace(MacroTempDistinctTableRows("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For v_Count As Integer = 0 To v_DataQueryRows.Length - 1
                     Dim v_ActionNode = New TreeNode()
                     v_ActionNode.Name = v_DataQueryRows(v_Count)("ActionID")
@@ -263,7 +263,7 @@ Partial Public Class frmConfig
         If m_DSRules.Tables("Macro").Select(v_DataFilter).Length > 0 Then
             v_DataTempTable = m_DSRules.Tables("Macro").Select(v_DataFilter).CopyToDataTable()
             For Each v_DataTempTableRows In v_DataTempTable.Rows
-                v_DataQueryRows1 = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & v_DataTempTableRows("MacroName") & "'", "ActionSeq ASC")
+                v_DataQueryRows1 = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & Replace(v_DataTempTableRows("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 If v_DataQueryRows1.Length = 0 Then
                     MessageBox.Show("Macro '" & v_DataTempTableRows("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     treeMacro.Focus()
@@ -292,7 +292,7 @@ Partial Public Class frmConfig
             v_DataTempDistinctTable = v_DataTempView.ToTable(True, "MacroName")
             For Each v_DataTempDistinctTableRows In v_DataTempDistinctTable.Rows
                 v_DataTempMacro = New QuameDex.Rules.RuleMacro(v_DataTempDistinctTableRows("MacroName"))
-                v_DataQueryRows1 = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & v_DataTempDistinctTableRows("MacroName") & "'", "ActionSeq ASC")
+                v_DataQueryRows1 = m_DSRules.Tables("Action").Select(v_DataFilter & "AND MacroName = '" & Replace(v_DataTempDistinctTableRows("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For v_Count As Integer = 0 To v_DataQueryRows1.Length - 1
                     v_DataTempMacro.actions.Add(New QuameDex.Rules.RuleMacroAction(v_DataQueryRows1(v_Count)("Delay"), v_DataQueryRows1(v_Count)("Command")))
                 Next

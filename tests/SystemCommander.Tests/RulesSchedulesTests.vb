@@ -156,6 +156,11 @@ Public Class RulesSchedulesTests
         p.Heard("<- 04 TRLYSET M2|P01:1")
         p.Heard("<- 04 TRLYSET M2|P01:0")
         p.Program.OnUi(AddressOf test.Close)
+
+        ' A macro name may hold an apostrophe.
+        NewMacro(m.btnAddMacro, "Kid's Room")
+        NewAction(m.btnAddAction, 0, RelayOff)
+        Assert.Contains("Kid's Room: Delay: 0, Command: " & RelayOff, Shown(m.dgvRLS, m.treeMacro))
     End Sub
 
     <Fact>
