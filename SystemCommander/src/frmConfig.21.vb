@@ -42,7 +42,7 @@ Partial Public Class frmConfig
             'CFLinkID exists in rules table
             newDT = m_DSRules.Tables("Macro").Select(SelectString).CopyToDataTable()
             For Each Row In newDT.Rows
-                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName") & "'", "ActionSeq ASC")
+                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName").ToString().Replace("'", "''") & "'", "ActionSeq ASC")
                 If DataRows.Length = 0 Then
                     MessageBox.Show("Macro '" & Row("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeMacro.Focus()
@@ -75,7 +75,7 @@ Partial Public Class frmConfig
                 Dim newMacro As New Rules.RuleMacro(Row("MacroName"))
                 ' Sorting on ActionSeq keeps the actions in their configured order inside the
                 ' macro.
-                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName") & "'", "ActionSeq ASC")
+                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName").ToString().Replace("'", "''") & "'", "ActionSeq ASC")
                 For i As Integer = 0 To DataRows.Length() - 1
                     newMacro.actions.Add(New Rules.RuleMacroAction(DataRows(i)("Delay"), DataRows(i)("Command")))
                 Next
