@@ -185,12 +185,13 @@ Partial Public Class frmConfig
             DeviceID = HexString2Integer(frmDlg.cboCFDevice.Text.Substring(1, 2))
             MacroName = frmDlg.cboMacro.Text
 
-            ' The sequence counts the actions of the macro the action is copied from.
-            iActionSeq = treeMacro.SelectedNode.Parent.Nodes.Count + 1
+            ' The sequence counts the stored actions of the macro the action is copied into.
+            Dim sSeqFilter As String = "NetworkName = '" & Replace(NetworkName, "'", "''") & "'" & " AND DeviceID = '" & DeviceID & "'" & " AND MacroName = '" & Replace(MacroName, "'", "''") & "'"
+            iActionSeq = m_DSRules.Tables("Action").Select(sSeqFilter).Length + 1
             Dim sAction As String = frmDlg.txtFromAction.Text
             ' The source text has the form "Delay: n, Command: x", so "Delay: 500, Command: ABC"
             ' gives 500 and "ABC".
-            Dim sActionArray() As String = sAction.Split(",")
+            Dim sActionArray() As String = sAction.Split(New Char() {","c}, 2)
             Dim iDelayRepeat As Integer = sActionArray(0).Replace("Delay:", "").Trim()
             Dim sCommand As String = sActionArray(1).Replace("Command:", "").Trim()
             msNonQueryAction("ADD", NetworkName, DeviceID, MacroName, iActionID, iActionSeq, iDelayRepeat, sCommand)
@@ -373,7 +374,7 @@ Partial Public Class frmConfig
                 End While
             End If
         Catch ex As Exception
-
+            If Not TypeOf ex Is Threading.ThreadAbortException Then MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
 
         End Try
