@@ -200,6 +200,8 @@ Partial Public Class frmConfig
                     Catch ex As Exception
                         m_Querying = False
                         MsgBox("An error occurred restoring the Schedule data: " & ex.Message)
+                        pgbSCHStatus.Visible = False
+                        dlgOpenFile.Filter = ""
                         Exit Sub
                     End Try
 
