@@ -40,9 +40,9 @@ Partial Public Class frmConfig
                 dgvSCH.SelectedRows(0).Cells("colActionType").Value = CommonCode.mfGetName("ACTIONTYPE", QuameDex.SchProcessor.ACTION_TYPE.MACRO)
             End If
             dgvSCH.SelectedRows(0).Cells("colActionData").Value = objfrmSchedule.cboActionData.Text
-            ' Keeps the first 10 characters of the date text, dropping the time part that
-            ' Date.ToString adds.
-            dgvSCH.SelectedRows(0).Cells("colStartDate").Value = objfrmSchedule.dtpStartDate.Value.Date.ToString.Substring(0, 10)
+            ' The date as the dialog stored it, dd/MM/yyyy, as in the rows added or read from the
+            ' device.
+            dgvSCH.SelectedRows(0).Cells("colStartDate").Value = objfrmSchedule.m_ScheduleRow(SchProps.START_DATE)
             ' TimeOfDay is under one day, so the first 8 characters are hh:mm:ss; 08:30:00.5000000
             ' becomes 08:30:00.
             dgvSCH.SelectedRows(0).Cells("colStartTime").Value = objfrmSchedule.dtpStartTime.Value.TimeOfDay.ToString.Substring(0, 8)
@@ -87,6 +87,7 @@ Partial Public Class frmConfig
             ' Edit works on SelectedRows(0) only, so it is switched on only for a single
             ' selection; Remove handles any number of rows.
             If dgvSCH.SelectedRows.Count > 1 Then
+                btnEditSchedule.Enabled = False
                 btnRemoveSchedule.Enabled = True
             Else
                 btnEditSchedule.Enabled = True
@@ -263,8 +264,8 @@ Partial Public Class frmConfig
             End If
         End If
 
-        ' Turn label editing back on for the tree once the edit is done.
-        l_TreeView.LabelEdit = True
+        ' Turn label editing off for the tree once the edit is done.
+        l_TreeView.LabelEdit = False
 
     End Sub
 
