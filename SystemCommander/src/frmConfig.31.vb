@@ -462,8 +462,8 @@ Partial Public Class frmConfig
                     'which takes a single data string.
                     m_IRRules = IxdeNex.CFIRRLSBuilder.fromBytes(fileData)
 
-                    ' The buttons are enabled again only after a successful parse. On failure they
-                    ' stay disabled.
+                    ' Both buttons are enabled again after a successful parse. On failure only
+                    ' Refresh is.
                     btnIRRRefresh.Enabled = True
                     btnIRRSave.Enabled = True
 
@@ -476,6 +476,7 @@ Partial Public Class frmConfig
                     m_Querying = False
                     MsgBox("Error restoring IR rules from backup file. See the log for details.")
                     WriteToLog("IR Rules Restore Error: " & ex.ToString, True)
+                    btnIRRRefresh.Enabled = True
                 End Try
 
             End If
