@@ -61,7 +61,7 @@ Partial Public Class frmConfig
 
 
         Dim frm As New frmIRRuleDuplicate
-        If dgvRLS.SelectedRows.Count > 1 Then
+        If dgvIRR.SelectedRows.Count > 1 Then
             frm.m_Option = "MULTI"
         End If
         frm.Networks = Networks
@@ -116,8 +116,9 @@ Partial Public Class frmConfig
                         End If
                         ' Macros are copied only to another network or device. A copy on the same
                         ' device keeps calling the macro that is already there.
-                        If Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID Then
-                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvIRR.SelectedRows(0).Cells("colIRActionData").Value & "'"
+                        If (Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID) And GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value) = IxdeNex.ACTION_TYPE.Macro Then
+                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvRow.Cells("colIRActionData").Value & "'"
+                            MacroName = CStr(dgvRow.Cells("colIRActionData").Value)
                             Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", MacroName, "'"}
                             FindCriteriaM = String.Concat(csn)
                             ' Order matters: the target macro's actions are cleared, then the
@@ -318,7 +319,7 @@ Partial Public Class frmConfig
                 Dim FindNetwork As String = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'"
                 ' The duplicate check covers only the current network and device, so the same name
                 ' may exist on other devices.
-                If m_DSIRRules.Tables("Macro").Select(FindNetwork & "AND MacroName = '" & e.Label & "'").Length > 0 Then
+                If m_DSIRRules.Tables("Macro").Select(FindNetwork & "AND MacroName = '" & e.Label.Replace("'", "''") & "'").Length > 0 Then
                     MessageBox.Show("Macro Name already exist. Duplicate Macro Name is not allowed !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.CancelEdit = True
                     e.Node.BeginEdit()
