@@ -157,6 +157,9 @@ Partial Public Class frmConfig
     Private Sub btnStartUpload_Click(sender As System.Object, e As System.EventArgs) Handles btnStartUpload.Click
         ' Read here on the UI thread. The worker uses theVersion.path and never touches the combo
         ' box.
+        If m_UploadThread IsNot Nothing AndAlso m_UploadThread.IsAlive Then
+            Exit Sub
+        End If
         theVersion = CType(cboFirmware.SelectedItem, FirmwareVersion)
 
         btnCancelUpload.Enabled = True
@@ -204,10 +207,16 @@ Partial Public Class frmConfig
             taskFirmware.TaskItems.Add("Step 2 of 3 : Erase existing firmware.")
             taskFirmware.TaskItems.Add("Step 3 of 3 : Upload new firmware.")
 
+            Dim reader As StreamReader = Nothing
             Try
                 ' Cleared so that an earlier signal cannot satisfy the GOBOOT wait.
                 FirmwareWait.Reset()
                 taskFirmware.Start()
+
+                If theVersion Is Nothing OrElse Not File.Exists(firmwareDataPath & theVersion.path) Then
+                    taskFirmware.Finish("Upload firmware failed. Firmware file not found.", True)
+                    Exit Try
+                End If
 
                 ' Allows up to 30 seconds for the device to report that it is ready.
                 SendToCFLink(BuildCFLinkCommand(tempDevice.CFLinkID, "TCFXLDR", "GOBOOT"), False)
@@ -230,7 +239,7 @@ Partial Public Class frmConfig
 
                 Dim savePath As String = theVersion.path
 
-                Dim reader As StreamReader = New StreamReader(firmwareDataPath & savePath)
+                reader = New StreamReader(firmwareDataPath & savePath)
 
                 Dim line As String()
                 ' The file is read a second time only to count its lines for the progress maximum.
@@ -282,7 +291,13 @@ Partial Public Class frmConfig
                     taskFirmware.Finish("Firmware Upload Complete.", False)
                 End If
             Catch ex As Exception
+                If Not TypeOf ex Is ThreadAbortException Then
+                    taskFirmware.Finish("Upload firmware failed. " & ex.Message, True)
+                End If
             Finally
+                If reader IsNot Nothing Then
+                    reader.Close()
+                End If
             End Try
         End If
         ' Reached on every path, including early exits and caught exceptions, so the cancel button

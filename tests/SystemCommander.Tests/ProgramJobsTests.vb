@@ -76,6 +76,13 @@ Public Class ProgramJobsTests
         Dim main = program.Main
         program.OnUi(Sub() main.tabMain.SelectedTab = main.tabFirmware)
         TheProgram.WaitFor(Function() program.OnUi(Function() main.cboFirmware.Items.Count > 0), "no firmware offered")
+        ' Without the chosen file the device is not sent to its bootloader, so its firmware is not erased.
+        Dim file = CommonCode.firmwareDataPath & "DIN-MOD4/DIN-MOD4_App_v1.3.0.cfx"
+        IO.File.Move(file, file & ".away")
+        program.OnUi(Sub() main.btnStartUpload.PerformClick())
+        TheProgram.WaitFor(Function() program.OnUi(Function() main.taskFirmware.Controls.OfType(Of Label).Any(Function(l) l.Text = "Upload firmware failed. Firmware file not found.")), "the missing file was not told")
+        Assert.DoesNotContain(online.Devices.Lines, Function(l) l.Contains("<- 03 TCFXLDR"))
+        IO.File.Move(file & ".away", file)
         program.OnUi(Sub() main.btnStartUpload.PerformClick())
         TheProgram.WaitFor(Function() program.OnUi(Function() main.taskFirmware.Controls.OfType(Of Label).Any(Function(l) l.Text = "Firmware Upload Complete.")), "the upload did not complete")
         online.Asks(3, "QMODWHO", "-> 03 RMODWHO DIN-MOD4:DIN0003:1.3.0:")
