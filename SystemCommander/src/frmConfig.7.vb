@@ -38,6 +38,8 @@ Partial Public Class frmConfig
                 End If
 
                 CurrentNetwork = DirectCast(sender.SelectedNode.Parent.Tag, CFLinkNetwork)
+
+                CheckNetworkChange(lCurrentNetwork)
             Else
                 If Not isExporting Then lblMessage.Visible = False
             End If
