@@ -43,7 +43,7 @@ Partial Public Class frmConfig
 
                     Dim ErrRows() As DataRow
                     ErrRows = ErrorDS.Tables(0).Select("ErrorCode = '" & ErrString(0) & "'")
-                    If ErrRows IsNot Nothing Then
+                    If ErrRows IsNot Nothing AndAlso ErrRows.Length > 0 Then
                         Log("ERROR: " & ErrRows(0).Item(1), True)
                     End If
 
@@ -271,9 +271,11 @@ Partial Public Class frmConfig
                             End If
                         Next
 
-                        Dim selected_dev As DeviceBase = m_SelectedNode.Tag
-                        If selected_dev.CFLinkID = CFLinkID Then 'for updating device status icon
-                            FirmwareWait.Set()
+                        If m_SelectedNode IsNot Nothing AndAlso TypeOf m_SelectedNode.Tag Is DeviceBase Then
+                            Dim selected_dev As DeviceBase = m_SelectedNode.Tag
+                            If selected_dev.CFLinkID = CFLinkID Then 'for updating device status icon
+                                FirmwareWait.Set()
+                            End If
                         End If
                     End If
 
