@@ -164,7 +164,7 @@ Public Class frmConnectionSettings
 
         Try
 
-            Dim sock As New System.Net.Sockets.Socket(Sockets.AddressFamily.InterNetwork, Sockets.SocketType.Stream, Sockets.ProtocolType.Tcp)
+            Using sock As New System.Net.Sockets.Socket(Sockets.AddressFamily.InterNetwork, Sockets.SocketType.Stream, Sockets.ProtocolType.Tcp)
 
             ' An empty or non-numeric port makes CInt throw, which the Catch reports as "Fail!".
             ' The socket is IPv4 only.
@@ -181,6 +181,8 @@ Public Class frmConnectionSettings
             End If
 
             sock.Close()
+
+            End Using
 
         Catch ex As Exception
             lblTest.ForeColor = Color.Red
