@@ -72,13 +72,13 @@ Public Class frmFirmware
             ' The listing is read in order: every entry whose path starts with the current model
             ' name counts as that model's file, so each model folder's "tree" entry must come
             ' before its contents.
-            If currentModel IsNot Nothing AndAlso node.path.StartsWith(currentModel.model) Then
+            If currentModel IsNot Nothing AndAlso node.path.StartsWith(currentModel.model & "/") Then
                 ' Spaces are removed from the model name to match the file names. For "AB
                 ' 12_App_v1.2.3b.cfx"-style paths, group 1 is "1.2.3" and group 2 is "b" or empty.
                 Dim fileChecker = New System.Text.RegularExpressions.Regex(currentModel.model.Replace(" ", "") & "_App_v(\d+\.\d+\.\d+)(b?)\.cfx$")
                 Dim match = fileChecker.Match(node.path)
 
-                If match IsNot Nothing AndAlso match.Groups.Count > 1 Then
+                If match IsNot Nothing AndAlso match.Success Then
                     Dim filePath As String = firmwareDataPath & node.path
 
                     If Not IO.File.Exists(filePath) Then
@@ -183,7 +183,7 @@ Public Class frmFirmware
 
                 For Each file In IO.Directory.GetFiles(dir.FullName, "*.cfx")
                     Dim fileChecker = New System.Text.RegularExpressions.Regex("(?!\.)" & dir.Name.Replace(" ", "") & "_App_v(\d+\.\d+\.\d+)(b?)\.cfx").Match(file)
-                    If fileChecker IsNot Nothing AndAlso fileChecker.Groups.Count > 1 Then
+                    If fileChecker IsNot Nothing AndAlso fileChecker.Success Then
                         Dim nodeName = dir.Name.Replace(" ", "") & fileChecker.Groups(1).Value & fileChecker.Groups(2).Value
 
                         Dim size = " (" & Math.Round(New IO.FileInfo(file).Length / 1024) & "kb)"
@@ -330,6 +330,10 @@ Public Class frmFirmware
                     treeFirmware.SelectedNode.ImageIndex = 1
                     treeFirmware.SelectedNode.SelectedImageIndex = 1
                 End If
+
+                ' The tree is built again from the files on disk, so the node is no longer offered
+                ' for download and the missing size drops.
+                RefreshTree()
             End If
         End If
     End Sub
