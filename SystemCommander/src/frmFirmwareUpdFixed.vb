@@ -75,6 +75,7 @@ Public Class frmFirmwareUpdFixed
 
 
     Public Sub UploadFirmware()
+        Dim tr As StreamReader = Nothing
         Try
             ' Clears a signal left over from earlier traffic so it cannot count as the boot
             ' acknowledgement.
@@ -100,7 +101,7 @@ Public Class frmFirmwareUpdFixed
             UpdateProgress("Step 3 of 3 : Uploading new firmware...")
             ' The reader supplies the lines that are sent. ReadAllLines is used only to count them
             ' for the progress bar maximum.
-            Dim tr = New StreamReader(txtFirmware.Text)
+            tr = New StreamReader(txtFirmware.Text)
             Dim line() As String = IO.File.ReadAllLines(txtFirmware.Text)
             UpdateProgressBar(0, line.Length)
             Dim count As Integer = 0
@@ -147,9 +148,13 @@ NextLine:
             m_UploadDone = True
 
         Catch ex As Exception
-
+            If Not TypeOf ex Is Threading.ThreadAbortException Then
+                UpdateProgress("Upload firmware failed. " & ex.Message)
+            End If
         Finally
-
+            If tr IsNot Nothing Then
+                tr.Close()
+            End If
         End Try
 
         ' Raised on every path out of the Try, success or failure, so the controls are always
@@ -260,7 +265,7 @@ NextLine:
         End If
 
         ' The file name must begin with the model text, compared without regard to case.
-        If lblModel.Text.ToUpper <> My.Computer.FileSystem.GetName(txtFirmware.Text).Substring(0, lblModel.Text.Length).ToUpper Then
+        If Not My.Computer.FileSystem.GetName(txtFirmware.Text).ToUpper.StartsWith(lblModel.Text.ToUpper, StringComparison.Ordinal) Then
             MessageBox.Show("'You have selected the wrong type of firmware for the target device !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtFirmware.Focus()
             Exit Sub
