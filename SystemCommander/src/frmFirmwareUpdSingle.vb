@@ -23,8 +23,8 @@ Public Class frmFirmwareUpdSingle
     Dim m_Uploading As Boolean = False
     Dim m_UploadDone As Boolean = False
     ''' <summary>
-    ''' While True, any LDR/LDS or WHO reply sets AckWait. It stays True from Upload until
-    ''' FinishUploadHandler, not just during the model check.
+    ''' While True, any LDR/LDS or WHO reply sets AckWait. Upload sets it; a firmware upload
+    ''' clears it after the model check, otherwise FinishUploadHandler clears it.
     ''' </summary>
     Dim m_CheckDevice As Boolean = False
     Dim ModelSelected As String
@@ -151,6 +151,7 @@ Public Class frmFirmwareUpdSingle
                 End If
             End If
             '//-------------------------------------------------
+            m_CheckDevice = False
 
             UpdateProgress("Step 1 of 3 : Prepare device for firmware upload...")
             SendToCFLink(BuildCFLinkCommand(CFLinkID, "TCFXLDR", "GOBOOT"))
@@ -172,7 +173,7 @@ Public Class frmFirmwareUpdSingle
 
             ' The reader streams the lines to send. allLines is read only to size the progress
             ' bar.
-            Dim reader As New IO.StreamReader(txtFirmware.Text)
+            Using reader As New IO.StreamReader(txtFirmware.Text)
             Dim allLines() As String = IO.File.ReadAllLines(txtFirmware.Text)
             Dim lineCount As Integer = 0
             UpdateProgressBar(0, allLines.Length)
@@ -199,7 +200,7 @@ Public Class frmFirmwareUpdSingle
                 lineCount += 1
                 UpdateProgressBar(lineCount)
             End While
-            reader.Close()
+            End Using
 
             UpdateProgress("Rebooting device...")
             ' No command is sent here. This waits for the reply the device gives after the last
@@ -214,6 +215,7 @@ Public Class frmFirmwareUpdSingle
             m_UploadDone = True
             Exit Try
         Catch ex As Exception
+            If Not TypeOf ex Is Threading.ThreadAbortException Then UpdateProgress("Upload firmware failed. " + ex.Message)
         Finally
         End Try
         RaiseEvent FinishUpload()
@@ -225,7 +227,7 @@ Public Class frmFirmwareUpdSingle
     Private Sub UploadIRDB()
         Try
             UpdateProgress("Step 1 of 1 : Uploading IR database...")
-            Dim reader As New IO.StreamReader(txtFirmware.Text)
+            Using reader As New IO.StreamReader(txtFirmware.Text)
             Dim allLines() As String = IO.File.ReadAllLines(txtFirmware.Text)
             Dim lineCount As Integer = 0
             UpdateProgressBar(0, allLines.Length)
@@ -240,7 +242,7 @@ Public Class frmFirmwareUpdSingle
                 lineCount += 1
                 UpdateProgressBar(lineCount)
             End While
-            reader.Close()
+            End Using
             ' Result ignored; this only gives the device up to 1 s after the last line before DONE
             ' is shown.
             AckWait.WaitOne(1000)
@@ -249,6 +251,7 @@ Public Class frmFirmwareUpdSingle
             m_UploadDone = True
             Exit Try
         Catch ex As Exception
+            If Not TypeOf ex Is Threading.ThreadAbortException Then UpdateProgress("Upload IR database failed. " + ex.Message)
         Finally
         End Try
         RaiseEvent FinishUpload()
@@ -760,7 +763,7 @@ Public Class frmFirmwareUpdSingle
 
             ' The file name must begin with the model text, ignoring case, e.g. model "MOD4"
             ' accepts "mod4_x_1.0.cfx".
-            If cboModel.Text.ToUpper <> My.Computer.FileSystem.GetName(txtFirmware.Text).Substring(0, cboModel.Text.Length).ToUpper Then
+            If Not My.Computer.FileSystem.GetName(txtFirmware.Text).ToUpper.StartsWith(cboModel.Text.ToUpper, StringComparison.Ordinal) Then
                 MessageBox.Show("'You have selected the wrong type of firmware for the target device !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtFirmware.Focus()
                 Exit Sub
