@@ -86,8 +86,8 @@ Partial Public Class frmConfig
                 For Each dgvRow As DataGridViewRow In dgvIRR.SelectedRows
                     Network = frm.cboCFNetwork.Text
                     ' Reads the two characters after the first one in the device text as hex, so
-                    ' "[1A] ..." gives DeviceID 26. A text shorter than three characters throws
-                    ' here.
+                    ' "[1A] ..." gives DeviceID 26. The dialog's OK refuses a text shorter than three
+                    ' characters.
                     DeviceID = CommonCode.HexString2Integer(frm.cboCFDevice.Text.Substring(1, 2))
                     Overwrite = frm.chkOverwrite.Checked
                     ' On the same network and device the copy gets a "Copy Of " prefix so it does

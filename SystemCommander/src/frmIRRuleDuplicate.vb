@@ -175,7 +175,7 @@ Public Class frmIRRuleDuplicate
         ' Overwrite is only offered when the target differs from the source network or device. In
         ' MULTI mode it stays forced on.
         If Not m_Option = "MULTI" Then
-            If txtFromCFNetwork.Text <> cboCFNetwork.Text Or m_CFLinkID <> HexString2Integer(cboCFDevice.Text.Substring(1, 2)) Then
+            If txtFromCFNetwork.Text <> cboCFNetwork.Text OrElse cboCFDevice.Text.Length < 3 OrElse m_CFLinkID <> HexString2Integer(cboCFDevice.Text.Substring(1, 2)) Then
                 chkOverwrite.Visible = True
             Else
                 chkOverwrite.Visible = False
@@ -203,6 +203,11 @@ Public Class frmIRRuleDuplicate
 
             ' This parses the target device ID from the "[XX] Model" text built when the device
             ' list is filled.
+            If cboCFDevice.Text.Length < 3 Then
+                MessageBox.Show("'CF Device' must be selected !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cboCFDevice.Focus()
+                Return
+            End If
             intCFDeviceID = HexString2Integer(cboCFDevice.Text.Substring(1, 2))
 
             If txtRuleName.Text = "" Then
