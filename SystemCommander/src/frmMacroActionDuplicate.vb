@@ -114,6 +114,11 @@ Public Class frmMacroActionDuplicate
         msLoadCombo("MACRO")
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
+        If cboCFDevice.Text = "" Then
+            MessageBox.Show("'CFLink Device' must be selected !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            cboCFDevice.Focus()
+            Return
+        End If
         Dim v_CFDevice As Integer = CommonCode.HexString2Integer(cboCFDevice.Text.Substring(1, 2))
 
         ' The macro list is empty when the chosen device has no macros.
