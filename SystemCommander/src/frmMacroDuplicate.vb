@@ -86,6 +86,10 @@ Public Class frmMacroDuplicate
 
         ' Relies on the "[XX] Model" item text built above, so the two hex digits follow the
         ' bracket.
+        If cboCFDevice.Text.Length < 3 Then
+            MessageBox.Show("'Device' cannot be empty !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         toCFLinkID = HexString2Integer(cboCFDevice.Text.Substring(1, 2))
 
         If txtMacroName.Text = "" Then
