@@ -39,7 +39,7 @@ Public Class frmMacroTest
         For Each MacroStep As DataGridViewRow In dgvActions.Rows
             If bgwMacroTesting.CancellationPending Then Exit For
 
-            dgvActions.Rows(MacroStep.Index).Cells(0).Value = "Waiting"
+            dgvActions.Invoke(New MethodInvoker(Sub() dgvActions.Rows(MacroStep.Index).Cells(0).Value = "Waiting"))
 
             If MacroStep.Cells(1).Value <> "0" Then
                 Threading.Thread.Sleep(MacroStep.Cells(1).Value)
@@ -50,7 +50,7 @@ Public Class frmMacroTest
             If bgwMacroTesting.CancellationPending Then Exit For
 
             SendToCFLinkRAW(MacroStep.Cells(2).Value)
-            dgvActions.Rows(MacroStep.Index).Cells(0).Value = "Sent"
+            dgvActions.Invoke(New MethodInvoker(Sub() dgvActions.Rows(MacroStep.Index).Cells(0).Value = "Sent"))
         Next
     End Sub
 
