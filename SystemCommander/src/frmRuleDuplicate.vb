@@ -154,7 +154,7 @@ Public Class frmRuleDuplicate
 
         ' Overwrite is offered only when the target differs from the source, the only case where
         ' btnOK reads it.
-        If m_Option <> "MULTI" Then
+        If m_Option <> "MULTI" AndAlso cboCFDevice.Text <> "" Then
             ' Reads the device ID from characters 1-2 of the item text built below, "[XX] Model".
             ' For "[0A] Model", Substring(1, 2) gives "0A".
             If txtFromCFNetwork.Text <> cboCFNetwork.Text Or m_CFLinkID <> HexString2Integer(cboCFDevice.Text.Substring(1, 2)) Then
@@ -167,7 +167,7 @@ Public Class frmRuleDuplicate
     End Sub
 
     Private Sub cboCFDevice_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCFDevice.SelectedIndexChanged
-        If m_Option <> "MULTI" Then
+        If m_Option <> "MULTI" AndAlso cboCFDevice.Text <> "" Then
             If txtFromCFNetwork.Text <> cboCFNetwork.Text Or m_CFLinkID <> HexString2Integer(cboCFDevice.Text.Substring(1, 2)) Then
                 chkOverwrite.Visible = True
             Else
@@ -189,6 +189,12 @@ Public Class frmRuleDuplicate
             Dim drwRuleRows() As DataRow
             Dim strRowFilter As String
             Dim str_CFLinkID As Integer
+
+            If cboCFDevice.Text = "" Then
+                MessageBox.Show("Target device cannot be empty !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cboCFDevice.Focus()
+                Return
+            End If
 
             str_CFLinkID = HexString2Integer(cboCFDevice.Text.Substring(1, 2))
 
