@@ -75,7 +75,9 @@ Public Class UDPComms
     Public Sub SendMsg(ByVal msg As String)
         ' Without Init the message is dropped and listeners are told the port is closed.
         If udp IsNot Nothing Then
-            m_SendQueue.Add(msg)
+            SyncLock m_SendQueue
+                m_SendQueue.Add(msg)
+            End SyncLock
         Else
             RaiseEvent Listening(False, Me.Port)
         End If
@@ -91,8 +93,11 @@ Public Class UDPComms
                 If client Is Nothing OrElse client.Client Is Nothing Then Exit Do
 
                 If m_SendQueue.Count > 0 Then
-                    Dim m As String = m_SendQueue(0)
-                    m_SendQueue.RemoveAt(0)
+                    Dim m As String
+                    SyncLock m_SendQueue
+                        m = m_SendQueue(0)
+                        m_SendQueue.RemoveAt(0)
+                    End SyncLock
 
                     ' An empty message gives a zero-length array; Send then returns 0 and Error is
                     ' raised.
@@ -133,16 +138,18 @@ Public Class UDPComms
 
                 Dim i As System.Net.IPEndPoint
                 Dim b() As Byte
-                Try
-                    i = m_ReceiveQueue(1)
-                    b = m_ReceiveQueue(0)
-                Catch ex As Exception
-                    ' If the pair is out of step, dropping one entry realigns bytes with endpoint.
+                SyncLock m_ReceiveQueue
+                    Try
+                        i = m_ReceiveQueue(1)
+                        b = m_ReceiveQueue(0)
+                    Catch ex As Exception
+                        ' If the pair is out of step, dropping one entry realigns bytes with endpoint.
+                        m_ReceiveQueue.RemoveAt(0)
+                        Continue Do
+                    End Try
                     m_ReceiveQueue.RemoveAt(0)
-                    Continue Do
-                End Try
-                m_ReceiveQueue.RemoveAt(0)
-                m_ReceiveQueue.RemoveAt(0)
+                    m_ReceiveQueue.RemoveAt(0)
+                End SyncLock
                 ' b(1) is read below, so at least two bytes are needed.
                 If b IsNot Nothing AndAlso b.Length > 1 Then
 
@@ -179,8 +186,10 @@ Public Class UDPComms
                 ' This blocks until a datagram arrives. Socket and disposal errors are ignored,
                 ' and the loop re-checks its socket.
                 Dim b() As Byte = client.Receive(ipEndPoint)
-                m_ReceiveQueue.Add(b)
-                m_ReceiveQueue.Add(ipEndPoint)
+                SyncLock m_ReceiveQueue
+                    m_ReceiveQueue.Add(b)
+                    m_ReceiveQueue.Add(ipEndPoint)
+                End SyncLock
             Catch ex As Threading.ThreadAbortException
             Catch ex As System.Net.Sockets.SocketException
             Catch ex As ObjectDisposedException
