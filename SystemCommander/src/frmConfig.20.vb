@@ -331,6 +331,7 @@ Partial Public Class frmConfig
         pgbRLSStatus.Value = 0
         pgbRLSStatus.Visible = True
 
+        RemoveHandler FinishRLSSave, AddressOf FinishRLSSaveHandler
         AddHandler FinishRLSSave, AddressOf FinishRLSSaveHandler
 
         m_SaveThread = New Thread(AddressOf SaveRLS)
@@ -356,6 +357,7 @@ Partial Public Class frmConfig
         pgbRLSStatus.Value = 0
         pgbRLSStatus.Visible = True
 
+        RemoveHandler FinishRLSQuery, AddressOf FinishRLSQueryHandler
         AddHandler FinishRLSQuery, AddressOf FinishRLSQueryHandler
 
         m_QueryThread = New Thread(AddressOf QueryRLS)

@@ -167,6 +167,7 @@ Partial Public Class frmConfig
         pgbSCHStatus.Value = 0
         pgbSCHStatus.Visible = True
 
+        RemoveHandler FinishSCHSave, AddressOf FinishSCHSaveHandler
         AddHandler FinishSCHSave, AddressOf FinishSCHSaveHandler
 
         m_SaveThread = New Thread(AddressOf SaveSCH)
@@ -203,6 +204,7 @@ Partial Public Class frmConfig
 
         m_SCHArray = Nothing
 
+        RemoveHandler FinishSCHQuery, AddressOf FinishSCHQueryHandler
         AddHandler FinishSCHQuery, AddressOf FinishSCHQueryHandler
 
         m_QueryThread = New Thread(AddressOf QuerySCH)

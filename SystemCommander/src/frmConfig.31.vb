@@ -227,6 +227,7 @@ Partial Public Class frmConfig
         pgbIRRStatus.Value = 0
         pgbIRRStatus.Visible = True
 
+        RemoveHandler FinishIRRLSSave, AddressOf FinishIRRLSSaveHandler
         AddHandler FinishIRRLSSave, AddressOf FinishIRRLSSaveHandler
 
         m_SaveThread = New Threading.Thread(AddressOf SaveIRRLS)
@@ -259,6 +260,7 @@ Partial Public Class frmConfig
         pgbIRRStatus.Value = 0
         pgbIRRStatus.Visible = True
 
+        RemoveHandler FinishIRRLSQuery, AddressOf FinishIRRLSQueryHandler
         AddHandler FinishIRRLSQuery, AddressOf FinishIRRLSQueryHandler
 
         m_QueryThread = New Threading.Thread(AddressOf QueryIRRLS)

@@ -274,6 +274,7 @@ NextLine:
         m_Uploading = True
         m_UploadDone = False
 
+        RemoveHandler FinishUpload, AddressOf FinishUploadHandler
         AddHandler FinishUpload, AddressOf FinishUploadHandler
         btnUpload.Enabled = False
         btnCancel.Text = "Cancel"

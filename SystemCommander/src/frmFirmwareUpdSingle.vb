@@ -812,7 +812,7 @@ Public Class frmFirmwareUpdSingle
 
         End If
 
-        ' The handler is added on every click.
+        RemoveHandler FinishUpload, AddressOf FinishUploadHandler
         AddHandler FinishUpload, AddressOf FinishUploadHandler
 
         If rbAuto.Checked Then
