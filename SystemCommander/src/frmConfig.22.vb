@@ -342,7 +342,7 @@ Partial Public Class frmConfig
             End If
         End If
 
-        treeMacro.LabelEdit = True
+        treeMacro.LabelEdit = False
 
 
     End Sub

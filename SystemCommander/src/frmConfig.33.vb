@@ -345,7 +345,7 @@ Partial Public Class frmConfig
                 Next
             End If
         End If
-        treeIRMacros.LabelEdit = True
+        treeIRMacros.LabelEdit = False
     End Sub
 
     ''' <summary>
