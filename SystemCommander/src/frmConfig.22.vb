@@ -69,9 +69,9 @@ Partial Public Class frmConfig
                         If Not CurrentNetwork.Name = strNetworkName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
                             ' The source actions are read from the controller being shown. The
                             ' target check uses the chosen network and device.
-                            SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & row.Cells("colRuleMacroName").Value & "'"
+                            SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(row.Cells("colRuleMacroName").Value, "'", "''") & "'"
 
-                            DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & row.Cells("colRuleMacroName").Value & "'"
+                            DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & Replace(row.Cells("colRuleMacroName").Value, "'", "''") & "'"
 
                             If m_Overwrite Then
                                 ' This order leaves the target macro with exactly the source's
@@ -144,9 +144,9 @@ Partial Public Class frmConfig
                 If Not CurrentNetwork.Name = strNetworkName Or m_SelectedNode.Tag.CFLinkID <> m_CFUnit Then
                     ' The actions are read under the source row's macro name but written under
                     ' NewMacroName, so a macro can be copied under a different name.
-                    SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvRLS.SelectedRows(0).Cells("colRuleMacroName").Value & "'"
+                    SrcSqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvRLS.SelectedRows(0).Cells("colRuleMacroName").Value, "'", "''") & "'"
 
-                    DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & NewMacroName & "'"
+                    DestSqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND MacroName = '" & Replace(NewMacroName, "'", "''") & "'"
 
                     If m_Overwrite Then
                         msNonQueryAction("CLEAR", strNetworkName, m_CFUnit, NewMacroName, 0, 0, 0, "")
@@ -310,7 +310,7 @@ Partial Public Class frmConfig
 
                 ' The duplicate check covers only macros on this network and controller.
                 Sqlstr = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'"
-                If m_DSRules.Tables("Macro").Select(Sqlstr & "AND MacroName = '" & e.Label & "'").Length > 0 Then
+                If m_DSRules.Tables("Macro").Select(Sqlstr & "AND MacroName = '" & e.Label.Replace("'", "''") & "'").Length > 0 Then
                     MessageBox.Show("Macro Name already exist. Duplicate Macro Name is not allowed !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.CancelEdit = True
                     e.Node.BeginEdit()

@@ -56,7 +56,7 @@ Partial Public Class frmConfig
                 If Row("MacroType") = SCHEDULER_TYPE.Holiday Then
                     Dim holMacro As New SchHolidayMacro(Row("MacroName"))
                     Dim macroTypeFilter As String = " AND MacroType = '" & Row("MacroType") & "'"
-                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Row("MacroName") & "'"
+                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Replace(Row("MacroName"), "'", "''") & "'"
                     ' ActionSeq ascending keeps the actions in their configured order inside the
                     ' macro.
                     Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(actionFilter, "ActionSeq ASC")
@@ -68,7 +68,7 @@ Partial Public Class frmConfig
                 Else
                     Dim stdMacro As New SchMacro(Row("MacroName"))
                     Dim macroTypeFilter As String = " AND MacroType = '" & Row("MacroType") & "'"
-                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Row("MacroName") & "'"
+                    Dim actionFilter As String = FindScheduleRecords & macroTypeFilter & "AND MacroName = '" & Replace(Row("MacroName"), "'", "''") & "'"
                     Dim Actions() As DataRow = m_DSSchedules.Tables("Action").Select(actionFilter, "ActionSeq ASC")
 
                     For Cnt = 0 To Actions.Length - 1

@@ -236,7 +236,7 @@ Partial Public Class frmConfig
 
         Select Case v_Option
             Case "ADD"
-                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + v_MacroName + "'"
+                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + Replace(v_MacroName, "'", "''") + "'"
                 ' MAX over this macro's actions is DBNull when it has none. For example, with IDs
                 ' 1, 2 and 5 the next ID is 6. If 5 is later deleted, the next ID is 3 again.
                 Dim v_MaxActionID As Object = Me.m_DSIRRules.Tables("Action").Compute("MAX(ActionID)", v_SelectString)
@@ -274,7 +274,7 @@ Partial Public Class frmConfig
             Case "UPDATE-MACRONAME"
                 ' This also keys on m_OldMacroName, which must still hold the previous name when
                 ' this runs.
-                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + Me.m_OldMacroName + "'"
+                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + Replace(Me.m_OldMacroName, "'", "''") + "'"
                 v_SelectionArray = Me.m_DSIRRules.Tables("Action").Select(v_SelectString)
                 For Each v_ActionRow In v_SelectionArray
                     v_ActionRow("MacroName") = v_MacroName
@@ -310,7 +310,7 @@ Partial Public Class frmConfig
             Case "CLEAR"
                 ' CLEAR removes one macro's actions; CLEAR-DEVICE removes every action of the
                 ' device.
-                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + v_MacroName + "'"
+                v_SelectString = "NetworkName = '" + v_NetworkName + "' AND DeviceID = '" + v_CFLinkID + "' AND MacroName = '" + Replace(v_MacroName, "'", "''") + "'"
                 v_SelectionArray = Me.m_DSIRRules.Tables("Action").Select(v_SelectString)
                 For Each v_ActionRow In v_SelectionArray
                     Me.m_DSIRRules.Tables("Action").Rows.Remove(v_ActionRow)
@@ -501,7 +501,7 @@ Partial Public Class frmConfig
 
                 ' Sorting by ActionSeq makes the tree show the stored order that UPDATE-SEQ writes
                 ' back.
-                v_Actions = Me.m_DSIRRules.Tables("Action").Select(v_Filter & "AND MacroName = '" & v_MacroRow("MacroName") & "'", "ActionSeq ASC")
+                v_Actions = Me.m_DSIRRules.Tables("Action").Select(v_Filter & "AND MacroName = '" & Replace(v_MacroRow("MacroName"), "'", "''") & "'", "ActionSeq ASC")
 
                 For v_RowIdx = 0 To v_Actions.Length - 1
                     v_ActionNode = New System.Windows.Forms.TreeNode

@@ -142,7 +142,7 @@ Partial Public Class frmConfig
         If m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").Length > 0 Then
             qMatches = m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").CopyToDataTable
             For Each pMacro In qMatches.Rows
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacro("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacro("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 If qMacroMatchesArray.Length = 0 Then
                     MessageBox.Show("Macro '" & pMacro("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeIRMacros.Focus()
@@ -174,7 +174,7 @@ Partial Public Class frmConfig
             For Each pMacroName In distinctValues.Rows
 
                 Dim pMacro2 As New IxdeNex.IRMacro(pMacroName("MacroName"))
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacroName("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacroName("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For i = 0 To qMacroMatchesArray.Length - 1
                     pMacro2.actions.Add(New IxdeNex.IRMacroAction(qMacroMatchesArray(i).Item("Command"), qMacroMatchesArray(i).Item("Delay")))
                 Next
@@ -338,7 +338,7 @@ Partial Public Class frmConfig
         If m_DSIRRules.Tables("Macro").Select("NetworkName = '" + CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").Length > 0 Then
             qMatches = m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").CopyToDataTable
             For Each pMacro In qMatches.Rows
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacro("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacro("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 If qMacroMatchesArray.Length = 0 Then
                     MessageBox.Show("Macro '" & pMacro("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeIRMacros.Focus()
@@ -368,7 +368,7 @@ Partial Public Class frmConfig
             For Each pMacroName In distinctValues.Rows
 
                 Dim pMacro2 As New IxdeNex.IRMacro(pMacroName("MacroName"))
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacroName("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacroName("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For i As Integer = 0 To qMacroMatchesArray.Length - 1
                     pMacro2.actions.Add(New IxdeNex.IRMacroAction(qMacroMatchesArray(i).Item("Command"), qMacroMatchesArray(i).Item("Delay")))
                 Next

@@ -117,9 +117,9 @@ Partial Public Class frmConfig
                         ' Macros are copied only to another network or device. A copy on the same
                         ' device keeps calling the macro that is already there.
                         If (Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID) And GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value) = IxdeNex.ACTION_TYPE.Macro Then
-                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvRow.Cells("colIRActionData").Value & "'"
+                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvRow.Cells("colIRActionData").Value, "'", "''") & "'"
                             MacroName = CStr(dgvRow.Cells("colIRActionData").Value)
-                            Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", MacroName, "'"}
+                            Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", Replace(MacroName, "'", "''"), "'"}
                             FindCriteriaM = String.Concat(csn)
                             ' Order matters: the target macro's actions are cleared, then the
                             ' macro is deleted and re-added, then each source action is added with
@@ -195,8 +195,8 @@ Partial Public Class frmConfig
                 If Not CurrentNetwork.Name = Network Or (m_SelectedNode.Tag.CFLinkID <> DeviceID And ActionType = IxdeNex.ACTION_TYPE.Macro) Then
                     ' Source actions are read by the macro name in the selected grid row. They are
                     ' written to the target under the dialog's MacroName.
-                    FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvIRR.SelectedRows(0).Cells("colIRActionData").Value & "'"
-                    Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", MacroName, "'"}
+                    FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvIRR.SelectedRows(0).Cells("colIRActionData").Value, "'", "''") & "'"
+                    Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", Replace(MacroName, "'", "''"), "'"}
                     FindCriteriaM = String.Concat(csn)
                     If Overwrite Then
                         ' Add command too 
