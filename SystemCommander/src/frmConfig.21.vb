@@ -127,8 +127,8 @@ Partial Public Class frmConfig
             dlgOpenFile.Filter = "CF Rules Backups|*.cfrls"
             If dlgOpenFile.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The grid, tree and status are reset before the file is read. Refresh and Save
-                ' are switched back on only after a successful load, so if reading or parsing
-                ' throws, they stay disabled.
+                ' are switched back on after a successful load; if reading or parsing throws, only
+                ' Refresh is.
                 dgvRLS.Rows.Clear()
                 treeMacro.Nodes.Clear()
                 m_FirstRecordRead = False
@@ -172,6 +172,7 @@ Partial Public Class frmConfig
                     m_Querying = False
                     MsgBox("Error restoring rules from backup file. See the log for details.")
                     CommonCode.WriteToLog("Rules Restore Error: " & ex.ToString, True)
+                    btnRLSRefresh.Enabled = True
                 End Try
             End If
             ' The filter is reset whether or not a file was chosen, so later uses of the dialog do
