@@ -42,7 +42,7 @@ Partial Public Class frmConfig
             'CFLinkID exists in rules table
             newDT = m_DSRules.Tables("Macro").Select(SelectString).CopyToDataTable()
             For Each Row In newDT.Rows
-                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName") & "'", "ActionSeq ASC")
+                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName").ToString().Replace("'", "''") & "'", "ActionSeq ASC")
                 If DataRows.Length = 0 Then
                     MessageBox.Show("Macro '" & Row("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeMacro.Focus()
@@ -75,7 +75,7 @@ Partial Public Class frmConfig
                 Dim newMacro As New Rules.RuleMacro(Row("MacroName"))
                 ' Sorting on ActionSeq keeps the actions in their configured order inside the
                 ' macro.
-                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName") & "'", "ActionSeq ASC")
+                DataRows = m_DSRules.Tables("Action").Select(SelectString & "AND MacroName = '" & Row("MacroName").ToString().Replace("'", "''") & "'", "ActionSeq ASC")
                 For i As Integer = 0 To DataRows.Length() - 1
                     newMacro.actions.Add(New Rules.RuleMacroAction(DataRows(i)("Delay"), DataRows(i)("Command")))
                 Next
@@ -127,8 +127,8 @@ Partial Public Class frmConfig
             dlgOpenFile.Filter = "CF Rules Backups|*.cfrls"
             If dlgOpenFile.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The grid, tree and status are reset before the file is read. Refresh and Save
-                ' are switched back on only after a successful load, so if reading or parsing
-                ' throws, they stay disabled.
+                ' are switched back on after a successful load; if reading or parsing throws, only
+                ' Refresh is.
                 dgvRLS.Rows.Clear()
                 treeMacro.Nodes.Clear()
                 m_FirstRecordRead = False
@@ -172,6 +172,7 @@ Partial Public Class frmConfig
                     m_Querying = False
                     MsgBox("Error restoring rules from backup file. See the log for details.")
                     CommonCode.WriteToLog("Rules Restore Error: " & ex.ToString, True)
+                    btnRLSRefresh.Enabled = True
                 End Try
             End If
             ' The filter is reset whether or not a file was chosen, so later uses of the dialog do

@@ -142,7 +142,7 @@ Partial Public Class frmConfig
         If m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").Length > 0 Then
             qMatches = m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").CopyToDataTable
             For Each pMacro In qMatches.Rows
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacro("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacro("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 If qMacroMatchesArray.Length = 0 Then
                     MessageBox.Show("Macro '" & pMacro("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeIRMacros.Focus()
@@ -174,7 +174,7 @@ Partial Public Class frmConfig
             For Each pMacroName In distinctValues.Rows
 
                 Dim pMacro2 As New IxdeNex.IRMacro(pMacroName("MacroName"))
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacroName("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacroName("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For i = 0 To qMacroMatchesArray.Length - 1
                     pMacro2.actions.Add(New IxdeNex.IRMacroAction(qMacroMatchesArray(i).Item("Command"), qMacroMatchesArray(i).Item("Delay")))
                 Next
@@ -227,6 +227,7 @@ Partial Public Class frmConfig
         pgbIRRStatus.Value = 0
         pgbIRRStatus.Visible = True
 
+        RemoveHandler FinishIRRLSSave, AddressOf FinishIRRLSSaveHandler
         AddHandler FinishIRRLSSave, AddressOf FinishIRRLSSaveHandler
 
         m_SaveThread = New Threading.Thread(AddressOf SaveIRRLS)
@@ -259,6 +260,7 @@ Partial Public Class frmConfig
         pgbIRRStatus.Value = 0
         pgbIRRStatus.Visible = True
 
+        RemoveHandler FinishIRRLSQuery, AddressOf FinishIRRLSQueryHandler
         AddHandler FinishIRRLSQuery, AddressOf FinishIRRLSQueryHandler
 
         m_QueryThread = New Threading.Thread(AddressOf QueryIRRLS)
@@ -336,7 +338,7 @@ Partial Public Class frmConfig
         If m_DSIRRules.Tables("Macro").Select("NetworkName = '" + CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").Length > 0 Then
             qMatches = m_DSIRRules.Tables("Macro").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'").CopyToDataTable
             For Each pMacro In qMatches.Rows
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacro("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacro("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 If qMacroMatchesArray.Length = 0 Then
                     MessageBox.Show("Macro '" & pMacro("MacroName") & "' must contain Actions !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     treeIRMacros.Focus()
@@ -366,7 +368,7 @@ Partial Public Class frmConfig
             For Each pMacroName In distinctValues.Rows
 
                 Dim pMacro2 As New IxdeNex.IRMacro(pMacroName("MacroName"))
-                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & pMacroName("MacroName") & "'", "ActionSeq ASC")
+                qMacroMatchesArray = m_DSIRRules.Tables("Action").Select("NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & "AND MacroName = '" & Replace(pMacroName("MacroName"), "'", "''") & "'", "ActionSeq ASC")
                 For i As Integer = 0 To qMacroMatchesArray.Length - 1
                     pMacro2.actions.Add(New IxdeNex.IRMacroAction(qMacroMatchesArray(i).Item("Command"), qMacroMatchesArray(i).Item("Delay")))
                 Next
@@ -462,8 +464,8 @@ Partial Public Class frmConfig
                     'which takes a single data string.
                     m_IRRules = IxdeNex.CFIRRLSBuilder.fromBytes(fileData)
 
-                    ' The buttons are enabled again only after a successful parse. On failure they
-                    ' stay disabled.
+                    ' Both buttons are enabled again after a successful parse. On failure only
+                    ' Refresh is.
                     btnIRRRefresh.Enabled = True
                     btnIRRSave.Enabled = True
 
@@ -476,6 +478,7 @@ Partial Public Class frmConfig
                     m_Querying = False
                     MsgBox("Error restoring IR rules from backup file. See the log for details.")
                     WriteToLog("IR Rules Restore Error: " & ex.ToString, True)
+                    btnIRRRefresh.Enabled = True
                 End Try
 
             End If

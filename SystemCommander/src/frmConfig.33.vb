@@ -61,7 +61,7 @@ Partial Public Class frmConfig
 
 
         Dim frm As New frmIRRuleDuplicate
-        If dgvRLS.SelectedRows.Count > 1 Then
+        If dgvIRR.SelectedRows.Count > 1 Then
             frm.m_Option = "MULTI"
         End If
         frm.Networks = Networks
@@ -86,8 +86,8 @@ Partial Public Class frmConfig
                 For Each dgvRow As DataGridViewRow In dgvIRR.SelectedRows
                     Network = frm.cboCFNetwork.Text
                     ' Reads the two characters after the first one in the device text as hex, so
-                    ' "[1A] ..." gives DeviceID 26. A text shorter than three characters throws
-                    ' here.
+                    ' "[1A] ..." gives DeviceID 26. The dialog's OK refuses a text shorter than three
+                    ' characters.
                     DeviceID = CommonCode.HexString2Integer(frm.cboCFDevice.Text.Substring(1, 2))
                     Overwrite = frm.chkOverwrite.Checked
                     ' On the same network and device the copy gets a "Copy Of " prefix so it does
@@ -116,9 +116,10 @@ Partial Public Class frmConfig
                         End If
                         ' Macros are copied only to another network or device. A copy on the same
                         ' device keeps calling the macro that is already there.
-                        If Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID Then
-                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvIRR.SelectedRows(0).Cells("colIRActionData").Value & "'"
-                            Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", MacroName, "'"}
+                        If (Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID) And GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value) = IxdeNex.ACTION_TYPE.Macro Then
+                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvRow.Cells("colIRActionData").Value, "'", "''") & "'"
+                            MacroName = CStr(dgvRow.Cells("colIRActionData").Value)
+                            Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", Replace(MacroName, "'", "''"), "'"}
                             FindCriteriaM = String.Concat(csn)
                             ' Order matters: the target macro's actions are cleared, then the
                             ' macro is deleted and re-added, then each source action is added with
@@ -194,8 +195,8 @@ Partial Public Class frmConfig
                 If Not CurrentNetwork.Name = Network Or (m_SelectedNode.Tag.CFLinkID <> DeviceID And ActionType = IxdeNex.ACTION_TYPE.Macro) Then
                     ' Source actions are read by the macro name in the selected grid row. They are
                     ' written to the target under the dialog's MacroName.
-                    FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & dgvIRR.SelectedRows(0).Cells("colIRActionData").Value & "'"
-                    Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", MacroName, "'"}
+                    FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvIRR.SelectedRows(0).Cells("colIRActionData").Value, "'", "''") & "'"
+                    Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", Replace(MacroName, "'", "''"), "'"}
                     FindCriteriaM = String.Concat(csn)
                     If Overwrite Then
                         ' Add command too 
@@ -318,7 +319,7 @@ Partial Public Class frmConfig
                 Dim FindNetwork As String = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'"
                 ' The duplicate check covers only the current network and device, so the same name
                 ' may exist on other devices.
-                If m_DSIRRules.Tables("Macro").Select(FindNetwork & "AND MacroName = '" & e.Label & "'").Length > 0 Then
+                If m_DSIRRules.Tables("Macro").Select(FindNetwork & "AND MacroName = '" & e.Label.Replace("'", "''") & "'").Length > 0 Then
                     MessageBox.Show("Macro Name already exist. Duplicate Macro Name is not allowed !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.CancelEdit = True
                     e.Node.BeginEdit()
@@ -344,7 +345,7 @@ Partial Public Class frmConfig
                 Next
             End If
         End If
-        treeIRMacros.LabelEdit = True
+        treeIRMacros.LabelEdit = False
     End Sub
 
     ''' <summary>
