@@ -62,16 +62,16 @@ namespace IxdeNex
             }
 
             // Field widths 10+20+20+20+100+50+10+20 = 250, plus the 6-byte "{CFIR}" tag, give a
-            // 256-byte header. getCFIRFile reads the same offsets. A longer string overflows its
-            // slot and shifts every later field.
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceID.PadRight(10, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.Manufacturer.PadRight(20, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceModel.PadRight(20, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.RemoteModel.PadRight(20, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.Description.PadRight(100, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.FileName.PadRight(50, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.LastModified.PadRight(10, (char)0xFF)));
-            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceFamily.PadRight(20, (char)0xFF)));
+            // 256-byte header. getCFIRFile reads the same offsets. The IRFile setters refuse a string
+            // longer than its slot.
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceID.PadRight(IRFile.DeviceIDLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.Manufacturer.PadRight(IRFile.ManufacturerLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceModel.PadRight(IRFile.DeviceModelLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.RemoteModel.PadRight(IRFile.RemoteModelLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.Description.PadRight(IRFile.DescriptionLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.FileName.PadRight(IRFile.FileNameLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.LastModified.PadRight(IRFile.LastModifiedLen, (char)0xFF)));
+            _ListByteCFIREntry.AddRange(win1252.GetBytes(CFIRFile.DeviceFamily.PadRight(IRFile.DeviceFamilyLen, (char)0xFF)));
             _ListByteCFIREntry.AddRange(win1252.GetBytes("{CFIR}"));
 
             for (int i_id = 0; i_id < CFIRFile.IRFunctions.Count; i_id++)
@@ -124,14 +124,14 @@ namespace IxdeNex
                 throw new ArgumentException("Error: Invalid CFIRX image bytes!");
             }
 
-            CFIRFile.DeviceID = win1252.GetString(CFIREntry, 0, 10).TrimEnd((char)0xFF);
-            CFIRFile.Manufacturer = win1252.GetString(CFIREntry, 10, 20).TrimEnd((char)0xFF);
-            CFIRFile.DeviceModel = win1252.GetString(CFIREntry, 30, 20).TrimEnd((char)0xFF);
-            CFIRFile.RemoteModel = win1252.GetString(CFIREntry, 50, 20).TrimEnd((char)0xFF);
-            CFIRFile.Description = win1252.GetString(CFIREntry, 70, 100).TrimEnd((char)0xFF);
-            CFIRFile.FileName = win1252.GetString(CFIREntry, 170, 50).TrimEnd((char)0xFF);
-            CFIRFile.LastModified = win1252.GetString(CFIREntry, 220, 10).TrimEnd((char)0xFF);
-            CFIRFile.DeviceFamily = win1252.GetString(CFIREntry, 230, 20).TrimEnd((char)0xFF);
+            CFIRFile.DeviceID = win1252.GetString(CFIREntry, IRFile.DeviceIDIndex, IRFile.DeviceIDLen).TrimEnd((char)0xFF);
+            CFIRFile.Manufacturer = win1252.GetString(CFIREntry, IRFile.ManufacturerIndex, IRFile.ManufacturerLen).TrimEnd((char)0xFF);
+            CFIRFile.DeviceModel = win1252.GetString(CFIREntry, IRFile.DeviceModelIndex, IRFile.DeviceModelLen).TrimEnd((char)0xFF);
+            CFIRFile.RemoteModel = win1252.GetString(CFIREntry, IRFile.RemoteModelIndex, IRFile.RemoteModelLen).TrimEnd((char)0xFF);
+            CFIRFile.Description = win1252.GetString(CFIREntry, IRFile.DescriptionIndex, IRFile.DescriptionLen).TrimEnd((char)0xFF);
+            CFIRFile.FileName = win1252.GetString(CFIREntry, IRFile.FileNameIndex, IRFile.FileNameLen).TrimEnd((char)0xFF);
+            CFIRFile.LastModified = win1252.GetString(CFIREntry, IRFile.LastModifiedIndex, IRFile.LastModifiedLen).TrimEnd((char)0xFF);
+            CFIRFile.DeviceFamily = win1252.GetString(CFIREntry, IRFile.DeviceFamilyIndex, IRFile.DeviceFamilyLen).TrimEnd((char)0xFF);
 
             if (win1252.GetString(CFIREntry, 250, 6) == "{CFIR}")
             {
