@@ -461,14 +461,14 @@ namespace QuameDex.SchProcessor
             }
             else
             {
-                UInt16 size = BitConverter.ToUInt16(bytes, 1);
-                type = (ACTION_TYPE)bytes[3];
-                action_address_index = BitConverter.ToUInt32(bytes, 4);
+                UInt16 size = BitConverter.ToUInt16(bytes, CFSCHBuilder.CFSCH_INDEX_LENGTH_SCH);
+                type = (ACTION_TYPE)bytes[CFSCHBuilder.CFSCH_INDEX_ACTION_TYPE];
+                action_address_index = BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_MACRO_ADDR);
 
                 byte[] name_bytes;
                 UInt16 NAME_LENGTH;
                 SCH_HEADER header = new SCH_HEADER();
-                header.data = BitConverter.ToUInt16(bytes, 8);
+                header.data = BitConverter.ToUInt16(bytes, CFSCHBuilder.CFSCH_INDEX_SCH_HEADER);
 
                 this.COMMON_SCH_Enable = (header.ENABLE == 1 ? true : false);
                 this.COMMON_SCH_Type = (SCHEDULER_TYPE)header.TYPE;
@@ -484,7 +484,7 @@ namespace QuameDex.SchProcessor
                 this.COMMON_StartTime = starting_time.ToString("HH:mm:ss");
 
                 // UINT32 between event repetition
-                if (BitConverter.ToUInt32(bytes, 18) == 0)
+                if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_RECURINTERVAL) == 0)
                 {
                     this.COMMON_RecurInterval_enable = false;
                     this.COMMON_RecurInterval = "00:00:00";
@@ -494,11 +494,11 @@ namespace QuameDex.SchProcessor
                     this.COMMON_RecurInterval_enable = true;
                     // Only the hours, minutes and seconds are kept. The string form here matches
                     // the HH:mm:ss form that SetCommonSettings accepts.
-                    TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, 18));
+                    TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_RECURINTERVAL));
                     this.COMMON_RecurInterval = ts.Hours.ToString().PadLeft(2, '0') + ":" + ts.Minutes.ToString().PadLeft(2, '0') + ":" + ts.Seconds.ToString().PadLeft(2, '0');
                 }
 
-                if (BitConverter.ToUInt32(bytes, 22) == 0)
+                if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_RECURLIMIT) == 0)
                 {
                     this.COMMON_RecurLimit_enable = false;
                     this.COMMON_RecurLimit = "00:00:00";
@@ -506,7 +506,7 @@ namespace QuameDex.SchProcessor
                 else //CFSCH_RECURINTERVALSTOPON
                 {
                     this.COMMON_RecurLimit_enable = true;
-                    TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, 22));
+                    TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_RECURLIMIT));
                     // This reverses the start-relative offset written by ToSchedulerByte. For a
                     // start at 08:00 with 79200 s, the result is 06:00 on the next day, shown as
                     // "06:00:00".
@@ -514,7 +514,7 @@ namespace QuameDex.SchProcessor
                     this.COMMON_RecurLimit = recurintervalstopon_datetime.ToString("HH:mm:ss");
                 }
                 // UINT32 expire_datetime
-                if (BitConverter.ToUInt32(bytes, 26) == 0)
+                if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_ENDDATE) == 0)
                 {
                     this.COMMON_End_enable = false;
                     this.COMMON_EndDate = "00/00/0000";
@@ -523,7 +523,7 @@ namespace QuameDex.SchProcessor
                 else
                 {
                     this.COMMON_End_enable = true;
-                    DateTime expire_datetime = Helper.Time_T2DateTime(BitConverter.ToUInt32(bytes, 26));
+                    DateTime expire_datetime = Helper.Time_T2DateTime(BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_ENDDATE));
                     this.COMMON_EndDate = expire_datetime.ToString("dd/MM/yyyy");
                     this.COMMON_EndTime = expire_datetime.ToString("HH:mm:ss");
                 }
@@ -531,23 +531,23 @@ namespace QuameDex.SchProcessor
                 switch (this.COMMON_SCH_Type)
                 {
                     case SCHEDULER_TYPE.DAILY: // + 4 bytes
-                        this.DAILY_Interval = (BitConverter.ToInt32(bytes, 30) / 86400).ToString();
+                        this.DAILY_Interval = (BitConverter.ToInt32(bytes, CFSCHBuilder.CFSCH_INDEX_DAILY_INTERVAL) / 86400).ToString();
                         break;
                     case SCHEDULER_TYPE.WEEKLY:
-                        this.WEEKLY_Interval = BitConverter.ToUInt16(bytes, 34).ToString();
+                        this.WEEKLY_Interval = BitConverter.ToUInt16(bytes, CFSCHBuilder.CFSCH_INDEX_WEEKLY_INTERVAL).ToString();
 
                         // Convert.ToString puts the most significant bit first. Reversing the
                         // string makes character i stand for bit i, so "1000000" means only bit 0
                         // is set.
-                        this.WEEKLY_Days = Convert.ToString(bytes[36], 2).PadLeft(7, '0');
+                        this.WEEKLY_Days = Convert.ToString(bytes[CFSCHBuilder.CFSCH_INDEX_WEEKLY_DAYS], 2).PadLeft(7, '0');
                         char[] days_reverse = this.WEEKLY_Days.ToCharArray();
                         Array.Reverse(days_reverse);
                         this.WEEKLY_Days = new string(days_reverse);
 
                         break;
                     case SCHEDULER_TYPE.MONTHLY_BY_DAY:
-                        UInt32 mb_days = BitConverter.ToUInt32(bytes, 30);
-                        UInt16 mb_months = BitConverter.ToUInt16(bytes, 34);
+                        UInt32 mb_days = BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_MONTHLY_BY_DAY_DAYS);
+                        UInt16 mb_months = BitConverter.ToUInt16(bytes, CFSCHBuilder.CFSCH_INDEX_MONTHLY_BY_DAY_MONTHS);
 
                         this.MONTHLY_BY_DAY_Days = Convert.ToString(mb_days, 2).PadLeft(32, '0');
                         char[] mb_days_reverse;
@@ -563,17 +563,17 @@ namespace QuameDex.SchProcessor
                         break;
                     case SCHEDULER_TYPE.MONTHLY_BY_DAY_OF_WEEK:
 
-                        this.MONTHLY_BY_DAY_OF_WEEK_Months = Convert.ToString(BitConverter.ToUInt16(bytes, 30), 2).PadLeft(12, '0');
+                        this.MONTHLY_BY_DAY_OF_WEEK_Months = Convert.ToString(BitConverter.ToUInt16(bytes, CFSCHBuilder.CFSCH_INDEX_MONTHLY_BY_DAY_OF_WEEK_MONTHS), 2).PadLeft(12, '0');
                         char[] reversed = this.MONTHLY_BY_DAY_OF_WEEK_Months.ToCharArray();
                         Array.Reverse(reversed);
                         this.MONTHLY_BY_DAY_OF_WEEK_Months = new string(reversed);
 
-                        this.MONTHLY_BY_DAY_OF_WEEK_Nth = Convert.ToString(bytes[32], 2).PadLeft(5, '0');
+                        this.MONTHLY_BY_DAY_OF_WEEK_Nth = Convert.ToString(bytes[CFSCHBuilder.CFSCH_INDEX_MONTHLY_BY_DAY_OF_WEEK_NTH], 2).PadLeft(5, '0');
                         reversed = this.MONTHLY_BY_DAY_OF_WEEK_Nth.ToCharArray();
                         Array.Reverse(reversed);
                         this.MONTHLY_BY_DAY_OF_WEEK_Nth = new string(reversed);
 
-                        this.MONTHLY_BY_DAY_OF_WEEK_Days = Convert.ToString(bytes[33], 2).PadLeft(7, '0');
+                        this.MONTHLY_BY_DAY_OF_WEEK_Days = Convert.ToString(bytes[CFSCHBuilder.CFSCH_INDEX_MONTHLY_BY_DAY_OF_WEEK_DAYS], 2).PadLeft(7, '0');
                         reversed = this.MONTHLY_BY_DAY_OF_WEEK_Days.ToCharArray();
                         Array.Reverse(reversed);
                         this.MONTHLY_BY_DAY_OF_WEEK_Days = new string(reversed);
@@ -581,13 +581,13 @@ namespace QuameDex.SchProcessor
                         break;
                     case SCHEDULER_TYPE.HOLIDAY: // + 4 bytes
                         {
-                            if (BitConverter.ToUInt32(bytes, 30) == 0)
+                            if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_HOLIDAY_END) == 0)
                             {
                                 this.HOLIDAY_End = "00:00:00";
                             }
                             else
                             {
-                                TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, 30));
+                                TimeSpan ts = new TimeSpan(0, 0, (int)BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_HOLIDAY_END));
                                 this.HOLIDAY_End = ts.Hours.ToString().PadLeft(2, '0') + ":" + ts.Minutes.ToString().PadLeft(2, '0') + ":" + ts.Seconds.ToString().PadLeft(2, '0');
                             }
                         }
@@ -597,7 +597,7 @@ namespace QuameDex.SchProcessor
                         break;
                 }
                 // The name always begins right after the 7-byte type block, at offset 37.
-                Array.Copy(bytes, 37, name_bytes, 0, NAME_LENGTH);
+                Array.Copy(bytes, CFSCHBuilder.CFSCH_INDEX_SCH_NAME, name_bytes, 0, NAME_LENGTH);
                 name = Encoding.ASCII.GetString(name_bytes);
 
                 return action_address_index;
