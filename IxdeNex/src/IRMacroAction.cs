@@ -64,15 +64,15 @@ namespace IxdeNex
             int act_length = BitConverter.ToUInt16(bytes, 1);
             // The length must cover the 4-byte delay, and with its 3-byte prefix it must fit
             // inside the bytes given.
-            if (act_length < 4 || act_length + 3 > bytes.Length)
+            if (act_length < CFIRRLSBuilder.SIZE_OF_ACTION_DELAY || act_length + 3 > bytes.Length)
             {
                 throw new ArgumentException("Error");
             }
             this.delay = BitConverter.ToUInt32(bytes, 3);
-            byte[] IRData = new byte[act_length - 4];//4 is size of delay timestamp
-            Array.Copy(bytes, 7, IRData, 0, IRData.Length);
+            byte[] cmdBytes = new byte[act_length - CFIRRLSBuilder.SIZE_OF_ACTION_DELAY];
+            Array.Copy(bytes, 7, cmdBytes, 0, cmdBytes.Length);
 
-            this.command = Helper.cmd_bytes_to_cmd_string(IRData);
+            this.command = Helper.cmd_bytes_to_cmd_string(cmdBytes);
         }
     }
 }

@@ -26,7 +26,7 @@ namespace QuameDex.SchProcessor
             //Convert
             byte[] cmd = Helper.cmd_string_to_cmd_bytes(command);
 
-            byte[] length_bytes = BitConverter.GetBytes((ushort)(cmd.Length + 4));
+            byte[] length_bytes = BitConverter.GetBytes((ushort)(cmd.Length + CFSCHBuilder.SIZE_OF_ACTION_DELAY));
             byte[] delay_bytes = BitConverter.GetBytes(delay);
             
             //Packing
@@ -51,7 +51,7 @@ namespace QuameDex.SchProcessor
             int action_length = BitConverter.ToUInt16(bytes, 1);
             delay = BitConverter.ToUInt32(bytes, 3);
 
-            byte[] cmd = new byte[(action_length - 4)];
+            byte[] cmd = new byte[(action_length - CFSCHBuilder.SIZE_OF_ACTION_DELAY)];
 
             Array.Copy(bytes, 7, cmd, 0, cmd.Length);
 
