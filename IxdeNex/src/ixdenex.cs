@@ -158,7 +158,7 @@ namespace IxdeNex
                 // Each stored entry is the command bytes plus 4 bytes of framing (start byte,
                 // 2-byte length, end byte), matching ToDirectCmdsByte. For example, a 3-byte
                 // command occupies 7 bytes, so the next entry starts at start_address + 7.
-                current_byte_counter += directcmds[i].Length + 1 + 2 + 1;
+                current_byte_counter += directcmds[i].Length + CFIRRLSBuilder.SIZE_OF_START_DIRECT_CMD_ID + CFIRRLSBuilder.SIZE_OF_DIRECT_CMD_LENGTH + CFIRRLSBuilder.SIZE_OF_END_DIRECT_CMD_ID;
 
                 // Add throws ArgumentException if the address is already in the bank, for example
                 // when the same section is loaded twice.

@@ -59,7 +59,7 @@ namespace QuameDex.SchProcessor
                         throw new ArgumentException("Error: direct command entries corrupted!");
                     }
                     ushort cmd_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    int entry_size = 1 + 2 + cmd_length + 1;
+                    int entry_size = CFSCHBuilder.SIZE_OF_START_DIRECT_CMD_ID + CFSCHBuilder.SIZE_OF_DIRECT_CMD_LENGTH + cmd_length + CFSCHBuilder.SIZE_OF_END_DIRECT_CMD_ID;
 
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x7d)
                     {
@@ -97,7 +97,7 @@ namespace QuameDex.SchProcessor
                         throw new ArgumentException("Error: macro entries corrupted!");
                     }
                     ushort macro_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    ushort entry_size = (ushort)(1 + 4 + macro_length + 1);
+                    ushort entry_size = (ushort)(CFSCHBuilder.SIZE_OF_START_MACRO_ID + CFSCHBuilder.SIZE_OF_MACRO_LENGTH + macro_length + CFSCHBuilder.SIZE_OF_END_MACRO_ID);
  
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x7d)
                     {
@@ -133,9 +133,8 @@ namespace QuameDex.SchProcessor
                     {
                         throw new ArgumentException("Error: sch entries corrupted!");
                     }
-                    ushort macro_name_length = BitConverter.ToUInt16(bytelist.ToArray(), 8);
                     ushort length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    ushort entry_size = (ushort)(1 + 2 + length + 1);
+                    ushort entry_size = (ushort)(CFSCHBuilder.SIZE_OF_START_SCH_ID + CFSCHBuilder.SIZE_OF_SCH_LENGTH + length + CFSCHBuilder.SIZE_OF_END_SCH_ID);
  
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x7d)
                     {
@@ -173,7 +172,7 @@ namespace QuameDex.SchProcessor
                         throw new ArgumentException("Error: action entries corrupted!");
                     }
                     ushort action_length = BitConverter.ToUInt16(bytelist.ToArray(), 1);
-                    ushort entry_size = (ushort)(1 + 2 + action_length + 1);
+                    ushort entry_size = (ushort)(CFSCHBuilder.SIZE_OF_START_ACTION_ID + CFSCHBuilder.SIZE_OF_ACTION_LENGTH + action_length + CFSCHBuilder.SIZE_OF_END_ACTION_ID);
  
                     if (entry_size > bytelist.Count || bytelist[entry_size - 1] != 0x5d)
                     {

@@ -767,10 +767,10 @@ namespace QuameDex.SchProcessor
             {
                 entry_address = start_address + (UInt32)(from);
                 cmdstring = Helper.cmd_bytes_to_cmd_string(cmds_bytes[i]);
-                // The 1 + 2 + 1 adds back the 0x7b, the UInt16 length and the 0x7d from the
+                // The three sizes add back the 0x7b, the UInt16 length and the 0x7d from the
                 // framing in ToDirectCmdsByte, so the addresses stay in step with the written
                 // image.
-                from += cmds_bytes[i].Length + 1 + 2 + 1;
+                from += cmds_bytes[i].Length + CFSCHBuilder.SIZE_OF_START_DIRECT_CMD_ID + CFSCHBuilder.SIZE_OF_DIRECT_CMD_LENGTH + CFSCHBuilder.SIZE_OF_END_DIRECT_CMD_ID;
                 action_data_bank.Add(entry_address, cmdstring);
             }
         }
