@@ -32,29 +32,29 @@ namespace IxdeNex
             {
                 throw new ArgumentException("Error : Macro identifier not found!");
             }
-            UInt32 match_len = BitConverter.ToUInt32(bytes, 1);
-            UInt16 match_name_len = BitConverter.ToUInt16(bytes, 5);
+            UInt32 macro_len = BitConverter.ToUInt32(bytes, 1);
+            UInt16 macro_name_len = BitConverter.ToUInt16(bytes, 5);
 
             // The length counts the name length field, the name and the count, so it is at least 3
             // + name length. The 5-byte prefix plus the length must fit inside the bytes given.
             // The checks use long to avoid overflow.
-            if ((long)match_len < 3L + match_name_len || 5L + match_len > bytes.Length)
+            if ((long)macro_len < 3L + macro_name_len || 5L + macro_len > bytes.Length)
             {
                 throw new ArgumentException("Error : Invalid macro length!");
             }
 
-            byte[] name = new byte[match_name_len];
+            byte[] name = new byte[macro_name_len];
 
-            Array.Copy(bytes, 7, name, 0, match_name_len);
+            Array.Copy(bytes, 7, name, 0, macro_name_len);
             this.name = Encoding.ASCII.GetString(name);
 
-            byte act_cnt = bytes[7 + match_name_len];
+            byte act_cnt = bytes[7 + macro_name_len];
 
             byte[] actionBytes;
 
             //Excluding the name length, the name and the action count
-            actionBytes = new byte[match_len - 2 - match_name_len - 1];
-            Array.Copy(bytes, (7 + match_name_len) + 1, actionBytes, 0, actionBytes.Length);
+            actionBytes = new byte[macro_len - CFIRRLSBuilder.SIZE_OF_MACRO_NAME_LENGTH - macro_name_len - CFIRRLSBuilder.SIZE_OF_ACTION_COUNT];
+            Array.Copy(bytes, (7 + macro_name_len) + 1, actionBytes, 0, actionBytes.Length);
 
             List<byte[]> action_list = Helper.slice_action_entries(actionBytes);
             if (act_cnt != action_list.Count)

@@ -86,7 +86,7 @@ namespace IxdeNex
             {
                 throw new ArgumentException("Error : IRRule identifier not found!");
             }
-            byte[] _conditionVar;
+            byte[] nameBytes;
             UInt16 len = BitConverter.ToUInt16(bytes, 1);
             this.port = (IRPORT_NO)bytes[3];
             this.type = (ACTION_TYPE)bytes[4];
@@ -99,13 +99,13 @@ namespace IxdeNex
             {
                 throw new ArgumentException("Error : Invalid IRRule length!");
             }
-            _conditionVar = new byte[name_len];
-            Array.Copy(bytes, 11, _conditionVar, 0, _conditionVar.Length);
-            this.name = Encoding.ASCII.GetString(_conditionVar);
+            nameBytes = new byte[name_len];
+            Array.Copy(bytes, 11, nameBytes, 0, nameBytes.Length);
+            this.name = Encoding.ASCII.GetString(nameBytes);
 
             byte[] ircode;
             // The IR code is whatever remains after port, type, index, name length and name.
-            UInt16 ircode_len = (UInt16)(len - 1 - 1 - 4 - 2 - name_len);
+            UInt16 ircode_len = (UInt16)(len - CFIRRLSBuilder.SIZE_OF_PORT_NUM - CFIRRLSBuilder.SIZE_OF_ACTION_TYPE - CFIRRLSBuilder.SIZE_OF_MACRO_INDEX - CFIRRLSBuilder.SIZE_OF_IRRULE_NAME_LENGTH - name_len);
             ircode = new byte[ircode_len];
             Array.Copy(bytes, 11 + name_len, ircode, 0, ircode.Length);
 

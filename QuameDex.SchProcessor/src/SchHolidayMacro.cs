@@ -42,7 +42,7 @@ namespace QuameDex.SchProcessor
             //Action
             byte[] actions_byte;
             byte action_count = bytes[(7 + name_length)];
-            actions_byte = new byte[(length - 2 - name_length - 1)];
+            actions_byte = new byte[(length - CFSCHBuilder.SIZE_OF_MACRO_NAME_LENGTH - name_length - CFSCHBuilder.SIZE_OF_ACTION_COUNT)];
             Array.Copy(bytes, 7 + name_length + 1, actions_byte, 0, actions_byte.Length);
 
             //Check
