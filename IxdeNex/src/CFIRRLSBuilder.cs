@@ -142,26 +142,26 @@ namespace IxdeNex
             #endregion
 
             #region Packing into List<string>
-            string temp;//temp buffer
-            byte[] tempBytes = new byte[SIZE_OF_BOOT_PAGE];//temp buffer
+            string pageHex;
+            byte[] pageBytes = new byte[SIZE_OF_BOOT_PAGE];
 
-            UInt32 tempU32 = 0;//temp index
-            byte[] tempU32Byte;
-            string tempU32String = "";
+            UInt32 pageAddr = 0;
+            byte[] pageAddrBytes;
+            string pageAddrHex = "";
 
             _listHexCFIRRLS.Add("START");
             for (UInt32 i = 0; i < total_pages_spiflash; i++)
             {
                 // Each line is the 4-byte little-endian page address as 8 hex characters, followed
                 // by 256 data bytes as 512 hex characters, 520 characters in all.
-                tempU32 = CFIRRLS_START_SPIADDR + (i * SIZE_OF_BOOT_PAGE);
-                tempU32Byte = BitConverter.GetBytes(tempU32);
-                tempU32String = Helper.convert_hex_to_ascii_hex(tempU32Byte);
+                pageAddr = CFIRRLS_START_SPIADDR + (i * SIZE_OF_BOOT_PAGE);
+                pageAddrBytes = BitConverter.GetBytes(pageAddr);
+                pageAddrHex = Helper.convert_hex_to_ascii_hex(pageAddrBytes);
 
-                _CFIRRLSBuffer.GetBytes(tempBytes, tempU32, SIZE_OF_BOOT_PAGE);
-                temp = Helper.convert_hex_to_ascii_hex(tempBytes);
+                _CFIRRLSBuffer.GetBytes(pageBytes, pageAddr, SIZE_OF_BOOT_PAGE);
+                pageHex = Helper.convert_hex_to_ascii_hex(pageBytes);
 
-                _listHexCFIRRLS.Add(tempU32String + temp);
+                _listHexCFIRRLS.Add(pageAddrHex + pageHex);
             }
             _listHexCFIRRLS.Add("END");
             #endregion

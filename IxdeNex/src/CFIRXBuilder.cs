@@ -284,22 +284,22 @@ namespace IxdeNex
 
             _CFIRXBuffer.PutBytes(BitConverter.GetBytes(sum), CFIRX_CHECKSUM_SPIADDR, 4);
 
-            string temp;
-            byte[] tempBytes = new byte[256];
-            UInt32 tempU32 = 0;
-            string tempU32String = "";
+            string pageHex;
+            byte[] pageBytes = new byte[256];
+            UInt32 pageAddr = 0;
+            string pageAddrHex = "";
 
             _listHexCFIRX.Add("START");
             for (int i = 0; i < total_pages_spiflash; i++)
             {
-                tempU32 = (UInt32)(i * 256);
-                byte[] myU32 = BitConverter.GetBytes(tempU32);
-                tempU32String = Helper.convert_hex_to_ascii_hex(myU32);
+                pageAddr = (UInt32)(i * 256);
+                byte[] pageAddrBytes = BitConverter.GetBytes(pageAddr);
+                pageAddrHex = Helper.convert_hex_to_ascii_hex(pageAddrBytes);
 
-                _CFIRXBuffer.GetBytes(tempBytes, tempU32, 256);
-                temp = Helper.convert_hex_to_ascii_hex(tempBytes);
+                _CFIRXBuffer.GetBytes(pageBytes, pageAddr, 256);
+                pageHex = Helper.convert_hex_to_ascii_hex(pageBytes);
 
-                _listHexCFIRX.Add(tempU32String + temp);
+                _listHexCFIRX.Add(pageAddrHex + pageHex);
             }
 
             _listHexCFIRX.Add("END");
@@ -374,11 +374,11 @@ namespace IxdeNex
             //Pattern for check if there has no more vector entry.
             byte[] Pattern = new byte[] { 0xFF, 0xFF, 0xFF, 0xFF };
 
-            for (int temp_i = 0; temp_i < 128; temp_i++)
+            for (int vector_index = 0; vector_index < 128; vector_index++)
             {
                 UInt32 addr_vector_start;
                 UInt32 addr_vector_end;
-                addr_vector_start = CFIRX_VECTOR_PAGE0_SPIADDR + ((UInt32)temp_i * 8);
+                addr_vector_start = CFIRX_VECTOR_PAGE0_SPIADDR + ((UInt32)vector_index * 8);
                 addr_vector_end = addr_vector_start + 4;
 
                 byte[] tempData = new byte[4];

@@ -92,8 +92,8 @@ namespace IxdeNex
         public static List<byte[]> slice_direct_cmd_entries(byte[] bytes)
         {
             List<byte> bytes_to_slice = new List<byte>();
-            List<byte[]> keys = new List<byte[]>();
-            byte[] key;
+            List<byte[]> entries = new List<byte[]>();
+            byte[] entry;
             if (bytes.Length > 0)
             {
                 bytes_to_slice.AddRange(bytes);
@@ -110,20 +110,20 @@ namespace IxdeNex
                     {
                         throw new ArgumentException("Error: direct command entries corrupted!");
                     }                    
-                    key = new byte[dataLen];
-                    Array.Copy(bytes_to_slice.ToArray(), 3, key, 0, dataLen);
-                    keys.Add(key);
+                    entry = new byte[dataLen];
+                    Array.Copy(bytes_to_slice.ToArray(), 3, entry, 0, dataLen);
+                    entries.Add(entry);
                     bytes_to_slice.RemoveRange(0, entryLen);
                 } while (bytes_to_slice.Count > 0);
             }
-            return keys;
+            return entries;
         }
 
         public static List<byte[]> slice_macro_entries(byte[] bytes)
         {
             List<byte> bytes_to_slice = new List<byte>();
-            List<byte[]> keys = new List<byte[]>();
-            byte[] key;
+            List<byte[]> entries = new List<byte[]>();
+            byte[] entry;
             if (bytes.Length > 0)
             {
                 bytes_to_slice.AddRange(bytes);
@@ -145,19 +145,19 @@ namespace IxdeNex
                         throw new ArgumentException("Error: direct command entries corrupted!");
                     }
 
-                    key = new byte[entryLen];
-                    Array.Copy(bytes_to_slice.ToArray(), 0, key, 0, entryLen);
-                    keys.Add(key);
+                    entry = new byte[entryLen];
+                    Array.Copy(bytes_to_slice.ToArray(), 0, entry, 0, entryLen);
+                    entries.Add(entry);
                     bytes_to_slice.RemoveRange(0, entryLen);
                 } while (bytes_to_slice.Count > 0);
             }
-            return keys;
+            return entries;
         }
         public static List<byte[]> slice_IRRule_entries(byte[] bytes)
         {
             List<byte> bytes_to_slice = new List<byte>();
-            List<byte[]> keys = new List<byte[]>();
-            byte[] key;
+            List<byte[]> entries = new List<byte[]>();
+            byte[] entry;
             if (bytes.Length > 0)
             {
                 bytes_to_slice.AddRange(bytes);
@@ -177,13 +177,13 @@ namespace IxdeNex
                         throw new ArgumentException("Error: IRRule entries corrupted!");
                     }
 
-                    key = new byte[entryLen];
-                    Array.Copy(bytes_to_slice.ToArray(), 0, key, 0, entryLen);
-                    keys.Add(key);
+                    entry = new byte[entryLen];
+                    Array.Copy(bytes_to_slice.ToArray(), 0, entry, 0, entryLen);
+                    entries.Add(entry);
                     bytes_to_slice.RemoveRange(0, entryLen);
                 } while (bytes_to_slice.Count > 0);
             }
-            return keys;
+            return entries;
         }
         /// <summary>
         /// Action entries use square brackets and are returned whole, brackets and length included.
@@ -317,8 +317,8 @@ namespace IxdeNex
             byte[] hex = new byte[len];
             for (int i = 0; i < len; i++)
             {
-                string converter = ascii_hex_string.Substring(i * 2, 2);
-                hex[i] = Byte.Parse(converter, System.Globalization.NumberStyles.HexNumber);
+                string hexPair = ascii_hex_string.Substring(i * 2, 2);
+                hex[i] = Byte.Parse(hexPair, System.Globalization.NumberStyles.HexNumber);
             }
             return hex;
         }
