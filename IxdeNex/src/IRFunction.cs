@@ -101,7 +101,6 @@ namespace IxdeNex
             }
             else
             {
-                wFrqDiv.ToString("X").PadLeft(4, '0');
                 return IRTranslator.STR_To_RAW(this);
             }
         }

@@ -186,7 +186,6 @@ namespace IxdeNex
                 return null;
             }
             //prefix "0000" not used
-             ProntoRAW.Substring(0, 4);
             wFrqDivString = ProntoRAW.Substring(5, 4);
             hLenString = ProntoRAW.Substring(10, 4);
             rLenString = ProntoRAW.Substring(15, 4);
@@ -245,8 +244,6 @@ namespace IxdeNex
                 onVal = Int32.Parse(onStr, System.Globalization.NumberStyles.HexNumber);
                 offStr = ProntoRAW.Substring(repeaterStart + i * 10 + 5, 4);
                 offVal = Int32.Parse(offStr, System.Globalization.NumberStyles.HexNumber);
-                onTicks = (int)(onVal * SINGLE_TIME / 25);
-                offTicks = (int)(offVal * SINGLE_TIME / 25);
                 onTicks = (int)(onVal * SINGLE_TIME / 25);
                 offTicks = (int)(offVal * SINGLE_TIME / 25);
                 //convert into IR String

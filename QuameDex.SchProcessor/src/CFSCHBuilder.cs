@@ -134,7 +134,6 @@ namespace QuameDex.SchProcessor
             byte[] field_bytes = new byte[4];
             buf.GetBytes(field_bytes, CFSCH_CHECKSUM_SPIADDR, 4);
             checksum = BitConverter.ToUInt32(field_bytes, 0);
-            buf.GetBytes(field_bytes, CFSCH_FILE_VERSION_SPIADDR, 4);
             buf.GetBytes(field_bytes, CFSCH_END_ADDR_SPIADDR, 4);
             uint end_addr = BitConverter.ToUInt32(field_bytes, 0);
 
