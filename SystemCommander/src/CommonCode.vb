@@ -193,12 +193,10 @@ Module CommonCode
             'of the Regular Expression object
             If check.IsMatch(addr) Then
                 'use IPAddress object to validate
-                'first convert string to an address
-                Dim iptocheck As String = addr
                 'create temp object to validate with
                 Dim newip As IPAddress = Nothing
                 'check the address and set valid boolean accordingly
-                valid = System.Net.IPAddress.TryParse(iptocheck, newip)
+                valid = System.Net.IPAddress.TryParse(addr, newip)
             End If
         End If
         'return the results
@@ -284,8 +282,7 @@ Module CommonCode
         Try
             ' Accepts bare hex digits without a "0x" prefix, so "1F" gives 31. Any failure returns
             ' 0, which cannot be told apart from "00".
-            Dim myint As Integer = Integer.Parse(CFLinkID, System.Globalization.NumberStyles.HexNumber)
-            Return myint
+            Return Integer.Parse(CFLinkID, System.Globalization.NumberStyles.HexNumber)
         Catch ex As Exception
             Return 0
         End Try

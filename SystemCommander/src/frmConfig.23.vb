@@ -130,8 +130,7 @@ Partial Public Class frmConfig
     End Sub
 
     Private Sub mnuTestMacro_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuTestMacro.Click
-        Dim sMacroName As String = treeMacro.SelectedNode.Text
-        msNonQueryMacro("TEST", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, sMacroName)
+        msNonQueryMacro("TEST", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, treeMacro.SelectedNode.Text)
     End Sub
 
     ''' <summary>

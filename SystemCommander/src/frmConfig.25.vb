@@ -265,15 +265,13 @@ Partial Public Class frmConfig
             msNonQueryScheduleMacro("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, 0, "")
             msNonQuerySchedule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", "", Nothing, Nothing)
 
-            Dim v_macrotree As TreeView
             For Each v_Schmacro As SchMacro In m_Schedules.macros
                 Dim newNode As New TreeNode                                                 'Create a new Tree Node
                 newNode.Text = v_Schmacro.name
                 newNode.Name = v_Schmacro.name
                 newNode.ImageKey = "Macro.png"
                 newNode.SelectedImageKey = "Macro.png"
-                v_macrotree = treeSchMacro
-                v_macrotree.Nodes.Add(newNode)
+                treeSchMacro.Nodes.Add(newNode)
 
                 msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.MACRO, v_Schmacro.name)
                 Dim v_IDX As Integer = 1
@@ -303,15 +301,13 @@ Partial Public Class frmConfig
                 Next
             Next
 
-            Dim v_holidaymacrotree As TreeView
             For Each v_SchHolidayMacro As SchHolidayMacro In m_Schedules.holiday_macros
                 Dim newNode As New TreeNode                                                 'Create a new Tree Node
                 newNode.Text = v_SchHolidayMacro.name
                 newNode.Name = v_SchHolidayMacro.name
                 newNode.ImageKey = "Macro.png"
                 newNode.SelectedImageKey = "Macro.png"
-                v_holidaymacrotree = treeHolMacro
-                v_holidaymacrotree.Nodes.Add(newNode)
+                treeHolMacro.Nodes.Add(newNode)
 
                 msNonQueryScheduleMacro("ADD", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, SCHEDULER_TYPE.HOLIDAY, v_SchHolidayMacro.name)
                 Dim v_IDX As Integer = 1

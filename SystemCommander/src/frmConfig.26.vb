@@ -19,7 +19,7 @@ Partial Public Class frmConfig
             Dim SchMacros As DataTable = m_DSSchedules.Tables("Macro").Select(deviceFilter).CopyToDataTable
             For Each lDr As DataRow In SchMacros.Rows
                 Select Case lDr("MacroType")
-                    Case 5
+                    Case SCHEDULER_TYPE.HOLIDAY
                         macroTree = treeHolMacro
                     Case Else
                         macroTree = treeSchMacro
@@ -56,7 +56,7 @@ Partial Public Class frmConfig
 
             For Each lDr As DataRow In distinctValues.Rows
                 Select Case lDr("MacroType")
-                    Case 5
+                    Case SCHEDULER_TYPE.HOLIDAY
                         'MACRO-SCHEDULER-HOLIDAY MACROS 
 
                         Dim SchHolMacro As New SchHolidayMacro(lDr("MacroName"))

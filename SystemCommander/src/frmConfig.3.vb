@@ -493,7 +493,7 @@ Partial Public Class frmConfig
         Me.gbIRMacros.ForeColor = System.Drawing.Color.Blue
         Me.gbIRMacros.Location = New System.Drawing.Point(11, 244)
         Me.gbIRMacros.Name = "gbIRMacros"
-        Me.gbIRMacros.Size = New System.Drawing.Size(816, WM_SYSCOMMAND)
+        Me.gbIRMacros.Size = New System.Drawing.Size(816, 274)
         Me.gbIRMacros.TabIndex = 220
         Me.gbIRMacros.TabStop = False
         Me.gbIRMacros.Text = "Macros"

@@ -125,14 +125,14 @@ Partial Public Class frmConfig
         Dim row As DataGridViewRow
 
         For Each row In dgvIRR.SelectedRows
-            msNonQueryIRRule("DELETE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, row.Cells("colIRRuleName").Value, 1, "", ACTION_TYPE.MACRO, "")
+            msNonQueryIRRule("DELETE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, row.Cells("colIRRuleName").Value, IxdeNex.IRPORT_NO.PORT01, "", ACTION_TYPE.MACRO, "")
             dgvIRR.Rows.Remove(row)
         Next
     End Sub
 
     Private Sub btnClearIRRules_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClearIRRules.Click
         ' Stored rules for the whole device are cleared, not only the visible rows.
-        msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", 1, "", ACTION_TYPE.MACRO, "")
+        msNonQueryIRRule("CLEAR-DEVICE", CurrentNetwork.Name, m_SelectedNode.Tag.CFLinkID, "", IxdeNex.IRPORT_NO.PORT01, "", ACTION_TYPE.MACRO, "")
         dgvIRR.Rows.Clear()
     End Sub
 

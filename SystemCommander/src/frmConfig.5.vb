@@ -177,7 +177,6 @@ Partial Public Class frmConfig
                 End If
                 msg = msg.Replace(UpdateMatch.Value, "")
                 Dim Data As String = UpdateMatch.Groups(3).Value.Replace("Å", "")
-                Data = Data.Replace("Å", "")
                 ' Two leading spaces make "  TO: " as wide as "FROM: ", so the columns line up.
                 ' The background patterns in txtLog_TextChangedDelayed depend on this.
                 TextToDisplay = "  TO: " + Address.PadRight(15, " ") + " CFLink ID: " + UpdateMatch.Groups(1).Value + " COMMAND: " + UpdateMatch.Groups(2).Value + " DATA: " + Data

@@ -22,7 +22,7 @@ Partial Public Class frmConfig
             ' Only level-2 nodes whose text has "----" at characters 8 to 11 are skipped, and this
             ' happens before m_SelectedNode changes. The length test keeps Substring(8, 4) inside
             ' the text.
-            If treeDevices.SelectedNode.Level = 2 AndAlso treeDevices.SelectedNode.Text.ToString.Length > 12 AndAlso treeDevices.SelectedNode.Text.ToString.Substring(8, 4) = "----" Then Exit Sub
+            If treeDevices.SelectedNode.Level = 2 AndAlso treeDevices.SelectedNode.Text.Length > 12 AndAlso treeDevices.SelectedNode.Text.Substring(8, 4) = "----" Then Exit Sub
 
             m_SelectedNode = treeDevices.SelectedNode
             ' A node without a device object cannot be looked up, so the handler stops here with a

@@ -579,13 +579,10 @@ Public Class frmFirmwareUpdMulti
 
     Private Function GetFirmwareVersion(ByVal vFirmwareFile As String) As String
         Dim tempArr As String()
-        Dim VersionByReplace As String
         tempArr = vFirmwareFile.Split("_"c)
         ' Expects a name of the form Model_App_vX.Y.Z.cfx with no underscore in the model, e.g.
         ' "MOD4_App_v1.2.3.cfx" splits into "MOD4", "App", "v1.2.3.cfx", giving "1.2.3".
-        VersionByReplace = Path.GetFileNameWithoutExtension(tempArr(2)).Remove(0, 1)
-
-        Return VersionByReplace
+        Return Path.GetFileNameWithoutExtension(tempArr(2)).Remove(0, 1)
     End Function
 
     Public Event FinishUpload()
