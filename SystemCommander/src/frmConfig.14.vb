@@ -245,7 +245,6 @@ Partial Public Class frmConfig
          If IsNothing(m_SelectedNode) Then Exit Sub
          If m_SelectedNode.Level = 0 Then Exit Sub
 
-         If IsNothing(m_SelectedNode) Then Exit Sub
          ' Only models starting with "MOD-" and CFMini continue. And evaluates both sides, so the
          ' Substring runs even for CFMini.
          If Not m_SelectedNode.Tag.Model.ToString.Substring(0, 4) = "MOD-" And
@@ -284,7 +283,6 @@ Partial Public Class frmConfig
          If IsNothing(m_SelectedNode) Then Exit Sub
          If m_SelectedNode.Level = 0 Then Exit Sub
 
-         If IsNothing(m_SelectedNode) Then Exit Sub
          If Not m_SelectedNode.Tag.Model.ToString.Substring(0, 4) = "MOD-" And
             m_SelectedNode.Tag.Model <> "CFMini" Then Exit Sub
 

@@ -118,7 +118,6 @@ Partial Public Class frmConfig
             Me.Invoke(d, New Object() {v_IRFile})
         Else
             Dim newNodeIRM As TreeNode = New TreeNode
-            newNodeIRM = New TreeNode
             newNodeIRM.Text = v_IRFile.Manufacturer & ", " & v_IRFile.DeviceModel & ", " & v_IRFile.DeviceID
             newNodeIRM.Name = v_IRFile.DeviceID
             newNodeIRM.Tag = v_IRFile
@@ -140,7 +139,6 @@ Partial Public Class frmConfig
 
                 For Each Function_IR As IxdeNex.IRFunction In v_IRFile.IRFunctions
                     Dim newFunctionNode As TreeNode = New TreeNode
-                    newFunctionNode = New TreeNode
                     newFunctionNode.Text = Function_IR.FunctionID
                     newFunctionNode.Name = newFunctionNode.Text
                     ' Function nodes carry the parent file as their Tag, so selecting a

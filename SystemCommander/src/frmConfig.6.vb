@@ -106,7 +106,6 @@ Partial Public Class frmConfig
                 networkName = CurrentNetwork.Name
             End If
             Dim newNode As TreeNode = New TreeNode
-            newNode = New TreeNode
             newNode.Text = "[" & Integer2HexString(v_Device.CFLinkID) & "] " & v_Device.Model
             ' The " (App_Err)" suffix keeps error node names apart from normal names, which end in
             ' the serial number, so repeated errors for one ID add one node.
@@ -177,7 +176,6 @@ Partial Public Class frmConfig
                 treeDevices.Nodes.Add(newNode)
             ElseIf v_NodeLevel = 1 Then
                 Dim newDevice As TreeNode = New TreeNode
-                newDevice = New TreeNode
                 newDevice.Text = "[" & Integer2HexString(v_Device.CFLinkID) & "] " & v_Device.Model
                 newDevice.Name = networkName & "-" & Integer2HexString(v_Device.CFLinkID) & "-" & v_Device.SerialNo
                 newDevice.Tag = v_Device
@@ -192,7 +190,6 @@ Partial Public Class frmConfig
                 End If
             ElseIf v_NodeLevel = 2 Then
                 Dim newModule As TreeNode = New TreeNode
-                newModule = New TreeNode
                 newModule.Text = "Slot " & v_Module.ModuleNumber & ": " & v_Module.Model
                 ' Slot number plus model identifies a module within its device; a duplicate is not
                 ' added.
