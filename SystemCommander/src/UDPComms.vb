@@ -136,11 +136,11 @@ Public Class UDPComms
                     Continue Do
                 End If
 
-                Dim i As System.Net.IPEndPoint
+                Dim endPoint As System.Net.IPEndPoint
                 Dim b() As Byte
                 SyncLock m_ReceiveQueue
                     Try
-                        i = m_ReceiveQueue(1)
+                        endPoint = m_ReceiveQueue(1)
                         b = m_ReceiveQueue(0)
                     Catch ex As Exception
                         ' If the pair is out of step, dropping one entry realigns bytes with endpoint.
@@ -162,7 +162,7 @@ Public Class UDPComms
                     While (myMatch.Success)
                         ' The id is the datagram's second byte, not group 1. A datagram starting
                         ' F2 05 F3 gives id 5, and every frame in it reports that id.
-                        RaiseEvent DataReceived(i.Address.ToString, b(1), myMatch.Groups(2).Value, myMatch.Groups(3).Value)
+                        RaiseEvent DataReceived(endPoint.Address.ToString, b(1), myMatch.Groups(2).Value, myMatch.Groups(3).Value)
                         replyMsg = replyMsg.Replace(myMatch.Value, "")
                         ' NextMatch searches the original string, not the one changed by Replace.
                         myMatch = myMatch.NextMatch()

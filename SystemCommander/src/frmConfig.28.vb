@@ -399,39 +399,39 @@ Partial Public Class frmConfig
             End If
 
             ' Save to database
-            Dim l_drTarget As DataRow
-            Dim l_DuplicateDevice As String
+            Dim l_SourceAction As DataRow
+            Dim l_SourceActionFilter As String
 
             ' The macro row is added under the target network and device, which may differ from
             ' the ones shown.
             msNonQueryScheduleMacro("ADD", l_CFNetwork, l_CFLinkID, l_ScheduleType, l_DupMacroName)
 
-            l_DuplicateDevice = SchProps.SchProps.NETWORK_NAME & " = '" & CurrentNetwork.Name & "'" & " AND " & _
+            l_SourceActionFilter = SchProps.SchProps.NETWORK_NAME & " = '" & CurrentNetwork.Name & "'" & " AND " & _
                                     SchProps.SchProps.CFLink_ID & " = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroType = '" & l_ScheduleType & "'" & _
                                     " AND MacroName = '" & l_TreeView.SelectedNode.Text.Replace("'", "''") & "'"
 
             ' SelectedNode is still the source macro here, because Nodes.Add above does not change
             ' the selection, so this reads the source macro's actions, not the copy's.
-            Dim l_drTargets() As DataRow = m_DSSchedules.Tables("Action").Select(l_DuplicateDevice)
+            Dim l_SourceActions() As DataRow = m_DSSchedules.Tables("Action").Select(l_SourceActionFilter)
 
-            If l_drTargets.Length > 0 Then
-                For Each l_drTarget In l_drTargets
+            If l_SourceActions.Length > 0 Then
+                For Each l_SourceAction In l_SourceActions
                     ' Each action keeps its ID, sequence, delay/repeats and command, so the copy
                     ' runs in the same order as the source.
-                    msNonQueryScheduleAction("ADD", l_CFNetwork, l_CFLinkID, l_ScheduleType, l_DupMacroName, l_drTarget("ActionID"), l_drTarget("ActionSeq"), l_drTarget("DelayRepeats"), l_drTarget("Command"))
+                    msNonQueryScheduleAction("ADD", l_CFNetwork, l_CFLinkID, l_ScheduleType, l_DupMacroName, l_SourceAction("ActionID"), l_SourceAction("ActionSeq"), l_SourceAction("DelayRepeats"), l_SourceAction("Command"))
 
                     ' Same target test as above; action nodes are only built when the macro node
                     ' was added to this tree.
                     If (CurrentNetwork.Name = l_CFNetwork And m_SelectedNode.Tag.CFLinkID = l_CFLinkID) Then
                         Dim l_SchActionNode As New TreeNode
 
-                        l_SchActionNode.Name = l_drTarget("ActionID")
+                        l_SchActionNode.Name = l_SourceAction("ActionID")
                         ' Holiday and regular actions use different text layouts in the tree.
                         Select Case l_ScheduleType
                             Case SchProcessor.SCHEDULER_TYPE.HOLIDAY
-                                l_SchActionNode.Text = mfFormatHolActionNode(l_drTarget("DelayRepeats"), l_drTarget("Command"))
+                                l_SchActionNode.Text = mfFormatHolActionNode(l_SourceAction("DelayRepeats"), l_SourceAction("Command"))
                             Case Else
-                                l_SchActionNode.Text = mfFormatActionNode(l_drTarget("DelayRepeats"), l_drTarget("Command"))
+                                l_SchActionNode.Text = mfFormatActionNode(l_SourceAction("DelayRepeats"), l_SourceAction("Command"))
                         End Select
 
                         l_SchActionNode.ImageKey = "MacroAction.png"

@@ -237,14 +237,14 @@ Partial Public Class frmConfig
                     taskFirmware.NextTask()
                 End If
 
-                Dim savePath As String = theVersion.path
+                Dim firmwareFile As String = theVersion.path
 
-                reader = New StreamReader(firmwareDataPath & savePath)
+                reader = New StreamReader(firmwareDataPath & firmwareFile)
 
                 Dim line As String()
                 ' The file is read a second time only to count its lines for the progress maximum.
                 ' The StreamReader above supplies the lines that are actually sent.
-                line = File.ReadAllLines(firmwareDataPath & savePath)
+                line = File.ReadAllLines(firmwareDataPath & firmwareFile)
 
                 Dim lineCounter As Integer = 0
                 Dim tempStr As String

@@ -327,7 +327,7 @@ Public Class frmFirmwareUpdSingle
 
     ''' <summary>
     ''' Command layout is one leading letter, a three-letter family and an object, e.g. "QLANWHO"
-    ''' gives cmd "LAN" and obj "WHO". Leading T, C and Q are the prefixes this form sends, and
+    ''' gives family "LAN" and obj "WHO". Leading T, C and Q are the prefixes this form sends, and
     ''' those are ignored here.
     ''' </summary>
     Public Sub IncomingCFLinkData(ByVal Address As String, ByVal CFLinkID As Integer, ByVal Command As String, ByVal Data As String)
@@ -338,7 +338,7 @@ Public Class frmFirmwareUpdSingle
             Return
         End If
 
-        Dim cmd As String = Command.Substring(1, 3)
+        Dim family As String = Command.Substring(1, 3)
         Dim obj As String = Command.Substring(4)
         Select Case obj
             Case "IRW"
@@ -389,7 +389,7 @@ Public Class frmFirmwareUpdSingle
                     AckWait.Set()
                     Exit Sub
                 End If
-                Select Case cmd
+                Select Case family
                     Case "LAN"
                         Dim values() As String = Data.Split(":"c)
                         ' Needs at least six colon fields: model, hex serial, app version,

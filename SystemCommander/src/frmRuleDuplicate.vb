@@ -188,7 +188,7 @@ Public Class frmRuleDuplicate
             Dim drwMacroRows() As DataRow
             Dim drwRuleRows() As DataRow
             Dim strRowFilter As String
-            Dim str_CFLinkID As Integer
+            Dim intCFDeviceID As Integer
 
             If cboCFDevice.Text = "" Then
                 MessageBox.Show("Target device cannot be empty !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -196,7 +196,7 @@ Public Class frmRuleDuplicate
                 Return
             End If
 
-            str_CFLinkID = HexString2Integer(cboCFDevice.Text.Substring(1, 2))
+            intCFDeviceID = HexString2Integer(cboCFDevice.Text.Substring(1, 2))
 
 
             ' An empty rule name is rejected before any lookup.
@@ -210,9 +210,9 @@ Public Class frmRuleDuplicate
             ' Same target: rule name and SearchString+MacroName must be unique. Different target:
             ' macro name and pair are checked only when overwrite is off; rule name is not
             ' checked.
-            If txtFromCFNetwork.Text = cboCFNetwork.Text And m_CFLinkID = str_CFLinkID Then
+            If txtFromCFNetwork.Text = cboCFNetwork.Text And m_CFLinkID = intCFDeviceID Then
                 ' copying rule to the same network + same device
-                strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & str_CFLinkID & "' AND RuleName = '" & txtRuleName.Text.Replace("'", "''") & "'"
+                strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND RuleName = '" & txtRuleName.Text.Replace("'", "''") & "'"
                 drwRuleRows = m_DSRules.Tables("Rule").Select(strRowFilter)
                 If drwRuleRows.Length > 0 Then
                     MessageBox.Show("'Rule Name' already exists in target device!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -220,7 +220,7 @@ Public Class frmRuleDuplicate
                     Return
                 End If
 
-                strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & str_CFLinkID & "' AND SearchString = '" & txtSearchString.Text.Replace("'", "''") & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
+                strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND SearchString = '" & txtSearchString.Text.Replace("'", "''") & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
                 drwRuleRows = m_DSRules.Tables("Rule").Select(strRowFilter)
                 If drwRuleRows.Length > 0 Then
                     MessageBox.Show("'Each rule must use a unique combination of SearchString and MacroName !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -231,7 +231,7 @@ Public Class frmRuleDuplicate
                 ' copying from different network and / or different device
                 If chkOverwrite.Checked = False Then
                     ' don't overwrite - check for existing macro in target network / device
-                    strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & str_CFLinkID & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
+                    strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
                     drwMacroRows = m_DSRules.Tables("Macro").Select(strRowFilter)
                     If drwMacroRows.Length > 0 Then
                         MessageBox.Show("Macro Name '" & cboMacroName.Text & "' already exist in target device." + ControlChars.CrLf + _
@@ -241,7 +241,7 @@ Public Class frmRuleDuplicate
                     End If
 
                     ' check for existing rule whose searchstring + macro name are the same as those in the source network / device
-                    strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & str_CFLinkID & "' AND SearchString = '" & txtSearchString.Text.Replace("'", "''") & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
+                    strRowFilter = "NetworkName = '" & cboCFNetwork.Text.Replace("'", "''") & "' AND DeviceID = '" & intCFDeviceID & "' AND SearchString = '" & txtSearchString.Text.Replace("'", "''") & "' AND MacroName = '" & cboMacroName.Text.Replace("'", "''") & "'"
                     drwRuleRows = m_DSRules.Tables("Rule").Select(strRowFilter)
                     If drwRuleRows.Length > 0 Then
                         MessageBox.Show("'Rule in target device already has this combination of SearchString and MacroName !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
