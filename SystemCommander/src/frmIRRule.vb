@@ -127,7 +127,7 @@ Public Class frmIRRule
                 ' must hold that number as text.
                 lsFilter = "NetworkName = '" & msEscapeFilter(m_NetworkName) & "' AND DeviceID = '" & msEscapeFilter(m_CFLinkID) & "' AND IRCode = '" & _
                             msEscapeFilter(txtIRCode.Text) & "' AND ActionType = '" & CStr(m_ActionType) & "' AND ActionData = '" & _
-                            msEscapeFilter(CStr(IIf(radActionDirect.Checked, txtDirectCommand.Text, cboMacro.Text))) & "'"
+                            msEscapeFilter(If(radActionDirect.Checked, txtDirectCommand.Text, cboMacro.Text)) & "'"
                 larSelect = m_DSIRRules.Tables("Rule").Select(lsFilter)
 
                 If larSelect.Length > 0 Then
@@ -154,7 +154,7 @@ Public Class frmIRRule
                 ' its own duplicate.
                 lsFilter = "NetworkName = '" & msEscapeFilter(m_NetworkName) & "' AND DeviceID = '" & msEscapeFilter(m_CFLinkID) & "' AND IRCode = '" & _
                             msEscapeFilter(txtIRCode.Text) & "' AND ActionType = '" & CStr(m_ActionType) & "' AND ActionData = '" & _
-                            msEscapeFilter(CStr(IIf(radActionDirect.Checked, txtDirectCommand.Text, cboMacro.Text))) & "' AND RuleName <> '" & msEscapeFilter(m_OldRuleName) & "'"
+                            msEscapeFilter(If(radActionDirect.Checked, txtDirectCommand.Text, cboMacro.Text)) & "' AND RuleName <> '" & msEscapeFilter(m_OldRuleName) & "'"
                 larSelect = m_DSIRRules.Tables("Rule").Select(lsFilter)
 
                 If larSelect.Length > 0 Then
