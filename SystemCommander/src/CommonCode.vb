@@ -96,9 +96,6 @@ Module CommonCode
             ErrorDS.Clear()
             ErrorDS.ReadXml(sr)
 
-            sr.Close()
-            fls.Close()
-
         Catch myex As Exception
             MessageBox.Show(myex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 

@@ -265,7 +265,6 @@ Partial Public Class frmConfig
                         End If
                         If numRetries >= 5 Then
                             taskFirmware.Finish("Upload firmware failed.", True)
-                            reader.Close()
                             Exit Try
                         End If
                         numRetries += 1
@@ -277,8 +276,6 @@ Partial Public Class frmConfig
                     lineCounter += 1
                     UpdateProgressBar(lineCounter)
                 End While
-
-                reader.Close()
 
                 taskFirmware.Append("Rebooting device...")
 

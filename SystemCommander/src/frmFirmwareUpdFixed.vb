@@ -120,7 +120,6 @@ NextLine:
                             retry += 1
                         Else
                             UpdateProgress("Upload firmware failed.")
-                            tr.Close()
                             Exit Try
                         End If
                     Else
@@ -132,7 +131,6 @@ NextLine:
                     End If
                 End While
             End While
-            tr.Close()
             UpdateProgress("Rebooting device...")
             If m_Model.Contains("LANBridge") Then
                 UpdateProgress("Waiting for device to obtain IP Address...")
