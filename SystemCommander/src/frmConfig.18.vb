@@ -331,7 +331,7 @@ FinishQuery:
 
     '=============================== IRM save IRR
     Sub SaveIRR(ByVal CFLinkID As Integer)
-        Dim ListOfSelectedIRFiles As New List(Of IxdeNex.IRFile)
+        Dim ListOfSelectedIRFiles As List(Of IxdeNex.IRFile)
         Try
             m_IRFileRecord.Clear()
             ListOfSelectedIRFiles = msIRMSelectedIRFiles()

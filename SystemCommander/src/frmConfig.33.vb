@@ -117,8 +117,8 @@ Partial Public Class frmConfig
                         ' Macros are copied only to another network or device. A copy on the same
                         ' device keeps calling the macro that is already there.
                         If (Not CurrentNetwork.Name = Network Or m_SelectedNode.Tag.CFLinkID <> DeviceID) And GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value) = IxdeNex.ACTION_TYPE.Macro Then
-                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(dgvRow.Cells("colIRActionData").Value, "'", "''") & "'"
                             MacroName = CStr(dgvRow.Cells("colIRActionData").Value)
+                            FindCriteria = "NetworkName = '" & CurrentNetwork.Name & "'" & " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" & " AND MacroName = '" & Replace(MacroName, "'", "''") & "'"
                             Dim csn() As String = {"NetworkName = '", Network, "' AND DeviceID = '", CStr(DeviceID), "' AND MacroName = '", Replace(MacroName, "'", "''"), "'"}
                             FindCriteriaM = String.Concat(csn)
                             ' Order matters: the target macro's actions are cleared, then the
