@@ -143,18 +143,19 @@ namespace IxdeNex
                 int end_token = 0;
                 while (true)
                 {
-                    // Each pass takes the first '{' and the first '}' and then zeroes that span.
-                    // Code bytes equal to 0x7B or 0x7D break this framing.
+                    // Each pass takes the first '{' and then zeroes the function it opens. Its '}'
+                    // follows the code, whose first two bytes count the code bytes after them, as
+                    // code bytes may equal 0x7B or 0x7D.
                     start_token = Helper.search_index(CFIREntry, 0x7B);
-                    end_token = Helper.search_index(CFIREntry, 0x7D);
+                    end_token = (start_token == -1 || start_token + 13 > CFIREntry.Length) ? -1 : start_token + 13 + BitConverter.ToUInt16(CFIREntry, start_token + 11);
 
                     if (start_token == -1 || end_token == -1)
                     {
                         break;
                     }
 
-                    // The 11-byte minimum is the '{' plus the 10-byte function ID.
-                    if (end_token < start_token + 11)
+                    // The '}' must stand right after the code.
+                    if (end_token >= CFIREntry.Length || CFIREntry[end_token] != 0x7D)
                     {
                         throw new ArgumentException("Error: Invalid CFIRX image bytes!");
                     }

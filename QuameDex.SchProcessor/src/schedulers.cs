@@ -89,7 +89,7 @@ namespace QuameDex.SchProcessor
             this.COMMON_SCH_Enable = Sch_enabled;
 
             //valid StartDate string check
-            if (DateTime.TryParseExact(StartDate, "dd/MM/yyyy", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(StartDate, "dd/MM/yyyy", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -99,7 +99,7 @@ namespace QuameDex.SchProcessor
             }
 
             //valid StartTime string check
-            if (DateTime.TryParseExact(StartTime, "HH:mm:ss", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(StartTime, "HH:mm:ss", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -113,7 +113,7 @@ namespace QuameDex.SchProcessor
             this.COMMON_StartTime = StartTime;
 
             // Valid RecurInterval
-            if (DateTime.TryParseExact(recurInterval, "HH:mm:ss", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(recurInterval, "HH:mm:ss", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -127,7 +127,7 @@ namespace QuameDex.SchProcessor
             this.COMMON_RecurInterval = recurInterval;
 
             // Valid RecurIntervalStopon
-            if (DateTime.TryParseExact(recurLimit, "HH:mm:ss", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(recurLimit, "HH:mm:ss", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -140,7 +140,7 @@ namespace QuameDex.SchProcessor
             this.COMMON_RecurLimit = recurLimit;
 
             //valid EndDate string check
-            if (DateTime.TryParseExact(endDate, "dd/MM/yyyy", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(endDate, "dd/MM/yyyy", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -152,7 +152,7 @@ namespace QuameDex.SchProcessor
 
             //valid EndTime string check
 
-            if (DateTime.TryParseExact(endTime, "HH:mm:ss", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(endTime, "HH:mm:ss", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -258,7 +258,7 @@ namespace QuameDex.SchProcessor
         {
             DateTime result;
 
-            if (DateTime.TryParseExact(end, "HH:mm:ss", CultureInfo.CurrentCulture,
+            if (DateTime.TryParseExact(end, "HH:mm:ss", CultureInfo.InvariantCulture,
                                        DateTimeStyles.None, out result))
             {
             }
@@ -326,14 +326,13 @@ namespace QuameDex.SchProcessor
                 }
             }
 
-            // The expiry is parsed even when it is disabled, so the end date and time strings must
-            // always be parseable. Only the written value becomes 0 when disabled, and 0 is what
+            // The expiry is parsed only when it is enabled, as a read-back scheduler without one
+            // holds the placeholder "00/00/0000". Disabled, the written value is 0, which
             // FromSchedulerByte reads as "no expiry".
-            DateTime expire_datetime = DateTime.ParseExact(COMMON_EndDate + " " + COMMON_EndTime, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture);
             UInt32 expire_datetime_secs = 0;
             if (COMMON_End_enable)
             {
-                expire_datetime_secs = Helper.DateTime2Time_T(expire_datetime);
+                expire_datetime_secs = Helper.DateTime2Time_T(DateTime.ParseExact(COMMON_EndDate + " " + COMMON_EndTime, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture));
             }
             /*BYTE	            Type
 			 * BYTE[4]		    Index of Macro
@@ -477,11 +476,11 @@ namespace QuameDex.SchProcessor
 
                 // CFSCH_DISPATCHTIME
                 DateTime starting_datetime = Helper.Time_T2DateTime(BitConverter.ToUInt32(bytes, 10));
-                this.COMMON_StartDate = starting_datetime.ToString("dd/MM/yyyy");
+                this.COMMON_StartDate = starting_datetime.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
 
                 // CFSCH_STARTTIME
                 DateTime starting_time = Helper.Time_T2DateTime(BitConverter.ToUInt32(bytes, 14));
-                this.COMMON_StartTime = starting_time.ToString("HH:mm:ss");
+                this.COMMON_StartTime = starting_time.ToString("HH:mm:ss", CultureInfo.InvariantCulture);
 
                 // UINT32 between event repetition
                 if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_RECURINTERVAL) == 0)
@@ -511,7 +510,7 @@ namespace QuameDex.SchProcessor
                     // start at 08:00 with 79200 s, the result is 06:00 on the next day, shown as
                     // "06:00:00".
                     DateTime recurintervalstopon_datetime = starting_time.AddSeconds(ts.TotalSeconds);
-                    this.COMMON_RecurLimit = recurintervalstopon_datetime.ToString("HH:mm:ss");
+                    this.COMMON_RecurLimit = recurintervalstopon_datetime.ToString("HH:mm:ss", CultureInfo.InvariantCulture);
                 }
                 // UINT32 expire_datetime
                 if (BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_ENDDATE) == 0)
@@ -524,8 +523,8 @@ namespace QuameDex.SchProcessor
                 {
                     this.COMMON_End_enable = true;
                     DateTime expire_datetime = Helper.Time_T2DateTime(BitConverter.ToUInt32(bytes, CFSCHBuilder.CFSCH_INDEX_ENDDATE));
-                    this.COMMON_EndDate = expire_datetime.ToString("dd/MM/yyyy");
-                    this.COMMON_EndTime = expire_datetime.ToString("HH:mm:ss");
+                    this.COMMON_EndDate = expire_datetime.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
+                    this.COMMON_EndTime = expire_datetime.ToString("HH:mm:ss", CultureInfo.InvariantCulture);
                 }
 
                 switch (this.COMMON_SCH_Type)
@@ -626,8 +625,8 @@ namespace QuameDex.SchProcessor
         /// <summary>
         /// Maps a macro name or a direct command string to its byte address in the image, for
         /// writing. Dictionary.Add throws on a duplicate key. That happens with two actions of the
-        /// same name, two identical direct command strings, or a second To* pass on the same
-        /// instance.
+        /// same name or a second To* pass on the same instance; identical direct command strings
+        /// share one entry.
         /// </summary>
         private Dictionary<string, UInt32> macro_index_bank = new Dictionary<string, UInt32>();
         /// <summary>
@@ -727,17 +726,18 @@ namespace QuameDex.SchProcessor
         {
             UInt32 entry_address = 0;
             ArrayList directCmds_data = new ArrayList();
+            this.direct_cmds_count = 0;
             for (int i = 0; i < this.schedulers.Count; i++)
             {
-                if (this.schedulers[i].type == ACTION_TYPE.DIRECT_CMD)
+                if (this.schedulers[i].type == ACTION_TYPE.DIRECT_CMD && !macro_index_bank.ContainsKey(this.schedulers[i].action_data))
                 {
                     // Only schedulers with the DIRECT_CMD type add an entry here. The command
-                    // string itself is the key, so schedulers with the same command text would
-                    // collide in macro_index_bank.
+                    // string itself is the key, so schedulers with the same command text share
+                    // one entry.
                     entry_address = start_address + (UInt32)(directCmds_data.Count);
                     byte[] direct_payload = Helper.cmd_string_to_cmd_bytes(this.schedulers[i].action_data);
-                    // This counter is never reset here, so each call adds to the total from
-                    // earlier calls.
+                    // The counter starts again at 0 above, as a read-back collection holds the
+                    // count it was read with.
                     this.direct_cmds_count++;
                     // Framing: 0x7b, a UInt16 payload length, the payload, 0x7d. That is 4 bytes
                     // beyond the payload.

@@ -79,6 +79,12 @@ public class IxdeNexTests
             big.IRFunctions.Add(big.IRFunctions[0]);
         files = CFIRXBuilder.fromBytes(((string[])CFIRXBuilder.getBytes(new List<IRFile> { big, PowerFile() })).Skip(1).ToList());
         Assert.Equal(new[] { 2001, 1 }, files.Select(f => f.IRFunctions.Count));
+
+        // A code byte equal to the closing brace (here the divider, 0x7D) reads back as written.
+        IRFile brace = PowerFile();
+        brace.IRFunctions[0].Set_STR(CodeStr.Replace("006D", "007D"));
+        files = CFIRXBuilder.fromBytes(((string[])CFIRXBuilder.getBytes(new List<IRFile> { brace, PowerFile() })).ToList());
+        Assert.Equal(new[] { CodeStr.Replace("006D", "007D"), CodeStr }, files.Select(f => f.IRFunctions.Single().Get_STR()));
     }
 
     [Fact]

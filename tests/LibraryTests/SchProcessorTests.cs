@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using System.Linq;
 using QuameDex.SchProcessor;
 using Xunit;
@@ -65,6 +66,29 @@ public class SchProcessorTests
         }
         back = CFSCHBuilder.fromBytes(string.Concat((string[])CFSCHBuilder.getBytes(many)));
         Assert.Equal(many.macros.Select(m => m.name), back.macros.Select(m => m.name));
+
+        // Under a culture whose date separator is not a slash, a read-back collection (two
+        // schedulers sending the same command, some without expiry) is written and read again.
+        CultureInfo culture = CultureInfo.CurrentCulture;
+        CultureInfo.CurrentCulture = new CultureInfo("de-DE");
+        try
+        {
+            SchedulerCollection twice = Schedules();
+            Scheduler lamp2 = new Scheduler("Lamp2", ACTION_TYPE.DIRECT_CMD, Cmd);
+            lamp2.SetCommonSettings(SCHEDULER_TYPE.DAILY, true, "06/03/2024", "19:00:00", false, "00:00:00",
+                false, "00:00:00", false, "31/12/2024", "00:00:00");
+            lamp2.SetDailySettings("1");
+            twice.schedulers.Add(lamp2);
+            back = CFSCHBuilder.fromBytes(string.Concat((string[])CFSCHBuilder.getBytes(twice)));
+            back = CFSCHBuilder.fromBytes(string.Concat((string[])CFSCHBuilder.getBytes(back)));
+            Assert.Equal(new[] { "Lamp", "Lamp2" }, back.schedulers.Where(s => s.action_data == Cmd).Select(s => s.name));
+            Assert.Equal(new[] { "05/03/2024", "07:30:00", "31/12/2024", "23:00:00" }, new[] { back.schedulers[0].COMMON_StartDate,
+                back.schedulers[0].COMMON_StartTime, back.schedulers[0].COMMON_EndDate, back.schedulers[0].COMMON_EndTime });
+        }
+        finally
+        {
+            CultureInfo.CurrentCulture = culture;
+        }
     }
 
     [Fact]
