@@ -26,6 +26,7 @@ Public Class frmFirmwareUpdMulti
     Dim m_Scanning As Boolean = False
     Dim m_Uploading As Boolean = False
     Dim m_UploadDone As Boolean = False
+    Dim m_ScanCancelled As Boolean = False
     Public ScanWait As New AutoResetEvent(False)
     ''' <summary>
     ''' Set by IncomingCFLinkData whenever a device acknowledges during upload.
@@ -284,7 +285,10 @@ Public Class frmFirmwareUpdMulti
                 End If
                 cdf.Dispose()
             Else
+                RemoveHandler Me.FinishUpload, AddressOf FinishUploadHandler
                 AddHandler Me.FinishUpload, AddressOf FinishUploadHandler
+                ' A cancelled scan starts no upload; Cancel's FinishUpload then resets the form.
+                If m_ScanCancelled Then Exit Sub
                 m_UploadThread = New System.Threading.Thread(AddressOf UploadFirmware)
                 m_UploadThread.IsBackground = True
                 m_UploadThread.Start()
@@ -505,6 +509,7 @@ Public Class frmFirmwareUpdMulti
 
         If m_Scanning Then
             UpdateProgress("Scanning interrupted by user.")
+            m_ScanCancelled = True
             RaiseEvent FinishScanning()
             RaiseEvent FinishUpload()
         ElseIf m_Uploading Then
@@ -581,7 +586,9 @@ Public Class frmFirmwareUpdMulti
         Dim tempArr As String()
         tempArr = vFirmwareFile.Split("_"c)
         ' Expects a name of the form Model_App_vX.Y.Z.cfx with no underscore in the model, e.g.
-        ' "MOD4_App_v1.2.3.cfx" splits into "MOD4", "App", "v1.2.3.cfx", giving "1.2.3".
+        ' "MOD4_App_v1.2.3.cfx" splits into "MOD4", "App", "v1.2.3.cfx", giving "1.2.3". A name
+        ' with fewer parts gives no version.
+        If tempArr.Length < 3 Then Return ""
         Return Path.GetFileNameWithoutExtension(tempArr(2)).Remove(0, 1)
     End Function
 
@@ -720,6 +727,7 @@ Public Class frmFirmwareUpdMulti
 skipdevice:
             Next
         Catch ex As Exception
+            If Not TypeOf ex Is Threading.ThreadAbortException Then UpdateProgress("Upload firmware failed. " + ex.Message)
         Finally
             UpdateProgress("UPLOAD COMPLETED FOR " & uploadCompletedCount & " DEVICE(S).")
         End Try
@@ -734,7 +742,7 @@ endupload:
         Else
             ' The upload thread raised FinishUpload as its last step and is still waiting inside
             ' Invoke here.
-            m_UploadThread.Abort()
+            If m_UploadThread IsNot Nothing Then m_UploadThread.Abort()
             m_Uploading = False
 
             Me.Cursor = Cursors.Default
@@ -811,6 +819,7 @@ endupload:
         ' uploading.
         m_Scanning = True
         m_UploadDone = False
+        m_ScanCancelled = False
         btnUpload.Enabled = False
         btnCancel.Text = "Cancel"
         pgbStatus.Visible = True
@@ -820,6 +829,7 @@ endupload:
 
         If My.Settings.ConnectionMode = "Ethernet" Then
             'Add event to watch the end of scanning.
+            RemoveHandler Me.FinishScanning, AddressOf FinishScanningHandler
             AddHandler Me.FinishScanning, AddressOf FinishScanningHandler
             m_Scanner = New System.Threading.Thread(AddressOf ScanNetworks)
             ' A foreground thread keeps the process alive until the scan ends.
@@ -827,6 +837,7 @@ endupload:
             m_Scanner.Start()
         Else
             'For Serial Connection
+            RemoveHandler Me.FinishScanning, AddressOf FinishScanningHandler
             AddHandler Me.FinishScanning, AddressOf FinishScanningHandler
             m_Scanner = New System.Threading.Thread(AddressOf ScanSerial)
             m_Scanner.IsBackground = False
