@@ -70,7 +70,7 @@ Partial Public Class frmConfig
             ' Every part except the year is padded to two digits because the exact "dd/MM/yyyy
             ' HH:mm:ss" pattern rejects single digits, so day 5 must become "05". The year goes in
             ' unpadded and must already have four digits.
-            dtCFSoloTMETime.Value = DateTime.ParseExact(m_CFSolo.TMEDay.ToString.PadLeft(2, "0") & "/" & m_CFSolo.TMEMonth.ToString.PadLeft(2, "0") & "/" & m_CFSolo.TMEYear & " " & m_CFSolo.TMEHour.ToString.PadLeft(2, "0") & ":" & m_CFSolo.TMEMinute.ToString.PadLeft(2, "0") & ":" & m_CFSolo.TMESecond.ToString.PadLeft(2, "0"), "dd/MM/yyyy HH:mm:ss", CultureInfo.CurrentCulture)
+            dtCFSoloTMETime.Value = DateTime.ParseExact(m_CFSolo.TMEDay.ToString.PadLeft(2, "0") & "/" & m_CFSolo.TMEMonth.ToString.PadLeft(2, "0") & "/" & m_CFSolo.TMEYear & " " & m_CFSolo.TMEHour.ToString.PadLeft(2, "0") & ":" & m_CFSolo.TMEMinute.ToString.PadLeft(2, "0") & ":" & m_CFSolo.TMESecond.ToString.PadLeft(2, "0"), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
             cboCFSoloTimeZone.SelectedValue = m_CFSolo.TMETimeZone
             chkCFSoloSyncNTP.Checked = m_CFSolo.TMENTPSyncEnable
             ' The device numbers NTP servers from 1 and the combo from 0, so server 1 selects
@@ -457,7 +457,7 @@ Partial Public Class frmConfig
             Me.Invoke(d)
         Else
             ' Same two-digit padding rule as the CF Solo clock. The year must have four digits.
-            dtTMETime.Value = DateTime.ParseExact(m_LANBridge.TMEDay.ToString.PadLeft(2, "0") & "/" & m_LANBridge.TMEMonth.ToString.PadLeft(2, "0") & "/" & m_LANBridge.TMEYear & " " & m_LANBridge.TMEHour.ToString.PadLeft(2, "0") & ":" & m_LANBridge.TMEMinute.ToString.PadLeft(2, "0") & ":" & m_LANBridge.TMESecond.ToString.PadLeft(2, "0"), "dd/MM/yyyy HH:mm:ss", CultureInfo.CurrentCulture)
+            dtTMETime.Value = DateTime.ParseExact(m_LANBridge.TMEDay.ToString.PadLeft(2, "0") & "/" & m_LANBridge.TMEMonth.ToString.PadLeft(2, "0") & "/" & m_LANBridge.TMEYear & " " & m_LANBridge.TMEHour.ToString.PadLeft(2, "0") & ":" & m_LANBridge.TMEMinute.ToString.PadLeft(2, "0") & ":" & m_LANBridge.TMESecond.ToString.PadLeft(2, "0"), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
             cboTimeZone.SelectedValue = m_LANBridge.TMETimeZone
             chkSyncNTP.Checked = m_LANBridge.TMENTPSyncEnable
             ' The device server number is 1-based and the combo index is 0-based.

@@ -191,18 +191,18 @@ Partial Public Class frmConfig
         Dim l_cboModeEditor As ComboBox = TryCast(e.Control, ComboBox)
 
         If l_cboModeEditor IsNot Nothing Then
-            ' The grid reuses its editing control, so remove the handler before adding it.
-            ' Otherwise each edit would attach another copy and the handler would run several
-            ' times.
+            ' The grid reuses its editing control for every combo column, so remove the handler
+            ' before adding it, and add it only for the column it serves. Otherwise each edit would
+            ' attach another copy, and a baud or parity choice would run the mode handler.
             RemoveHandler l_cboModeEditor.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
-            AddHandler l_cboModeEditor.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
+            If dgvModuleCOM.CurrentCell.OwningColumn.Name = "colCOMMode" Then AddHandler l_cboModeEditor.SelectedIndexChanged, AddressOf cboCOMMode_SelectedIndexChanged
         End If
 
         Dim l_cboFlowControlEditor As ComboBox = TryCast(e.Control, ComboBox)
 
         If l_cboFlowControlEditor IsNot Nothing Then
             RemoveHandler l_cboFlowControlEditor.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
-            AddHandler l_cboFlowControlEditor.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
+            If dgvModuleCOM.CurrentCell.OwningColumn.Name = "colCOMFlowControl" Then AddHandler l_cboFlowControlEditor.SelectedIndexChanged, AddressOf cboCOMFlowControl_SelectedIndexChanged
         End If
 
     End Sub
@@ -247,9 +247,9 @@ Partial Public Class frmConfig
                 End If
             End If
 
-            ' Same rule checked from the other side: RS485/RS422 on P03 while P01 is already
-            ' RS232.
-            If e.RowIndex = 2 AndAlso (e.FormattedValue = "Half-duplex RS485" Or e.FormattedValue = "Full-duplex RS485 or RS422") AndAlso dgvModuleCOM.Item("colCOMMode", 0).Value = "232" Then
+            ' Same rule checked from the other side: RS485/RS422 on P03 while P01 or P02 is
+            ' already RS232.
+            If e.RowIndex = 2 AndAlso (e.FormattedValue = "Half-duplex RS485" Or e.FormattedValue = "Full-duplex RS485 or RS422") AndAlso (dgvModuleCOM.Item("colCOMMode", 0).Value = "232" Or dgvModuleCOM.Item("colCOMMode", 1).Value = "232") Then
 
                 MessageBox.Show("When using any RS232 mode in combination with RS485 or RS422, " & vbNewLine & _
                                 "the RS232 must be on ports P03 and/or P04.", "Error", _

@@ -58,7 +58,7 @@ Partial Public Class frmConfig
                             ' DeviceID is matched as the decimal text of the unit number. Without
                             ' overwrite, a rule is only added when no rule with that name exists
                             ' on the target.
-                            Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & row.Cells("colRuleName").Value & "'"
+                            Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & Replace(row.Cells("colRuleName").Value, "'", "''") & "'"
                             RuleFound = m_DSRules.Tables("Rule").Select(Sqlstr)
                             If RuleFound.Length = 0 Then
                                 msNonQueryRule("ADD", strNetworkName, m_CFUnit, row.Cells("colRuleName").Value, row.Cells("colRuleSearchString").Value, row.Cells("colRuleMacroName").Value)
@@ -132,7 +132,7 @@ Partial Public Class frmConfig
                     msNonQueryRule("DELETE", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, "", "")
                     msNonQueryRule("ADD", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)
                 Else
-                    Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & frmRuleDuplicate.txtRuleName.Text & "'"
+                    Sqlstr = "NetworkName = '" & strNetworkName & "'" & " AND DeviceID = '" & m_CFUnit & "'" & " AND RuleName = '" & Replace(frmRuleDuplicate.txtRuleName.Text, "'", "''") & "'"
                     RuleFound = m_DSRules.Tables("Rule").Select(Sqlstr)
                     If RuleFound.Length = 0 Then
                         msNonQueryRule("ADD", strNetworkName, m_CFUnit, frmRuleDuplicate.txtRuleName.Text, frmRuleDuplicate.txtSearchString.Text, NewMacroName)

@@ -168,7 +168,10 @@ Partial Public Class frmConfig
             ' width in the bracket would be read wrongly.
             CFDeviceIDDup = CommonCode.HexString2Integer(frm.cboCFDevice.Text.Substring(1, 2))
             MacroNameDup = frm.cboMacro.Text
-            nodeCount = mTree.SelectedNode.Parent.Nodes.Count + 1
+            ' The copy goes after the target macro's own actions.
+            nodeCount = m_DSSchedules.Tables("Action").Select(SchProps.SchProps.NETWORK_NAME & " = '" & CFNetworkDup & "' AND " &
+                          SchProps.SchProps.CFLink_ID & " = '" & CFDeviceIDDup & "' AND MacroType = '" & MacroType & "'" &
+                          " AND MacroName = '" & MacroNameDup.Replace("'", "''") & "'").Length + 1
 
             ' Only the text before the first comma is used as the delay, and only the text between
             ' the first and second commas is used as the action data.

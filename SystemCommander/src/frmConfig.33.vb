@@ -108,7 +108,7 @@ Partial Public Class frmConfig
                             ' Without Overwrite the rule is added only if the local Rule table has
                             ' no row with this network, device and rule name. An existing rule on
                             ' the target stays unchanged.
-                            KeyField = "NetworkName = '" & Network & "'" & " AND DeviceID = '" & CStr(DeviceID) & "'" & " AND RuleName = '" & dgvRow.Cells("colIRRuleName").Value & "'"
+                            KeyField = "NetworkName = '" & Network & "'" & " AND DeviceID = '" & CStr(DeviceID) & "'" & " AND RuleName = '" & Replace(dgvRow.Cells("colIRRuleName").Value, "'", "''") & "'"
                             drExist = m_DSIRRules.Tables("Rule").Select(KeyField)
                             If drExist.Length = 0 Then
                                 msNonQueryIRRule("ADD", Network, DeviceID, dgvRow.Cells("colIRRuleName").Value, dgvRow.Cells("colIRPortNum").Value, dgvRow.Cells("colIRCode").Value, GetIRRuleActionTypeFromString(dgvRow.Cells("colIRActionType").Value), dgvRow.Cells("colIRActionData").Value)

@@ -130,9 +130,9 @@ Partial Public Class frmConfig
         Dim _Macros_where As String
         _Macros_where = "NetworkName = '" & CurrentNetwork.Name.Replace("'", "''") & "'" &
                         " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" &
-                        " AND MacroName = '" & treeIRMacros.SelectedNode.Text.Replace("'", "''") & "'"
+                        " AND ActionData = '" & treeIRMacros.SelectedNode.Text.Replace("'", "''") & "'"
 
-        'Check if there is any rule uses the macro
+        'Check if there is any rule uses the macro (the Rule table holds it as ActionData)
         If m_DSIRRules.Tables("Rule").Select(_Macros_where).Length > 0 Then
             System.Windows.Forms.MessageBox.Show(
                 "Macro '" & treeIRMacros.SelectedNode.Text & "' is being used in IR Rules. Deletion is not allowed.",
@@ -257,7 +257,8 @@ Partial Public Class frmConfig
             _DuplicateMacroName = _DuplicateMacro.cboMacro.Text
 
             'Cfx
-            _DuplicateSequence = treeIRMacros.SelectedNode.Parent.Nodes.Count + 1
+            ' The copy goes after the target macro's own actions.
+            _DuplicateSequence = m_DSIRRules.Tables("Action").Select("NetworkName = '" & _DuplicateNetworkName & "' AND DeviceID = '" & _DuplicateDeviceID & "' AND MacroName = '" & _DuplicateMacroName.Replace("'", "''") & "'").Length + 1
 
             ' Action text is split on commas. Index 0 carries the "Delay:" part and index 1 the
             ' command, so any text after a second comma is dropped. Text with no comma makes index
@@ -395,9 +396,9 @@ Partial Public Class frmConfig
             End Select
         End If
 
-        ' Once the tree is empty every macro button is disabled, including Add.
+        ' Once the tree is empty every macro button is disabled except Add.
         If treeIRMacros.Nodes.Count = 0 Then
-            btnAddIRMacro.Enabled = False
+            btnAddIRMacro.Enabled = True
             btnEditIRMacro.Enabled = False
             btnRemoveIRMacro.Enabled = False
             btnDuplicateIRMacro.Enabled = False
@@ -412,8 +413,8 @@ Partial Public Class frmConfig
     Private Sub btnClearIRMacros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearIRMacros.Click
         Dim _Macros_where As String
         For Each _oneNode As TreeNode In treeIRMacros.Nodes
-            ' In this check a macro counts as in use when a Rule row's ActionData equals its name.
-            ' The single-macro removal matches on MacroName instead.
+            ' In this check a macro counts as in use when a Rule row's ActionData equals its name,
+            ' as in the single-macro removal.
             _Macros_where = "NetworkName = '" & CurrentNetwork.Name.Replace("'", "''") & "'" &
                             " AND DeviceID = '" & m_SelectedNode.Tag.CFLinkID & "'" &
                             " AND ActionData = '" & _oneNode.Text.Replace("'", "''") & "'"

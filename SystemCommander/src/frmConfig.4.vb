@@ -91,9 +91,8 @@ Partial Public Class frmConfig
                 My.Settings.ConnectionMode = "Ethernet"
                 My.Settings.EthernetMode = "TCP"
                 My.Settings.TCPIP = settings.txtIPAddress.Text
-                ' txtTCPPort must hold a whole number. CInt raises otherwise, and the settings
-                ' after this line are then not saved.
-                My.Settings.TCPPort = CInt(settings.txtTCPPort.Text)
+                ' A port that is not a number leaves the saved port as it was.
+                If IsNumeric(settings.txtTCPPort.Text) Then My.Settings.TCPPort = CInt(settings.txtTCPPort.Text)
             Else
                 My.Settings.ConnectionMode = "Serial"
                 ' SelectedItem must be set before ToString is called. Any entry not starting with

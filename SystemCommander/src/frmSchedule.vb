@@ -160,7 +160,7 @@ Public Class frmSchedule
 
             ' The stored date is dd/MM/yyyy. Characters 0-1 are the day, 3-4 the month and 6-9 the
             ' year; the separators at 2 and 5 are skipped.
-            dtpStartDate.Value = Date.ParseExact(l_row(START_DATE).ToString.Substring(0, 2) & "/" & l_row(START_DATE).ToString.Substring(3, 2) & "/" & l_row(START_DATE).ToString.Substring(6, 4), "dd/MM/yyyy", CultureInfo.CurrentCulture)
+            dtpStartDate.Value = Date.ParseExact(l_row(START_DATE).ToString.Substring(0, 2) & "/" & l_row(START_DATE).ToString.Substring(3, 2) & "/" & l_row(START_DATE).ToString.Substring(6, 4), "dd/MM/yyyy", CultureInfo.InvariantCulture)
             dtpStartTime.Text = l_row(START_TIME)
 
             chkScheduleEnabled.Checked = l_row(SchProps.SchProps.ENABLED)
@@ -174,7 +174,7 @@ Public Class frmSchedule
             ' "00/00/0000" marks a row with no expiry date. In that case the expiry pickers keep
             ' the defaults set in Load.
             If l_row(END_DATE) <> "00/00/0000" Then
-                dtpExpiryDate.Value = Date.ParseExact(l_row(END_DATE).ToString.Substring(0, 2) & "/" & l_row(END_DATE).ToString.Substring(3, 2) & "/" & l_row(END_DATE).ToString.Substring(6, 4), "dd/MM/yyyy", CultureInfo.CurrentCulture)
+                dtpExpiryDate.Value = Date.ParseExact(l_row(END_DATE).ToString.Substring(0, 2) & "/" & l_row(END_DATE).ToString.Substring(3, 2) & "/" & l_row(END_DATE).ToString.Substring(6, 4), "dd/MM/yyyy", CultureInfo.InvariantCulture)
                 dtpExpiryTime.Text = l_row(END_TIME)
             End If
 

@@ -153,6 +153,20 @@ Public Class DeviceJobsTests
         Assert.Equal("TCP", SystemCommander.My.Settings.EthernetMode)
         Assert.Equal(p.StandIn.Bridge, SystemCommander.My.Settings.TCPIP)
         Assert.Contains("  [07] SW16", p.Tree())
+
+        ' A port that is not a number keeps the saved one; the settings after it are still saved.
+        Dim logs = SystemCommander.My.Settings.ShowAllLogs
+        p.Post(Sub() main.mnuSettings.PerformClick())
+        settings = OnlineProgram.WaitFor(Function() Application.OpenForms.OfType(Of frmConnectionSettings).FirstOrDefault())
+        settings.Invoke(Sub()
+                            settings.txtTCPPort.Text = ""
+                            settings.chkShowAllLogs.Checked = Not logs
+                        End Sub)
+        settings.Invoke(Sub() settings.OK_Button.PerformClick())
+        OnlineProgram.WaitUntil(Function() p.Program.OnUi(Function() main.btnOnlineState.Text = "ONLINE: TCP" AndAlso main.btnScan.Enabled), 30000)
+        Assert.Equal(Not logs, SystemCommander.My.Settings.ShowAllLogs)
+        Assert.Equal(10207, SystemCommander.My.Settings.TCPPort)
+        SystemCommander.My.Settings.ShowAllLogs = logs
         BackToUdp()
     End Sub
 

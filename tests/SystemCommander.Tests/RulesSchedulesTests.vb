@@ -166,6 +166,14 @@ Public Class RulesSchedulesTests
     <Fact>
     Public Sub IRRulesGoToTheDeviceComeBackAndRestoreFromABackup()
         Cleared("[06] IRBlaster", m.tabIRRules, m.btnIRRRefresh, m.btnClearIRRules, m.btnClearIRMacros)
+        ' With the last macro removed, Add Macro still works.
+        NewMacro(m.btnAddIRMacro, "Spare")
+        Dim spare = p.Window(Of frmMacroAction)()
+        Close(spare, spare.btnCancel)
+        p.Program.OnUi(Sub()
+                 m.treeIRMacros.SelectedNode = m.treeIRMacros.Nodes(0)
+                 m.btnRemoveIRMacro.PerformClick()
+             End Sub)
         NewMacro(m.btnAddIRMacro, "TV On")
         NewAction(Nothing, 1000, "\xF2\x06\xF3TIRBSND\xF4P01:MEM:TV1:POWER\xF5\xF5")
         ' The action is duplicated into its own macro.
@@ -236,6 +244,15 @@ Public Class RulesSchedulesTests
         p.Later(AddressOf m.btnDuplicateSchMacroAction.PerformClick)
         Dim copy = p.Window(Of frmMacroActionDuplicate)()
         Close(copy, copy.btnOK)
+        ' A copy into another macro goes after that macro's own actions, so before one added next.
+        NewMacro(m.btnAddSchMacro, "Evening")
+        p.Program.OnUi(Sub() m.treeSchMacro.SelectedNode = m.treeSchMacro.Nodes(0).Nodes(0))
+        p.Later(AddressOf m.btnDuplicateSchMacroAction.PerformClick)
+        copy = p.Window(Of frmMacroActionDuplicate)()
+        p.Program.OnUi(Sub() copy.cboMacro.Text = "Evening")
+        Close(copy, copy.btnOK)
+        p.Program.OnUi(Sub() m.treeSchMacro.SelectedNode = m.treeSchMacro.Nodes(1))
+        NewAction(m.btnAddSchAction, 0, RelayOff)
         p.Program.OnUi(Sub() m.tabScheduleMacro.SelectedTab = m.TabPage2)
         NewMacro(m.btnAddHolMacro, "Xmas")
         NewAction(m.btnAddHolAction, 3, RelayOff)
@@ -246,8 +263,8 @@ Public Class RulesSchedulesTests
                                                 f.clbW_DayOfWeek.SetItemChecked(1, True)
                                                 f.clbW_DayOfWeek.SetItemChecked(5, True)
                                             End Sub)
-        ' Two schedules may not send the same command: the schedule image keeps one entry a command.
-        NewSchedule("Monthly 15th", 3, RelayOn.Replace("P01", "P02"), Sub(f)
+        ' Two schedules may send the same command.
+        NewSchedule("Monthly 15th", 3, RelayOn, Sub(f)
                                                      f.rdM_ByDayOfMonth.Checked = True
                                                      f.clbM_DayOfMonth.SetItemChecked(14, True)
                                                      f.clbM_MonthOfYear.SetItemChecked(6, True)
