@@ -161,6 +161,20 @@ Public Class RulesSchedulesTests
         NewMacro(m.btnAddMacro, "Kid's Room")
         NewAction(m.btnAddAction, 0, RelayOff)
         Assert.Contains("Kid's Room: Delay: 0, Command: " & RelayOff, Shown(m.dgvRLS, m.treeMacro))
+
+        ' So may the name of a rule copied to another device.
+        p.Program.OnUi(Sub()
+                 m.dgvRLS.ClearSelection()
+                 m.dgvRLS.Rows(0).Selected = True
+             End Sub)
+        p.Later(AddressOf m.btnDuplicateRule.PerformClick)
+        Dim dup = p.Window(Of frmRuleDuplicate)()
+        p.Program.OnUi(Sub()
+                 dup.cboCFDevice.SelectedItem = "[04] MOD4"
+                 dup.txtRuleName.Text = "Kid's button"
+             End Sub)
+        Close(dup, dup.btnOK)
+        ProgramWindow.WaitUntil(Function() p.Program.OnUi(Function() p.Field(Of DataSet)("m_DSRules").Tables("Rule").Select("RuleName = 'Kid''s button'").Length = 1))
     End Sub
 
     <Fact>
