@@ -575,7 +575,8 @@ Public Class frmFirmwareUpdMulti
             Next
 
             ' The name is rebuilt from the model and the highest version, not taken from the
-            ' matched path.
+            ' matched path; without a name holding a version there is no file.
+            If fileVer.Equals(New Version()) Then Return ""
             Return vModel & "_App_v" & fileVer.Major & "." & fileVer.Minor & "." & fileVer.Build & ".cfx"
         End If
 
@@ -606,6 +607,10 @@ Public Class frmFirmwareUpdMulti
         'Updated Version of Firmware List. 
         'Reason : Folder selection option will not updating dg, therefore dglist and filelist cannot match.
         'New Firmware List System can be work for both.
+        ' A file chosen by an earlier run is no longer chosen.
+        For Each rrow As DataRow In m_FirmwareList.Rows
+            rrow("FirmwareFile") = ""
+        Next
         If rbFolder.Checked = True Then
             For Each rrow In m_FirmwareList.Rows
                 firmware = GetLatestFirmwareFile(rrow("Model"))
@@ -801,7 +806,7 @@ endupload:
                     If rw.Cells("colFirmwareFile").FormattedValue <> "" Then
                         ' Case-insensitive check that the file name starts with the model name,
                         ' e.g. model "MOD4" accepts "mod4_App_v1.0.0.cfx".
-                        If rw.Cells("colModel").FormattedValue.ToString().ToUpper() <> My.Computer.FileSystem.GetName(rw.Cells("colFirmwareFile").FormattedValue).Substring(0, rw.Cells("colModel").FormattedValue.ToString().Length).ToUpper() Then
+                        If Not My.Computer.FileSystem.GetName(rw.Cells("colFirmwareFile").FormattedValue).StartsWith(rw.Cells("colModel").FormattedValue.ToString(), StringComparison.OrdinalIgnoreCase) Then
                             MessageBox.Show("'You have selected the wrong type of firmware for the target device !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             rw.Cells("colFirmwareFile").Selected = True
                             Exit Sub

@@ -104,18 +104,34 @@ Public Class ProgramJobsTests
         TheProgram.WaitFor(Function() online.Device("[04] MOD4").Tag.AppVersion = "1.3.0", "the rescan did not show 1.3.0")
     End Sub
 
-    ' The folder holds a folder per model; only the models found there are updated. A selected LAN Bridge changes nothing.
+    ' The folder holds a folder per model; only the models found there are updated (a MOD4 file without a version is
+    ' not one). A selected LAN Bridge changes nothing. A second run, by selection, refuses a file name shorter than the
+    ' model's, then uploads only the model checked then.
     <Fact>
     Public Sub MultiUpdateGivesEachDeviceItsModelsLatestFile()
         Dim folder = online.Folder & "multi"
         FirmwareServerStandIn.Firmware(folder, "SW16", "1.3.0")
         FirmwareServerStandIn.Firmware(folder, "IRBlaster", "1.3.0")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "MOD4_notes.cfx"), "")
         online.SelectDevice("[02] LANBridge")
         program.Main.BeginInvoke(New Action(AddressOf program.Main.mnuUpdateFirmwareMulti.PerformClick))
         Dim form = TheProgram.Window(Of frmFirmwareUpdMulti)()
         program.OnUi(Sub() form.txtFolder.Text = folder)
         program.OnUi(Sub() form.btnUpload.PerformClick())
         TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("UPLOAD COMPLETED FOR 2 DEVICE(S).") AndAlso form.btnCancel.Text = "Close"), "the uploads did not complete", 60)
+
+        Dim row = program.OnUi(Function() form.dgvSELECT.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("colModel").Value = "IRBlaster"))
+        program.OnUi(Sub()
+                         form.rbSELECT.Checked = True
+                         form.chkOverwrite.Checked = True
+                         row.Cells("colModelCheck").Value = True
+                         row.Cells("colFirmwareFile").Value = "D.cfx"
+                     End Sub)
+        form.BeginInvoke(New Action(AddressOf form.btnUpload.PerformClick))
+        TheProgram.Answer(DialogResult.OK, "wrong type of firmware")
+        program.OnUi(Sub() row.Cells("colFirmwareFile").Value = IO.Path.Combine(folder, "IRBlaster", "IRBlaster_App_v1.3.0.cfx"))
+        program.OnUi(Sub() form.btnUpload.PerformClick())
+        TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("UPLOAD COMPLETED FOR 1 DEVICE(S).") AndAlso form.btnCancel.Text = "Close"), "the second run did not complete", 60)
         program.OnUi(Sub() form.btnCancel.PerformClick())
         TheProgram.WaitFor(Function() online.Device("[07] SW16").Tag.AppVersion = "1.3.0" AndAlso online.Device("[06] IRBlaster").Tag.AppVersion = "1.3.0", "the rescan did not show 1.3.0")
     End Sub
