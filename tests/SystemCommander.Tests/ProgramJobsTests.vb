@@ -111,7 +111,7 @@ Public Class ProgramJobsTests
     Public Sub MultiUpdateGivesEachDeviceItsModelsLatestFile()
         Dim folder = online.Folder & "multi"
         FirmwareServerStandIn.Firmware(folder, "SW16", "1.3.0")
-        FirmwareServerStandIn.Firmware(folder, "IRBlaster", "1.3.0")
+        Dim irBlasterFile = FirmwareServerStandIn.Firmware(folder, "IRBlaster", "1.3.0")
         IO.File.WriteAllText(IO.Path.Combine(folder, "MOD4_notes.cfx"), "")
         online.SelectDevice("[02] LANBridge")
         program.Main.BeginInvoke(New Action(AddressOf program.Main.mnuUpdateFirmwareMulti.PerformClick))
@@ -129,7 +129,7 @@ Public Class ProgramJobsTests
                      End Sub)
         form.BeginInvoke(New Action(AddressOf form.btnUpload.PerformClick))
         TheProgram.Answer(DialogResult.OK, "wrong type of firmware")
-        program.OnUi(Sub() row.Cells("colFirmwareFile").Value = IO.Path.Combine(folder, "IRBlaster", "IRBlaster_App_v1.3.0.cfx"))
+        program.OnUi(Sub() row.Cells("colFirmwareFile").Value = irBlasterFile)
         program.OnUi(Sub() form.btnUpload.PerformClick())
         TheProgram.WaitFor(Function() program.OnUi(Function() form.taskList.Items.Contains("UPLOAD COMPLETED FOR 1 DEVICE(S).") AndAlso form.btnCancel.Text = "Close"), "the second run did not complete", 60)
         program.OnUi(Sub() form.btnCancel.PerformClick())
